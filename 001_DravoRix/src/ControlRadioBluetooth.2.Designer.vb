@@ -1,0 +1,56 @@
+Partial Class ControlRadioBluetooth
+    Inherits System.Windows.Forms.UserControl
+
+    Friend WithEvents GroupBoxRadioBluetooth As System.Windows.Forms.GroupBox
+    Friend WithEvents ButtonAdvanced As System.Windows.Forms.Button
+    Friend WithEvents FlowLayoutPanelBluetoothAddress As System.Windows.Forms.FlowLayoutPanel
+    Friend WithEvents TableLayoutPanelAddressDiscovery As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxAddressDiscovery As System.Windows.Forms.ComboBox
+    Friend WithEvents TableLayoutPanelBluetoothAddress As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents LabelRemoteMAC As System.Windows.Forms.Label
+    Friend WithEvents TextBoxBluetoothAddress As System.Windows.Forms.TextBox
+    Friend WithEvents TableLayoutPanelIOCard As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TextBoxBluetoothAddress8 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxBluetoothAddress7 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxBluetoothAddress6 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxBluetoothAddress5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxBluetoothAddress4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxBluetoothAddress3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxBluetoothAddress2 As System.Windows.Forms.TextBox
+    Friend WithEvents LabelIOCard8 As System.Windows.Forms.Label
+    Friend WithEvents LabelIOCard7 As System.Windows.Forms.Label
+    Friend WithEvents LabelIOCard6 As System.Windows.Forms.Label
+    Friend WithEvents LabelIOCard5 As System.Windows.Forms.Label
+    Friend WithEvents LabelIOCard4 As System.Windows.Forms.Label
+    Friend WithEvents LabelIOCard3 As System.Windows.Forms.Label
+    Friend WithEvents LabelIOCard2 As System.Windows.Forms.Label
+    Friend WithEvents LabelIOCard1 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxBluetoothAddress1 As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents TableLayoutPanelAddressEnquiry As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents TextBoxRSSISearch As System.Windows.Forms.TextBox
+    Friend WithEvents LabelMinRSSI As System.Windows.Forms.Label
+    Friend WithEvents LabelSearchDeviceName As System.Windows.Forms.Label
+    Friend WithEvents TextBoxDeviceNameEnquiry As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonDeviceDirectory As System.Windows.Forms.Button
+    Friend WithEvents TableLayoutPanelDeviceDirectory As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents ComboBoxBluetoothMAC As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxBluetoothMAC8 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxBluetoothMAC7 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxBluetoothMAC6 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxBluetoothMAC5 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxBluetoothMAC4 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxBluetoothMAC3 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxBluetoothMAC2 As System.Windows.Forms.ComboBox
+    Friend WithEvents ComboBoxBluetoothMAC1 As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelSelectDeviceIOCard As System.Windows.Forms.Label
+    Friend WithEvents LabelHFPower As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxHFPower As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelWLANChannel3 As System.Windows.Forms.Label
+    Friend WithEvents ComboBoxWLANChannel3 As System.Windows.Forms.ComboBox
+    Friend WithEvents LabelConnectionInterval As System.Windows.Forms.Label
+    Friend WithEvents NumericUpDownConnectionInterval As System.Windows.Forms.NumericUpDown
+    Friend WithEvents LabelConnectionIntervalMS As System.Windows.Forms.Label
+    Friend WithEvents LabelWLANChannel2 As System.Windows.Forms.Label
+End Class
