@@ -77,6 +77,18 @@ Public Module DravoRix
     Friend IsParameterSaved(10) As Boolean
 
     Friend superadmin(10) As Boolean
+
+    ''' <summary>Values written to HostMode: 1 is the configuration (host) mode.</summary>
+    Public Enum OperationalMode
+        CONFIG_MODE = 1
+    End Enum
+
+    ''' <summary>What FormBLEViewChangePasskey does with the passkey.</summary>
+    Public Enum View_Passkey_Mode_t
+        MODIFY = 0
+        VIEW = 1
+        SET_DEFAULT = 2
+    End Enum
 #End Region
 #Region "Send Command"
     Public Function ReadConfiguration(ByVal command As Integer, Optional ByVal key As Integer = 0, Optional ByVal readLength As Integer = 0) As Integer

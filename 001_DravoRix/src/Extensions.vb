@@ -13,6 +13,7 @@ Public Module Extensions
     ''' <summary>
     ''' Pair with SuspendDrawing; Redraw repaints changes made while drawing was off.
     ''' </summary>
+    <System.Runtime.CompilerServices.Extension()>
     Public Sub ResumeDrawing(Target As Control, Redraw As Boolean)
         SendMessage(Target.Handle, WM_SETREDRAW, True, IntPtr.Zero)
         If Redraw Then
@@ -20,10 +21,12 @@ Public Module Extensions
         End If
     End Sub
 
+    <System.Runtime.CompilerServices.Extension()>
     Public Sub SuspendDrawing(Target As Control)
         SendMessage(Target.Handle, WM_SETREDRAW, False, IntPtr.Zero)
     End Sub
 
+    <System.Runtime.CompilerServices.Extension()>
     Public Sub ResumeDrawing(Target As Control)
         ResumeDrawing(Target, True)
     End Sub

@@ -36,6 +36,7 @@ Public Class FormBLEDiagnosisvb
     ''' Used to marshal serial text to the UI thread in SerialDataHandler.
     ''' </summary>
     Private Delegate Sub TerminalText(ByVal tWeight As String)
+    Private Delegate Sub sDelegate()
 
     Private Sub FormRadioDiagnosisvb_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try

@@ -7,7 +7,7 @@ Public Class FormDeviceTemplate
     Dim ports() As String = IO.Ports.SerialPort.GetPortNames()
 
     Private Startscreen As New ControlDefault
-    Private Radio As New Bluetooth
+    Private Radio As New ControlRadioBluetooth
     Private Other As New ControlOther
     Dim xyz As Boolean = False
 
@@ -1179,7 +1179,7 @@ Public Class FormDeviceTemplate
                     PanelDeviceMain.Controls.Add(DE2000Gateway)
                 Case "Profinet"
                     PanelDeviceMain.Controls.Clear()
-                    Dim Profinet As New ControlProfinetParameter
+                    Dim Profinet As New ControlProfinet
                     PanelDeviceMain.Controls.Add(Profinet)
                 Case "PROFINET IO"
                     PanelDeviceMain.Controls.Clear()

@@ -9,6 +9,10 @@ Partial Public Class FormFirmwareUpdate
     ''' array.
     ''' </summary>
     Dim BlockA_Size As Integer
+    Dim Block16_Size As Integer
+    Dim Block15_Size As Integer
+    Dim Block14_Size As Integer
+    Dim Block13_Size As Integer
     Dim Block12_Size As Integer
     Dim Block11_Size As Integer
     Dim Block10_Size As Integer
@@ -27,6 +31,10 @@ Partial Public Class FormFirmwareUpdate
     ''' ProgramBlocks sends these in the order Block0 to Block12, then BlockA.
     ''' </summary>
     Dim BlockA As Memory_Block
+    Dim Block16 As Memory_Block
+    Dim Block15 As Memory_Block
+    Dim Block14 As Memory_Block
+    Dim Block13 As Memory_Block
     Dim Block12 As Memory_Block
     Dim Block11 As Memory_Block
     Dim Block10 As Memory_Block

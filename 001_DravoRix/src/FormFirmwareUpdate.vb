@@ -8,8 +8,13 @@ Partial Public Class FormFirmwareUpdate
     Friend WithEvents SerialPortFirmwareUpdate As SerialPort
 
     Private M16C, M32C, R32C, RX63N, RX65N, IO As Boolean
+    Private Block16_Erase, Block15_Erase, Block14_Erase, Block13_Erase As Boolean
     Private BlockA_Erase, Block12_Erase, Block11_Erase, Block10_Erase, Block9_Erase, Block8_Erase, Block7_Erase, Block6_Erase, Block5_Erase, Block4_Erase, Block3_Erase, Block2_Erase, Block1_Erase, Block0_Erase As Boolean
     Private UPDstream As Stream
+    Private UPDFilestream As FileStream
+    Private UPDFilename As String
+    Private dummy As Integer
+    Private cytezo_cnt As Integer
 #Region "FirmwareUpdateGUI"
     ''' <summary>
     ''' Sends one erase command per requested block and returns True only when every requested block

@@ -22,11 +22,9 @@ Public Class FormMain
   End Sub
 
   Public Sub FormMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-    ' My.Application.Deployment throws when the application is not ClickOnce-deployed; the title
-    ' then keeps its format placeholders and loading continues.
     Try
       'Version updates
-      Text = String.Format(Text, My.Application.Info.ProductName, My.Application.Info.Version.Major, My.Application.Info.Version.Minor, "Build:", My.Application.Deployment.CurrentVersion.Build)
+      Text = String.Format(Text, My.Application.Info.ProductName, My.Application.Info.Version.Major, My.Application.Info.Version.Minor, "Build:", My.Application.Info.Version.Build)
     Catch ex As Exception
     End Try
     SetToolsMenuVisibility(True)

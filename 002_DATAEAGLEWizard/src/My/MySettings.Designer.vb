@@ -40,4 +40,14 @@ Namespace My
             End Get
         End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
+    Friend Module MySettingsProperty
+
+        Friend ReadOnly Property Settings() As Global.DATAEAGLE_Wizard.My.MySettings
+            Get
+                Return Global.DATAEAGLE_Wizard.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Public Class ControlDeviceRoot
+Partial Public Class ControlDeviceInfo
     Inherits System.Windows.Forms.UserControl
 
     'UserControl overrides dispose to clean up the component list.
@@ -237,12 +237,12 @@ Partial Public Class ControlDeviceRoot
         Me.Label4.TabIndex = 1
         Me.Label4.Text = "Bluetooth 2.1"
         '
-        'ControlDeviceRoot
+        'ControlDeviceInfo
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.GroupBoxDeviceInformation)
-        Me.Name = "ControlDeviceRoot"
+        Me.Name = "ControlDeviceInfo"
         Me.Size = New System.Drawing.Size(446, 253)
         Me.GroupBoxDeviceInformation.ResumeLayout(False)
         Me.TableLayoutPanelDeviceInformation.ResumeLayout(False)

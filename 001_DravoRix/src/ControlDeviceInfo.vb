@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Controls and layout come from the designer partial's InitializeComponent.
 ''' </summary>
-Public Class ControlDeviceRoot
+Public Class ControlDeviceInfo
 
 
 End Class

@@ -1,0 +1,3 @@
+Public Class ControlCAN
+    Inherits UserControl
+End Class

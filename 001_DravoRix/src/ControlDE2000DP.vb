@@ -1,0 +1,3 @@
+Public Class ControlDE2000DP
+    Inherits UserControl
+End Class

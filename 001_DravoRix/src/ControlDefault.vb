@@ -1,0 +1,3 @@
+Public Class ControlDefault
+    Inherits UserControl
+End Class

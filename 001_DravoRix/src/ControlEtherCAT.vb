@@ -1,0 +1,3 @@
+Public Class ControlEtherCAT
+    Inherits UserControl
+End Class

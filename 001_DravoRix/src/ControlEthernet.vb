@@ -1,0 +1,3 @@
+Public Class ControlEthernet
+    Inherits UserControl
+End Class

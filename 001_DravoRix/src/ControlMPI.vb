@@ -1,0 +1,3 @@
+Public Class ControlMPI
+    Inherits UserControl
+End Class

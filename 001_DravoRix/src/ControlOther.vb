@@ -1,0 +1,3 @@
+Public Class ControlOther
+    Inherits UserControl
+End Class

@@ -1,0 +1,3 @@
+Public Class ControlSDS
+    Inherits UserControl
+End Class

@@ -1,0 +1,3 @@
+Public Class ControlSerial
+    Inherits UserControl
+End Class

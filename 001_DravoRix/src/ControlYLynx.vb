@@ -1,0 +1,3 @@
+Public Class ControlYLynx
+    Inherits UserControl
+End Class

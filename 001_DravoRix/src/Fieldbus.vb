@@ -1,0 +1,3 @@
+Public Class Fieldbus
+    Inherits UserControl
+End Class

@@ -1,0 +1,5 @@
+Public Class FormBLEDEXtreme
+    Inherits Form
+
+    Public DeviceIdx As Integer
+End Class
