@@ -4,4 +4,5 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 source ./install-deps.sh
+export LD_PRELOAD=$PWD/stubs/pty/ptyshim.so MONO_IOMAP=all FONTCONFIG_FILE=$PWD/fonts.conf
 xvfb-run -a dotnet test DATAEAGLEWizard.slnx
