@@ -1,6 +1,6 @@
 ' Part of the device stand-in (see Program.vb): the device's configuration blocks and its side of the
 ' serial protocol, as DravoRix.vb sends and expects it.
-Public Class Device
+Partial Public Class Device
 
     ''' <summary>The blocks the device holds, by command (173/174 also by key: see BlockId).</summary>
     Public ReadOnly Blocks As New Dictionary(Of Integer, Byte())

@@ -14,8 +14,9 @@ Public Class StandIn
     Private ReadOnly Worker As Thread
     Private Running As Boolean = True
 
-    Public Sub New(deviceFile As String, Optional portName As String = "/dev/ttyUSB90")
-        Me.PortName = portName
+    ''' <summary>The link is STANDIN_PORT, or /dev/ttyUSB90 when that is not set.</summary>
+    Public Sub New(deviceFile As String)
+        PortName = If(Environment.GetEnvironmentVariable("STANDIN_PORT"), "/dev/ttyUSB90")
         Port = New Pty(portName)
         Device = New Device(AddressOf Port.Write)
         Device.Load(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "devices", deviceFile))
