@@ -764,7 +764,7 @@ Partial Public Class FormFirmwareUpdate
     ''' <summary>
     ''' Adds one progress dot per tick, independent of the pages sent.
     ''' </summary>
-    Private Sub FirmwareUpdateTimer_Tick(sender As Object, e As EventArgs)
+    Private Sub FirmwareUpdateTimer_Tick(sender As Object, e As EventArgs) Handles FirmwareUpdateTimer.Tick
         RichTextBoxUpdateProgress.AppendText(".")
         RichTextBoxUpdateProgress.Refresh()
     End Sub

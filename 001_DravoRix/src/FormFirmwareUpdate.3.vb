@@ -2085,5 +2085,63 @@ Partial Public Class FormFirmwareUpdate
 
     End Function
 
+    ''' <summary>
+    ''' Sizes the block buffers for the chosen controller before ReadFile fills them, and clears
+    ''' the erase flags. Each block gets one page per 256 bytes, from the address its page index 0
+    ''' stands for (the block's start where ReadFile subtracts the block's base, the start with
+    ''' bits 0 to 15 cleared where it indexes by the raw page) to the block's end; a size of 0
+    ''' leaves a block out. Every page starts erased (FF) and unmarked, so only pages ReadFile
+    ''' marks are programmed. The order is Block0 to Block12, BlockA, Block13 to Block16.
+    ''' </summary>
+    Public Sub SizeBlocks()
+        Dim base() As Integer = New Integer(17) {}
+        Dim size() As Integer = New Integer(17) {}
+        If M32C Or M16C Then
+            If M32C Then
+                base = {M32C_Block0_adress, M32C_Block1_adress, M32C_Block2_adress, M32C_Block3_adress, M32C_Block4_adress, M32C_Block5_adress, M32C_Block6_adress, M32C_Block7_adress, M32C_Block8_adress, M32C_Block9_adress, M32C_Block10_adress, M32C_Block11_adress, M32C_Block12_adress, M32C_BlockA_Adress And &HFFFF0000, 0, 0, 0, 0}
+            Else
+                base = {M16C_Block0_adress, M16C_Block1_adress, M16C_Block2_adress, M16C_Block3_adress, M16C_Block4_adress, M16C_Block5_adress, M16C_Block6_adress, M16C_Block7_adress, M16C_Block8_adress, M16C_Block9_adress, M16C_Block10_adress, M16C_Block11_adress, M16C_Block12_adress, M16C_BlockA_Adress And &HFFFF0000, 0, 0, 0, 0}
+            End If
+            size = {&H1000, &H1000, &H2000, &H2000, &H2000, &H8000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, 0, 0, 0, 0}
+        ElseIf R32C Then
+            base = {R32C_Block0_adress, R32C_Block1_adress, R32C_Block2_adress, R32C_Block3_adress, R32C_Block4_adress, R32C_Block5_adress, R32C_Block6_adress, R32C_Block7_adress, R32C_Block8_adress, R32C_Block9_adress, R32C_Block10_adress And &HFFFF0000, R32C_Block11_adress, 0, 0, 0, 0, 0, 0}
+            size = {&H8000, &H8000, &H8000, &H8000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, &H2000, &H1000, 0, 0, 0, 0, 0, 0}
+        ElseIf RX63N Then
+            base = {RX63N_Block0_adress And &HFFFF0000, RX63N_Block1_adress, RX63N_Block2_adress And &HFFFF0000, RX63N_Block3_adress, RX63N_Block4_adress, RX63N_Block5_adress, RX63N_Block6_adress, RX63N_Block7_adress, RX63N_Block8_adress, RX63N_Block9_adress, RX63N_Block10_adress And &HFFFF0000, RX63N_Block11_adress, 0, 0, 0, 0, 0, 0}
+            size = {&H10000, &H8000, &H10000, &H8000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, &H2000, &H1000, 0, 0, 0, 0, 0, 0}
+        ElseIf RX65N Then
+            base = {RX65N_Block0_adress, RX65N_Block1_adress, RX65N_Block2_adress, RX65N_Block3_adress, RX65N_Block4_adress, RX65N_Block5_adress, RX65N_Block6_adress, RX65N_Block7_adress, RX65N_Block8_adress, RX65N_Block9_adress, RX65N_Block10_adress, RX65N_Block11_adress, RX65N_Block12_adress, 0, RX65N_Block13_adress, RX65N_Block14_adress, RX65N_Block15_adress, RX65N_Block16_adress}
+            size = {&H10000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, 0, &H10000, &H10000, &H10000, &H10000}
+        End If
+        SizeBlock(Block0, Block0_Size, Block0_Erase, base(0), size(0))
+        SizeBlock(Block1, Block1_Size, Block1_Erase, base(1), size(1))
+        SizeBlock(Block2, Block2_Size, Block2_Erase, base(2), size(2))
+        SizeBlock(Block3, Block3_Size, Block3_Erase, base(3), size(3))
+        SizeBlock(Block4, Block4_Size, Block4_Erase, base(4), size(4))
+        SizeBlock(Block5, Block5_Size, Block5_Erase, base(5), size(5))
+        SizeBlock(Block6, Block6_Size, Block6_Erase, base(6), size(6))
+        SizeBlock(Block7, Block7_Size, Block7_Erase, base(7), size(7))
+        SizeBlock(Block8, Block8_Size, Block8_Erase, base(8), size(8))
+        SizeBlock(Block9, Block9_Size, Block9_Erase, base(9), size(9))
+        SizeBlock(Block10, Block10_Size, Block10_Erase, base(10), size(10))
+        SizeBlock(Block11, Block11_Size, Block11_Erase, base(11), size(11))
+        SizeBlock(Block12, Block12_Size, Block12_Erase, base(12), size(12))
+        SizeBlock(BlockA, BlockA_Size, BlockA_Erase, base(13), size(13))
+        SizeBlock(Block13, Block13_Size, Block13_Erase, base(14), size(14))
+        SizeBlock(Block14, Block14_Size, Block14_Erase, base(15), size(15))
+        SizeBlock(Block15, Block15_Size, Block15_Erase, base(16), size(16))
+        SizeBlock(Block16, Block16_Size, Block16_Erase, base(17), size(17))
+    End Sub
+
+    Private Sub SizeBlock(ByRef block As Memory_Block, ByRef blockSize As Integer, ByRef blockErase As Boolean, base As Integer, size As Integer)
+        blockSize = size
+        blockErase = False
+        ReDim block.Data(size \ 256 - 1)
+        For n As Integer = 0 To size \ 256 - 1
+            block.Data(n).Adress = base + n * 256
+            block.Data(n).Data = Enumerable.Repeat(CByte(&HFF), 256).ToArray()
+        Next
+    End Sub
+
 
 End Class

@@ -581,5 +581,57 @@ Partial Public Class FormFirmwareUpdate
         End Try
 
     End Function
+
+    Private Sub FormFirmwareUpdate_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Icon = My.Resources.ProductIcon
+        ComboBoxPort.Items.AddRange(SerialPort.GetPortNames())
+        ComboBoxTarget.SelectedIndex = 1
+    End Sub
+
+    Private Sub ButtonFile_Click(sender As Object, e As EventArgs) Handles ButtonFile.Click
+        If OpenFileDialogUPD.ShowDialog() = DialogResult.OK Then TextboxUPDFilename.Text = OpenFileDialogUPD.FileName
+    End Sub
+
+    ''' <summary>
+    ''' Runs the update with the chosen port, controller and file: opens the port, puts the device
+    ''' into its loader (HostFreigabe), reads the file into the block buffers (ReadFile), erases the
+    ''' blocks the file touches and programs its pages, then closes the port and reports the result
+    ''' in the progress box.
+    ''' </summary>
+    Private Sub ButtonStart_Click(sender As Object, e As EventArgs) Handles ButtonStart.Click
+        Dim success As Boolean = False
+        M16C = ComboBoxTarget.Text = "M16C"
+        M32C = ComboBoxTarget.Text = "M32C"
+        R32C = ComboBoxTarget.Text = "R32C"
+        RX63N = ComboBoxTarget.Text = "RX63N"
+        RX65N = ComboBoxTarget.Text = "RX65N"
+        IO = CheckBoxIO.Checked
+        DP = CheckBoxDP.Checked
+        UPDFilename = TextboxUPDFilename.Text
+        SizeBlocks()
+        RichTextBoxUpdateProgress.Clear()
+        FirmwareUpdateTimer.Start()
+        Try
+            SerialPortFirmwareUpdate.PortName = ComboBoxPort.Text
+            SerialPortFirmwareUpdate.Open()
+            UPDstream = SerialPortFirmwareUpdate.BaseStream
+            If HostFreigabe() = False Then
+                RichTextBoxUpdateProgress.AppendText("No answer from the device")
+            ElseIf ReadFile() Then
+                RichTextBoxUpdateProgress.AppendText("Erasing" & vbNewLine)
+                If EraseMemoryBlocks() = False Then
+                    RichTextBoxUpdateProgress.AppendText("Erase failed")
+                Else
+                    RichTextBoxUpdateProgress.AppendText("Programming")
+                    success = ProgramBlocks()
+                End If
+            End If
+        Catch ex As Exception
+            RichTextBoxUpdateProgress.AppendText(ex.Message)
+        End Try
+        FirmwareUpdateTimer.Stop()
+        SerialPortFirmwareUpdate.Close()
+        RichTextBoxUpdateProgress.AppendText(vbNewLine & If(success, "Firmware update successful", "Firmware update failed"))
+    End Sub
 #End Region
 End Class
