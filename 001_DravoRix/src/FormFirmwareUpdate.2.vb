@@ -28,7 +28,7 @@ Partial Public Class FormFirmwareUpdate
     Dim Block0_Size As Integer
 
     ''' <summary>
-    ''' ProgramBlocks sends these in the order Block0 to Block12, then BlockA.
+    ''' ProgramBlocks sends these in the order Block0 to Block16, then BlockA.
     ''' </summary>
     Dim BlockA As Memory_Block
     Dim Block16 As Memory_Block
@@ -52,7 +52,7 @@ Partial Public Class FormFirmwareUpdate
     Friend WithEvents RichTextBoxUpdateProgress As System.Windows.Forms.RichTextBox
 
     ''' <summary>
-    ''' Sends every page marked with code &amp;H41, from Block0 to Block12 and then BlockA, one page
+    ''' Sends every page marked with code &amp;H41, from Block0 to Block16 and then BlockA, one page
     ''' per exchange, and needs a two-byte confirmation for each. It returns False at the first
     ''' missing or rejected reply, or on any exception. Pages already sent are not resent or undone
     ''' here.
@@ -640,6 +640,53 @@ Partial Public Class FormFirmwareUpdate
                         Return False
                     End If
                 End If
+            Next
+            'Modul13 to Modul16
+            ' The RX65N blocks below Block12, with the same steps as Block4 to Block9.
+            Dim blocks13() As Memory_Block = {Block13, Block14, Block15, Block16}
+            Dim sizes13() As Integer = {Block13_Size, Block14_Size, Block15_Size, Block16_Size}
+            For k As Integer = 0 To 3
+                For n As Integer = 0 To (sizes13(k) / (256) - 1)
+                    If blocks13(k).Data(n).code = &H41 Then
+                        While (SerialPortFirmwareUpdate.BytesToRead > 0)
+                            data = SerialPortFirmwareUpdate.ReadByte
+                        End While
+                        adress = blocks13(k).Data(n).Adress And &HFFFF00
+                        adress >>= 8
+                        adressL = adress And &HFF
+                        adressH = (adress >> 8)
+                        commandAdress(0) = adressL
+                        commandAdress(1) = adressH
+                        If (R32C Or RX63N Or RX65N) And DP = False Then
+                            SerialPortFirmwareUpdate.Write(commandSpeicherInit, 0, commandSpeicherInit.Length)
+                        End If
+                        SerialPortFirmwareUpdate.Write(commandDateiSenden, 0, commandDateiSenden.Length)
+                        SerialPortFirmwareUpdate.Write(commandAdress, 0, commandAdress.Length)
+                        SerialPortFirmwareUpdate.Write(blocks13(k).Data(n).Data, 0, &H100)
+                        SerialPortFirmwareUpdate.Write(commandAktion, 0, commandAktion.Length)
+                        RichTextBoxUpdateProgress.AppendText(".")
+                        RichTextBoxUpdateProgress.Refresh()
+                        While (SerialPortFirmwareUpdate.BytesToWrite > 0)
+
+                        End While
+                        For i As Integer = 0 To 40
+                            If SerialPortFirmwareUpdate.BytesToRead >= 2 Then
+                                Exit For
+                            End If
+                            Threading.Thread.Sleep(100)
+                        Next
+                        If SerialPortFirmwareUpdate.BytesToRead >= 2 Then
+                            UPDstream.Read(OBdata, 0, 2)
+                        Else
+                            Return False
+                        End If
+                        If OBdata(0) = &H80 And (OBdata(1) And &HC) = &HC Then
+
+                        Else
+                            Return False
+                        End If
+                    End If
+                Next
             Next
             'ModulA
             For n As Integer = 0 To (BlockA_Size / (256) - 1)

@@ -568,9 +568,37 @@ Partial Public Class FormFirmwareUpdate
                 End If
 
             End If
+            '---------------Block13 to Block16--------------
+            ' The same exchange with commands q, r, S and t, whose results go into BlockCErased to
+            ' BlockFErased.
+            Dim erase13() As Boolean = {Block13_Erase, Block14_Erase, Block15_Erase, Block16_Erase}
+            Dim command13()() As Byte = {q, r, S, t}
+            Dim erased13() As Boolean = {True, True, True, True}
+            For iBlock As Integer = 0 To 3
+                If erase13(iBlock) Then
+                    SerialPortFirmwareUpdate.Write(command13(iBlock), 0, command13(iBlock).Length)
+                    While SerialPortFirmwareUpdate.BytesToWrite > 0
+                    End While
+
+                    For iSleep = 0 To 40
+                        If SerialPortFirmwareUpdate.BytesToRead >= 2 Then
+                            Exit For
+                        Else
+                            Threading.Thread.Sleep(100)
+                        End If
+                    Next
+                    If SerialPortFirmwareUpdate.BytesToRead >= 2 Then
+                        UPDstream.Read(Data, 0, 2)
+                    Else
+                        Return False
+                    End If
+                    erased13(iBlock) = Data(0) = &H80 And (Data(1) And &HC) = &HC
+                End If
+            Next
+            BlockCErased = erased13(0) : BlockDErased = erased13(1) : BlockEErased = erased13(2) : BlockFErased = erased13(3)
             ' A single failed status check anywhere makes the whole call return False, even though
             ' every other block was still attempted.
-            If BlockBErased And Block12Erased And Block11Erased And BlockAErased And Block9Erased And Block8Erased And Block7Erased And Block6Erased And Block5Erased And Block4Erased And Block3Erased And Block2Erased And Block1Erased And Block0Erased Then
+            If BlockFErased And BlockEErased And BlockDErased And BlockCErased And BlockBErased And Block12Erased And Block11Erased And BlockAErased And Block9Erased And Block8Erased And Block7Erased And Block6Erased And Block5Erased And Block4Erased And Block3Erased And Block2Erased And Block1Erased And Block0Erased Then
                 Return True
             Else
                 Return False
