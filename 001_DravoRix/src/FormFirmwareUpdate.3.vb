@@ -348,11 +348,11 @@ Partial Public Class FormFirmwareUpdate
                                                         ' Only bytes past the page boundary take this path,
                                                         ' and only when the next page value would be at or
                                                         ' beyond Block1_Size. Those bytes are written to
-                                                        ' Block0, with the index taken from the advanced
-                                                        ' page value minus F000 hex. Bytes before the
-                                                        ' boundary stay in Block1.
+                                                        ' Block0, with the index taken from the raw page
+                                                        ' value advanced by one page, minus F000 hex. Bytes
+                                                        ' before the boundary stay in Block1.
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block1_Size)) Then
-                                                            temp_databyte = (temp_databyte + 256) - &HF000
+                                                            temp_databyte = ((temp_adress And &HFF00) + 256) - &HF000
                                                             temp_lowbyte -= 256
                                                             Block0.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block0.Data(temp_databyte / 256).code = &H41 'A
@@ -376,8 +376,9 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block2_Size)) Then
                                                             ' A spill from Block2 goes to Block1, with the index
-                                                            ' taken from the advanced page value minus E000 hex.
-                                                            temp_databyte = (temp_databyte + 256) - &HE000
+                                                            ' taken from the advanced raw page value minus E000
+                                                            ' hex.
+                                                            temp_databyte = ((temp_adress And &HFF00) + 256) - &HE000
                                                             temp_lowbyte -= 256
                                                             Block1.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block1.Data(temp_databyte / 256).code = &H41 'A
@@ -400,7 +401,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte -= &HA000
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block3_Size)) Then
-                                                            temp_databyte = (temp_databyte + 256) - &HC000
+                                                            temp_databyte = ((temp_adress And &HFF00) + 256) - &HC000
                                                             temp_lowbyte -= 256
                                                             Block2.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block2.Data(temp_databyte / 256).code = &H41 'A
@@ -476,7 +477,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block6_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block5.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block5.Data(temp_databyte / 256).code = &H41 'A
@@ -497,7 +498,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block7_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block6.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block6.Data(temp_databyte / 256).code = &H41 'A
@@ -518,7 +519,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block8_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block7.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block7.Data(temp_databyte / 256).code = &H41 'A
@@ -539,7 +540,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block9_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block8.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block8.Data(temp_databyte / 256).code = &H41 'A
@@ -560,7 +561,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block10_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block9.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block9.Data(temp_databyte / 256).code = &H41 'A
@@ -581,7 +582,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block11_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block10.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block10.Data(temp_databyte / 256).code = &H41 'A
@@ -602,7 +603,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block12_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block11.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block11.Data(temp_databyte / 256).code = &H41 'A
@@ -702,7 +703,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte -= &HE000
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block1_Size)) Then
-                                                            temp_databyte = (temp_databyte + 256) - &HF000
+                                                            temp_databyte = ((temp_adress And &HFF00) + 256) - &HF000
                                                             temp_lowbyte -= 256
                                                             Block0.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block0.Data(temp_databyte / 256).code = &H41 'A
@@ -725,7 +726,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte -= &HC000
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block2_Size)) Then
-                                                            temp_databyte = (temp_databyte + 256) - &HE000
+                                                            temp_databyte = ((temp_adress And &HFF00) + 256) - &HE000
                                                             temp_lowbyte -= 256
                                                             Block1.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block1.Data(temp_databyte / 256).code = &H41 'A
@@ -748,7 +749,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte -= &HA000
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block3_Size)) Then
-                                                            temp_databyte = (temp_databyte + 256) - &HC000
+                                                            temp_databyte = ((temp_adress And &HFF00) + 256) - &HC000
                                                             temp_lowbyte -= 256
                                                             Block2.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block2.Data(temp_databyte / 256).code = &H41 'A
@@ -814,7 +815,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block6_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block5.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block5.Data(temp_databyte / 256).code = &H41 'A
@@ -835,7 +836,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block7_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block6.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block6.Data(temp_databyte / 256).code = &H41 'A
@@ -856,7 +857,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block8_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block7.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block7.Data(temp_databyte / 256).code = &H41 'A
@@ -877,7 +878,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block9_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block8.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block8.Data(temp_databyte / 256).code = &H41 'A
@@ -898,7 +899,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block10_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block9.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block9.Data(temp_databyte / 256).code = &H41 'A
@@ -919,7 +920,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block11_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block10.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block10.Data(temp_databyte / 256).code = &H41 'A
@@ -940,7 +941,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block12_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block11.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 10)) & Chr(FileBuffer(i + (j * 2) + 11)))
                                                             Block11.Data(temp_databyte / 256).code = &H41 'A
@@ -1087,8 +1088,7 @@ Partial Public Class FormFirmwareUpdate
 
                                                     Next
                                                 ' Block2 is rebased by 8000 hex. Its spill into
-                                                ' Block1 keeps the advanced page value as it is,
-                                                ' with no further base.
+                                                ' Block1 lands on page 0 there.
                                                 Case Is >= R32C_Block2_adress
                                                     Block2_Erase = True
                                                     For j = 0 To Start - 6
@@ -1096,7 +1096,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte -= &H8000
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block2_Size)) Then
-                                                            temp_databyte = (temp_databyte + 256)
+                                                            temp_databyte = (temp_databyte + 256) - &H8000
                                                             temp_lowbyte -= 256
                                                             Block1.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                             Block1.Data(temp_databyte / 256).code = &H41 'A
@@ -1141,9 +1141,9 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block4_Size)) Then
                                                             ' The page is rebuilt from the raw address and
-                                                            ' rebased by 8000 hex for the Block3 spill.
+                                                            ' wraps past page FF to page 0 of Block3.
                                                             temp_databyte = (temp_adress And &HFF00)
-                                                            temp_databyte = (temp_databyte + 256) - &H8000
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block3.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                             Block3.Data(temp_databyte / 256).code = &H41 'A
@@ -1189,7 +1189,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block6_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block5.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                             Block5.Data(temp_databyte / 256).code = &H41 'A
@@ -1210,7 +1210,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block7_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block6.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                             Block6.Data(temp_databyte / 256).code = &H41 'A
@@ -1231,7 +1231,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block8_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block7.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                             Block7.Data(temp_databyte / 256).code = &H41 'A
@@ -1252,7 +1252,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block9_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block8.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                             Block8.Data(temp_databyte / 256).code = &H41 'A
@@ -1388,14 +1388,11 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block2_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
-                                                            ' In this spill, the index is the advanced page
-                                                            ' minus one. That is the page the record started on,
-                                                            ' not the one after it.
-                                                            Block1.Data((temp_databyte / 256) - 1).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
-                                                            Block1.Data((temp_databyte / 256) - 1).code = &H41 'A
-                                                            Block1.Data((temp_databyte / 256) - 1).Ende = &H70 'p
+                                                            Block1.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
+                                                            Block1.Data(temp_databyte / 256).code = &H41 'A
+                                                            Block1.Data(temp_databyte / 256).Ende = &H70 'p
                                                         Else
                                                             If (temp_lowbyte + j) > 255 Then
                                                                 temp_databyte += 256
@@ -1415,11 +1412,9 @@ Partial Public Class FormFirmwareUpdate
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block3_Size)) Then
                                                             temp_databyte += 256
                                                             temp_lowbyte -= 256
-                                                            ' The Block3 spill into Block2 also uses the start
-                                                            ' page, as in the Block2 case above.
-                                                            Block2.Data((temp_databyte / 256) - 1).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
-                                                            Block2.Data((temp_databyte / 256) - 1).code = &H41 'A
-                                                            Block2.Data((temp_databyte / 256) - 1).Ende = &H70 'p
+                                                            Block2.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
+                                                            Block2.Data(temp_databyte / 256).code = &H41 'A
+                                                            Block2.Data(temp_databyte / 256).Ende = &H70 'p
                                                         Else
                                                             If (temp_lowbyte + j) > 255 Then
                                                                 temp_databyte += 256
@@ -1437,7 +1432,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block4_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block3.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                             Block3.Data(temp_databyte / 256).code = &H41 'A
@@ -1458,7 +1453,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block5_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block4.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                             Block4.Data(temp_databyte / 256).code = &H41 'A
@@ -1479,7 +1474,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block6_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block5.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                             Block5.Data(temp_databyte / 256).code = &H41 'A
@@ -1500,7 +1495,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block7_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block6.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                             Block6.Data(temp_databyte / 256).code = &H41 'A
@@ -1521,7 +1516,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block8_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block7.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                             Block7.Data(temp_databyte / 256).code = &H41 'A
@@ -1542,7 +1537,7 @@ Partial Public Class FormFirmwareUpdate
                                                         temp_databyte = temp_adress And &HFF00
                                                         temp_lowbyte = temp_adress And &HFF
                                                         If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block9_Size)) Then
-                                                            temp_databyte += 256
+                                                            temp_databyte = (temp_databyte + 256) And &HFF00
                                                             temp_lowbyte -= 256
                                                             Block8.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                             Block8.Data(temp_databyte / 256).code = &H41 'A
@@ -1661,7 +1656,7 @@ Partial Public Class FormFirmwareUpdate
                                                             temp_databyte = temp_adress And &HFF00
                                                             temp_lowbyte = temp_adress And &HFF
                                                             If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block1_Size)) Then
-                                                                temp_databyte += 256
+                                                                temp_databyte = (temp_databyte + 256) And &HFF00
                                                                 temp_lowbyte -= 256
                                                                 Block0.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                                 Block0.Data(temp_databyte / 256).code = &H41 'A
@@ -1683,7 +1678,7 @@ Partial Public Class FormFirmwareUpdate
                                                             temp_databyte = temp_adress And &HFF00
                                                             temp_lowbyte = temp_adress And &HFF
                                                             If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block2_Size)) Then
-                                                                temp_databyte += 256
+                                                                temp_databyte = (temp_databyte + 256) And &HFF00
                                                                 temp_lowbyte -= 256
                                                                 Block1.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                                 Block1.Data(temp_databyte / 256).code = &H41 'A
@@ -1705,7 +1700,7 @@ Partial Public Class FormFirmwareUpdate
                                                             temp_databyte = temp_adress And &HFF00
                                                             temp_lowbyte = temp_adress And &HFF
                                                             If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block3_Size)) Then
-                                                                temp_databyte += 256
+                                                                temp_databyte = (temp_databyte + 256) And &HFF00
                                                                 temp_lowbyte -= 256
                                                                 Block2.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                                 Block2.Data(temp_databyte / 256).code = &H41 'A
@@ -1727,7 +1722,7 @@ Partial Public Class FormFirmwareUpdate
                                                             temp_databyte = temp_adress And &HFF00
                                                             temp_lowbyte = temp_adress And &HFF
                                                             If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block4_Size)) Then
-                                                                temp_databyte += 256
+                                                                temp_databyte = (temp_databyte + 256) And &HFF00
                                                                 temp_lowbyte -= 256
                                                                 Block3.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                                 Block3.Data(temp_databyte / 256).code = &H41 'A
@@ -1749,9 +1744,9 @@ Partial Public Class FormFirmwareUpdate
                                                             temp_lowbyte = temp_adress And &HFF
                                                             If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block5_Size)) Then
                                                                 temp_databyte += 256
-                                                                ' This is the same wrap as in the other spill cases
-                                                                ' of Blocks 5 to 9. A page value that steps from
-                                                                ' FF00 to 10000 hex becomes page 0 of Block4.
+                                                                ' This is the same wrap as in the other spill cases.
+                                                                ' A page value that steps from FF00 to 10000 hex
+                                                                ' becomes page 0 of Block4.
                                                                 temp_databyte = temp_databyte And &HFF00
                                                                 temp_lowbyte -= 256
                                                                 Block4.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
@@ -1861,9 +1856,7 @@ Partial Public Class FormFirmwareUpdate
                                                             temp_databyte = temp_adress And &HFF00
                                                             temp_lowbyte = temp_adress And &HFF
                                                             If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block10_Size)) Then
-                                                                ' From Block10 down, the spill no longer masks the
-                                                                ' advanced page value.
-                                                                temp_databyte += 256
+                                                                temp_databyte = (temp_databyte + 256) And &HFF00
                                                                 temp_lowbyte -= 256
                                                                 Block9.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                                 Block9.Data(temp_databyte / 256).code = &H41 'A
@@ -1884,7 +1877,7 @@ Partial Public Class FormFirmwareUpdate
                                                             temp_databyte = temp_adress And &HFF00
                                                             temp_lowbyte = temp_adress And &HFF
                                                             If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block11_Size)) Then
-                                                                temp_databyte += 256
+                                                                temp_databyte = (temp_databyte + 256) And &HFF00
                                                                 temp_lowbyte -= 256
                                                                 Block10.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                                 Block10.Data(temp_databyte / 256).code = &H41 'A
@@ -1905,7 +1898,7 @@ Partial Public Class FormFirmwareUpdate
                                                             temp_databyte = temp_adress And &HFF00
                                                             temp_lowbyte = temp_adress And &HFF
                                                             If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block12_Size)) Then
-                                                                temp_databyte += 256
+                                                                temp_databyte = (temp_databyte + 256) And &HFF00
                                                                 temp_lowbyte -= 256
                                                                 Block11.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                                 Block11.Data(temp_databyte / 256).code = &H41 'A
@@ -1927,7 +1920,7 @@ Partial Public Class FormFirmwareUpdate
                                                             temp_databyte = temp_adress And &HFF00
                                                             temp_lowbyte = temp_adress And &HFF
                                                             If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block13_Size)) Then
-                                                                temp_databyte += 256
+                                                                temp_databyte = (temp_databyte + 256) And &HFF00
                                                                 temp_lowbyte -= 256
                                                                 Block12.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                                 Block12.Data(temp_databyte / 256).code = &H41 'A
@@ -1948,7 +1941,7 @@ Partial Public Class FormFirmwareUpdate
                                                             temp_databyte = temp_adress And &HFF00
                                                             temp_lowbyte = temp_adress And &HFF
                                                             If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block14_Size)) Then
-                                                                temp_databyte += 256
+                                                                temp_databyte = (temp_databyte + 256) And &HFF00
                                                                 temp_lowbyte -= 256
                                                                 Block13.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                                 Block13.Data(temp_databyte / 256).code = &H41 'A
@@ -1969,7 +1962,7 @@ Partial Public Class FormFirmwareUpdate
                                                             temp_databyte = temp_adress And &HFF00
                                                             temp_lowbyte = temp_adress And &HFF
                                                             If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block15_Size)) Then
-                                                                temp_databyte += 256
+                                                                temp_databyte = (temp_databyte + 256) And &HFF00
                                                                 temp_lowbyte -= 256
                                                                 Block14.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                                 Block14.Data(temp_databyte / 256).code = &H41 'A
@@ -1990,7 +1983,7 @@ Partial Public Class FormFirmwareUpdate
                                                             temp_databyte = temp_adress And &HFF00
                                                             temp_lowbyte = temp_adress And &HFF
                                                             If (((temp_lowbyte + j) > 255 And (temp_databyte + 256) >= Block16_Size)) Then
-                                                                temp_databyte += 256
+                                                                temp_databyte = (temp_databyte + 256) And &HFF00
                                                                 temp_lowbyte -= 256
                                                                 Block15.Data(temp_databyte / 256).Data(temp_lowbyte + j) = Val("&h" & Chr(FileBuffer(i + (j * 2) + 12)) & Chr(FileBuffer(i + (j * 2) + 13)))
                                                                 Block15.Data(temp_databyte / 256).code = &H41 'A
