@@ -104,11 +104,12 @@ Partial Public Class Device
 
     ''' <summary>
     ''' Answers the frame at the start of f and returns how many bytes it took; 0 while the frame is
-    ''' still incomplete. A 00 (the break the program sends before each frame) or any other byte
-    ''' outside a frame is skipped.
+    ''' still incomplete. Bytes outside a frame go to the loader (Device.Loader.vb), which skips a
+    ''' 00 (the break the program sends before each frame) or any other byte that starts none of its
+    ''' commands.
     ''' </summary>
     Protected Overridable Function Handle(f As List(Of Byte)) As Integer
-        If f(0) <> &HAA Then Return 1
+        If f(0) <> &HAA Then Return Loader(f)
         If f.Count < 2 Then Return 0
         Dim command As Integer = f(1)
         Select Case command

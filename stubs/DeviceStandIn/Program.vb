@@ -2,7 +2,7 @@
 ' machines. It links a pseudo-terminal under a serial port name (e.g. /dev/ttyUSB0), loads one
 ' sample device's configuration blocks from a file in devices/, and answers the program over it
 ' as the device does: reads are served from its blocks, writes are checked and stored.
-' Usage: mono DeviceStandIn.exe <port link> <device file>
+' Usage: mono DeviceStandIn.exe <port link> <device file> [loader part: M16C, M32C, R32C, RX63N, RX65N]
 Module Program
 
     Function Main(args As String()) As Integer
@@ -13,6 +13,7 @@ Module Program
         Using port As New Pty(args(0))
             Dim device As New Device(AddressOf port.Write)
             device.Load(args(1))
+            If args.Length > 2 Then device.Part = args(2)
             Console.WriteLine("Device stand-in " & Path.GetFileName(args(1)) & " on " & port.LinkPath)
             device.Serve(port, Function() True)
         End Using
