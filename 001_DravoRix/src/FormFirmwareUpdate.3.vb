@@ -2082,18 +2082,18 @@ Partial Public Class FormFirmwareUpdate
     ''' Sizes the block buffers for the chosen controller before ReadFile fills them, and clears
     ''' the erase flags. Each block gets one page per 256 bytes, from the address its page index 0
     ''' stands for (the block's start where ReadFile subtracts the block's base, the start with
-    ''' bits 0 to 15 cleared where it indexes by the raw page) to the block's end; a size of 0
-    ''' leaves a block out. Every page starts erased (FF) and unmarked, so only pages ReadFile
-    ''' marks are programmed. The order is Block0 to Block12, BlockA, Block13 to Block16.
+    ''' bits 0 to 15 cleared where it indexes by the raw page, 0 for BlockA) to the block's end;
+    ''' a size of 0 leaves a block out. Every page starts erased (FF) and unmarked, so only pages
+    ''' ReadFile marks are programmed. The order is Block0 to Block12, BlockA, Block13 to Block16.
     ''' </summary>
     Public Sub SizeBlocks()
         Dim base() As Integer = New Integer(17) {}
         Dim size() As Integer = New Integer(17) {}
         If M32C Or M16C Then
             If M32C Then
-                base = {M32C_Block0_adress, M32C_Block1_adress, M32C_Block2_adress, M32C_Block3_adress, M32C_Block4_adress, M32C_Block5_adress, M32C_Block6_adress, M32C_Block7_adress, M32C_Block8_adress, M32C_Block9_adress, M32C_Block10_adress, M32C_Block11_adress, M32C_Block12_adress, M32C_BlockA_Adress And &HFFFF0000, 0, 0, 0, 0}
+                base = {M32C_Block0_adress, M32C_Block1_adress, M32C_Block2_adress, M32C_Block3_adress, M32C_Block4_adress, M32C_Block5_adress, M32C_Block6_adress, M32C_Block7_adress, M32C_Block8_adress, M32C_Block9_adress, M32C_Block10_adress, M32C_Block11_adress, M32C_Block12_adress, 0, 0, 0, 0, 0}
             Else
-                base = {M16C_Block0_adress, M16C_Block1_adress, M16C_Block2_adress, M16C_Block3_adress, M16C_Block4_adress, M16C_Block5_adress, M16C_Block6_adress, M16C_Block7_adress, M16C_Block8_adress, M16C_Block9_adress, M16C_Block10_adress, M16C_Block11_adress, M16C_Block12_adress, M16C_BlockA_Adress And &HFFFF0000, 0, 0, 0, 0}
+                base = {M16C_Block0_adress, M16C_Block1_adress, M16C_Block2_adress, M16C_Block3_adress, M16C_Block4_adress, M16C_Block5_adress, M16C_Block6_adress, M16C_Block7_adress, M16C_Block8_adress, M16C_Block9_adress, M16C_Block10_adress, M16C_Block11_adress, M16C_Block12_adress, 0, 0, 0, 0, 0}
             End If
             size = {&H1000, &H1000, &H2000, &H2000, &H2000, &H8000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, &H10000, 0, 0, 0, 0}
         ElseIf R32C Then

@@ -12,7 +12,8 @@ Namespace DATAEAGLE_Utilities
     ''' <summary>
     ''' Start address of each flash block, per controller family, by the parts' flash maps and the
     ''' erase commands of FormFirmwareUpdate. The M32C ones carry the F000000 hex that ReadFile adds
-    ''' to an M32C address before it compares.
+    ''' to an M32C address before it compares. BlockA (00F000 hex) is given as ReadFile's Val reads
+    ''' an address of at most four significant hex digits: sign-extended from 16 bits, FFFFF000 hex.
     ''' </summary>
     Public Module FlashMap
         Public Const M16C_Block0_adress As Integer = &HFF000
@@ -28,7 +29,7 @@ Namespace DATAEAGLE_Utilities
         Public Const M16C_Block10_adress As Integer = &HA0000
         Public Const M16C_Block11_adress As Integer = &H90000
         Public Const M16C_Block12_adress As Integer = &H80000
-        Public Const M16C_BlockA_Adress As Integer = &HF000
+        Public Const M16C_BlockA_Adress As Integer = &HFFFFF000
         Public Const M32C_Block0_adress As Integer = &HFFFF000
         Public Const M32C_Block1_adress As Integer = &HFFFE000
         Public Const M32C_Block2_adress As Integer = &HFFFC000
@@ -42,7 +43,7 @@ Namespace DATAEAGLE_Utilities
         Public Const M32C_Block10_adress As Integer = &HFFA0000
         Public Const M32C_Block11_adress As Integer = &HFF90000
         Public Const M32C_Block12_adress As Integer = &HFF80000
-        Public Const M32C_BlockA_Adress As Integer = &HF00F000
+        Public Const M32C_BlockA_Adress As Integer = &HEFFF000
         Public Const R32C_Block0_adress As Integer = &HFFFF8000
         Public Const R32C_Block1_adress As Integer = &HFFFF0000
         Public Const R32C_Block2_adress As Integer = &HFFFE8000
