@@ -159,6 +159,7 @@ Public Module DravoRix
                         End If
 
                         If de_rec(0, FormMainTemplate.CurrentForm) = 170 Then
+                            crc = 0
                             For q = 1 To readLength
                                 crc = crc Xor de_rec(q, FormMainTemplate.CurrentForm)
                             Next
@@ -373,6 +374,7 @@ Public Module DravoRix
                                 Return 1
                             End If
                         End If
+                        cnt_byte += 1
                     End If
                 End If
             End While
