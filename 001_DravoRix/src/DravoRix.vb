@@ -376,6 +376,8 @@ Public Module DravoRix
                         End If
                         cnt_byte += 1
                     End If
+                Else
+                    cnt_byte += 1
                 End If
             End While
             Return 0
@@ -649,6 +651,8 @@ Public Module DravoRix
                     If (de_rec(0, FormMainTemplate.CurrentForm) = 170) And (de_rec(1, FormMainTemplate.CurrentForm) = 16) Then
                         Return 1
                     End If
+                    cnt_byte += 1
+                Else
                     cnt_byte += 1
                 End If
             End While

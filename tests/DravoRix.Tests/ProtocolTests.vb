@@ -75,4 +75,21 @@ Public Class ProtocolTests
             End Using
         Next
     End Sub
+
+    ''' <summary>A device that has fallen silent (no answer to host mode or write enable) makes a read and a write give 0 after their attempts.</summary>
+    <Fact>
+    Public Sub ASilentDeviceGivesUpReadAndWrite()
+        Dim portName As String = If(Environment.GetEnvironmentVariable("STANDIN_PORT"), "/dev/ttyUSB90")
+        Using port As New DeviceStandIn.Pty(portName), serial As New IO.Ports.SerialPort(portName, 115200)
+            serial.Open()
+            FormMainTemplate.CurrentForm = 1
+            SerialInterface(1) = serial
+            Dim read = Threading.Tasks.Task.Run(Function() ReadConfiguration(9))
+            Assert.True(read.Wait(30000), "ReadConfiguration did not end")
+            Assert.Equal(0, read.Result)
+            Dim write = Threading.Tasks.Task.Run(Function() SendConfiguration(9))
+            Assert.True(write.Wait(30000), "SendConfiguration did not end")
+            Assert.Equal(0, write.Result)
+        End Using
+    End Sub
 End Class
