@@ -416,9 +416,10 @@ Public Class FormDeviceTemplate
     ''' <summary>
     ''' This clears the buffers of slot CurrentForm, the value last set by MDI_check. The loop
     ''' bounds must not exceed the arrays' upper bounds, or the exception ends the handler before
-    ''' the forms are closed and the slot is freed.
+    ''' the forms are closed and the slot is freed. It runs on FormClosing: under Mono the next
+    ''' window is activated (and takes CurrentForm) before FormClosed.
     ''' </summary>
-    Private Sub FormDeviceTemplate_Close(sender As Object, e As EventArgs) Handles Me.FormClosed
+    Private Sub FormDeviceTemplate_Close(sender As Object, e As EventArgs) Handles Me.FormClosing
         For i = 0 To 40
             de_konfig_buf1(i, CurrentForm) = 0
             de_konfig_buf2(i, CurrentForm) = 0
@@ -465,7 +466,7 @@ Public Class FormDeviceTemplate
         FormSeriennummer.Close()
 
         ChildFormNumber(CurrentForm) = False
-        FormMainTemplate.ToolStripStatusLabel.Text = GlobalDeviceName + " " + CurrentForm.ToString + " Closed"
+        CType(MdiParent, FormMainTemplate).ToolStripStatusLabel.Text = GlobalDeviceName + " " + CurrentForm.ToString + " Closed"
 
         ' The Save menus are disabled only when no slot from 0 to 10 is still open. The loop exits
         ' at the first open slot.
@@ -474,8 +475,8 @@ Public Class FormDeviceTemplate
                 Exit Sub
             Else
                 If i = 10 Then
-                    FormMainTemplate.SaveToolStripMenuItem.Enabled = False
-                    FormMainTemplate.SaveAsToolStripMenuItem.Enabled = False
+                    CType(MdiParent, FormMainTemplate).SaveToolStripMenuItem.Enabled = False
+                    CType(MdiParent, FormMainTemplate).SaveAsToolStripMenuItem.Enabled = False
                 End If
             End If
         Next
@@ -551,6 +552,9 @@ Public Class FormDeviceTemplate
                 ' Timer2 polls perform_disconnect every 500 ms, and only for internal builds.
                 Timer2.Start()
             End If
+            ' Closing the last device window disables File > Save and Save as; a new one enables them.
+            CType(MdiParent, FormMainTemplate).SaveToolStripMenuItem.Enabled = True
+            CType(MdiParent, FormMainTemplate).SaveAsToolStripMenuItem.Enabled = True
 
         Catch ex As Exception
 

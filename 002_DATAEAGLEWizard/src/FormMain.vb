@@ -61,14 +61,14 @@ Public Class FormMain
       If ChildFormNumber(i) = False Then
         childform = New FormDevice
         childform.MdiParent = Me
-        childform.Text = "{0} {1}.{2:00} - " + DeviceName + " " + i.ToString
+        childform.Text = "{0} {1}.{2:00} - " + GlobalDeviceName + " " + i.ToString
 
         ChildFormNumber(i) = True
         newform = i
         Exit For ' ---->
       Else
         If i = 10 Then
-          ShowMessageBox("Max. 10 " + DeviceName + " supported", MsgBoxStyle.OkOnly, "")
+          ShowMessageBox("Max. 10 " + GlobalDeviceName + " supported", MsgBoxStyle.OkOnly, "")
           newform = -1
           Exit For ' ---->
         End If
