@@ -159,6 +159,7 @@ Public Module DravoRix
                         End If
 
                         If de_rec(0, FormMainTemplate.CurrentForm) = 170 Then
+                            crc = 0
                             For q = 1 To readLength
                                 crc = crc Xor de_rec(q, FormMainTemplate.CurrentForm)
                             Next
@@ -373,7 +374,10 @@ Public Module DravoRix
                                 Return 1
                             End If
                         End If
+                        cnt_byte += 1
                     End If
+                Else
+                    cnt_byte += 1
                 End If
             End While
             Return 0
@@ -647,6 +651,8 @@ Public Module DravoRix
                     If (de_rec(0, FormMainTemplate.CurrentForm) = 170) And (de_rec(1, FormMainTemplate.CurrentForm) = 16) Then
                         Return 1
                     End If
+                    cnt_byte += 1
+                Else
                     cnt_byte += 1
                 End If
             End While
