@@ -11,12 +11,12 @@ Public Class ControlCANOpen
             Try
                 NumericUpDownCANOpenNodeID.Value() = CInt((Convert.ToInt16(de_konfig_buf8(0, FormMainTemplate.CurrentForm)) << 24) +
                                           (Convert.ToInt16(de_konfig_buf8(1, FormMainTemplate.CurrentForm)) << 16) +
-                                          (Convert.ToInt16(de_konfig_buf8(2, FormMainTemplate.CurrentForm)) << 16) +
+                                          (Convert.ToInt16(de_konfig_buf8(2, FormMainTemplate.CurrentForm)) << 8) +
                                           de_konfig_buf8(3, FormMainTemplate.CurrentForm))
 
                 ComboBoxCANOpenBaudrate.SelectedIndex = CInt((Convert.ToInt16(de_konfig_buf8(4, FormMainTemplate.CurrentForm)) << 24) +
                                           (Convert.ToInt16(de_konfig_buf8(5, FormMainTemplate.CurrentForm)) << 16) +
-                                          (Convert.ToInt16(de_konfig_buf8(6, FormMainTemplate.CurrentForm)) << 16) +
+                                          (Convert.ToInt16(de_konfig_buf8(6, FormMainTemplate.CurrentForm)) << 8) +
                                           de_konfig_buf8(7, FormMainTemplate.CurrentForm))
             Catch ex As Exception
                 ' Any read failure, including a stored node ID outside 2..127 or a baud index

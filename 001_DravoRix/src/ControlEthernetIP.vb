@@ -16,13 +16,17 @@ Public Class ControlEthernetIP
         NumericUpDownEIPInputSize.Value = CType(Convert.ToInt16(de_konfig_buf2(0, CurrentForm)) << 8 Or de_konfig_buf2(1, CurrentForm), Short)
         NumericUpDownEIPOutputSize.Value = CType(Convert.ToInt16(de_konfig_buf2(2, CurrentForm)) << 8 Or de_konfig_buf2(3, CurrentForm), Short)
 
-        NumericUpDownInputAssemblyInstance.Value = CType(Convert.ToInt16(de_konfig_buf2(4, CurrentForm)) << 24 Or _
-                                                    Convert.ToInt16(de_konfig_buf2(5, CurrentForm)) << 16 Or _
-                                                    Convert.ToInt16(de_konfig_buf2(6, CurrentForm)) << 8 Or Convert.ToInt16(de_konfig_buf2(7, CurrentForm)), Short)
+        ' A blank instance (0) is below the controls' Minimum of 1; it keeps the designer value.
+        Try
+            NumericUpDownInputAssemblyInstance.Value = CType(Convert.ToInt64(de_konfig_buf2(4, CurrentForm)) << 24 Or _
+                                                    Convert.ToInt64(de_konfig_buf2(5, CurrentForm)) << 16 Or _
+                                                    Convert.ToInt64(de_konfig_buf2(6, CurrentForm)) << 8 Or Convert.ToInt64(de_konfig_buf2(7, CurrentForm)), Long)
 
-        NumericUpDownOutputAssemblyInstance.Value = CType(Convert.ToInt16(de_konfig_buf2(8, CurrentForm)) << 24 Or _
-                                                    Convert.ToInt16(de_konfig_buf2(9, CurrentForm)) << 16 Or _
-                                                    Convert.ToInt16(de_konfig_buf2(10, CurrentForm)) << 8 Or Convert.ToInt16(de_konfig_buf2(11, CurrentForm)), Short)
+            NumericUpDownOutputAssemblyInstance.Value = CType(Convert.ToInt64(de_konfig_buf2(8, CurrentForm)) << 24 Or _
+                                                    Convert.ToInt64(de_konfig_buf2(9, CurrentForm)) << 16 Or _
+                                                    Convert.ToInt64(de_konfig_buf2(10, CurrentForm)) << 8 Or Convert.ToInt64(de_konfig_buf2(11, CurrentForm)), Long)
+        Catch ex As Exception
+        End Try
 
         ' Each address is four bytes of de_konfig_buf8, first octet first: IP at 0-3, subnet mask
         ' at 4-7, gateway at 8-11.
