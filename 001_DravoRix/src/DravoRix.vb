@@ -63,6 +63,13 @@ Public Module DravoRix
     Friend de_funk_status(256, 10) As Byte
     Friend de_fieldbus_data(106, 10) As Byte
 
+    'CAN ID whitelist of the CAN Parameter page (ControlCAN), per device window; no device bytes
+    'are named for it. Single IDs and ranges as FormCANWhitelistAdd fills them, and the ID width
+    'as its CANIDOption (0 = 11 bit, 1 = 29 bit).
+    Friend de_konfig_canid(10)() As UInt32
+    Friend de_konfig_canrange(10)() As WhitelistRange
+    Friend de_konfig_canidoption(10) As Integer
+
     Friend IsUpdateSecurity As Boolean = False
     Friend de_konfig_security(128, 10) As Byte
     Friend COMPorts(10, 10) As String

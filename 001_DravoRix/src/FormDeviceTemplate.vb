@@ -457,6 +457,9 @@ Public Class FormDeviceTemplate
         Next
 
         testPort(CurrentForm) = Nothing
+        de_konfig_canid(CurrentForm) = Nothing
+        de_konfig_canrange(CurrentForm) = Nothing
+        de_konfig_canidoption(CurrentForm) = 0
 
         ' These calls close only the default instances. The windows created with New in the menu
         ' handlers are separate instances.
