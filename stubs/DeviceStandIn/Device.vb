@@ -97,9 +97,13 @@ Partial Public Class Device
         End While
     End Sub
 
-    ''' <summary>A pause in the middle of a frame drops the frame, as the program resends it whole.</summary>
+    ''' <summary>
+    ''' A pause in the middle of a frame drops the frame, as the program resends it whole. A pause is
+    ''' also when a running radio test sends its next frame.
+    ''' </summary>
     Public Sub Idle()
         Pending.Clear()
+        StreamRadioTest()
     End Sub
 
     ''' <summary>
@@ -108,6 +112,7 @@ Partial Public Class Device
     ''' outside a frame is skipped.
     ''' </summary>
     Protected Overridable Function Handle(f As List(Of Byte)) As Integer
+        If TerminalMode AndAlso f(0) <> &HAA Then Return Terminal(f)
         If f(0) <> &HAA Then Return 1
         If f.Count < 2 Then Return 0
         Dim command As Integer = f(1)
@@ -115,9 +120,11 @@ Partial Public Class Device
             Case &H55 ' AA 55 AA xx: mode entry
                 If f.Count < 4 Then Return 0
                 If f(2) <> &HAA Then Return 2
+                TerminalMode = f(3) = &H66
                 Select Case f(3)
                     Case &H55, &H77 ' host mode, netX diagnosis
                         Send({&HAA, f(3)})
+                    Case &H66 : ShowMenu() ' terminal mode
                 End Select
                 Return 4
             Case &H10 ' write enable
@@ -126,6 +133,8 @@ Partial Public Class Device
             Case &H20 ' flash the written parameters
                 Send({&HAA, &H20})
                 Return 2
+            Case &H23 ' radio test start/stop
+                Return RadioTest(f)
             Case &H21 ' flash checksum
                 If f.Count < 3 Then Return 0
                 Send({&HAA, Checksum()})
