@@ -1317,6 +1317,7 @@ Public Class FormRadioDiagnostics
     ''' The designer leaves Interval at the default 100 ms, so the body runs about once a second.
     ''' </summary>
     Private Sub TimerChartUpdate_Tick(sender As Object, e As EventArgs) Handles TimerChartUpdate.Tick
+        If SerialInterface(0).IsOpen AndAlso SerialInterface(0).BytesToRead > 0 Then SerialDataHandler(SerialInterface(0), e) ' Mono raises no DataReceived
         ChartUpdaterTick += 1
         If ChartUpdaterTick Mod 10 = 0 Then
             ' ===================================================

@@ -249,11 +249,11 @@ Public Class FormTerminal
                             _data = 0
                             terminal_pos = 0
                         End If
-                    ' Only CR LF becomes a line break. It is stored as one vbCr and logged as CR
+                    ' Only CR LF becomes a line break. It is stored as one vbLf and logged as CR
                     ' LF. A byte after a lone CR is dropped.
                     Case 3
                         If _data = &HA Then
-                            Display(Display_pos) = vbCr
+                            Display(Display_pos) = vbLf
                             If Log = True Then
                                 Filestream.WriteByte(&HD)
                                 Filestream.WriteByte(&HA)
@@ -401,6 +401,7 @@ Public Class FormTerminal
     ''' zeroed. The clear branch leaves Display_pos as the decoder set it.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick ' Programm für CLS Funktionen und Anzeigen
+        If SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0 Then Serialread(SerialPort1, e) ' Mono raises no DataReceived
         If Display(10000) <> Nothing Then
             RichTextBox1.Clear()
             RichTextBox1.AppendText(New String(Display))
