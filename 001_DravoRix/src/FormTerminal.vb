@@ -398,7 +398,7 @@ Public Class FormTerminal
     End Sub
     ''' <summary>
     ''' Runs every 200 ms on the UI thread. After each pass the whole buffer, flag included, is
-    ''' zeroed. The clear branch leaves Display_pos as the decoder set it.
+    ''' zeroed and writing restarts at slot 0.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick ' Programm für CLS Funktionen und Anzeigen
         If SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0 Then Serialread(SerialPort1, e) ' Mono raises no DataReceived
@@ -408,6 +408,7 @@ Public Class FormTerminal
             For i As Integer = 0 To Display.Length - 1
                 Display(i) = Chr(0)
             Next
+            Display_pos = 0
         Else
             ' Caps the box at one million characters by clearing it, so appended output cannot
             ' grow without limit.

@@ -5,7 +5,7 @@
 ' in dBm) and the loss wander, and min is the worst Q since the start.
 Partial Public Class Device
 
-    Public RadioTestRunning As Boolean
+    Private RadioTestRunning As Boolean
     Private ReadOnly Link As New Random(7)
     Private LinkCounter, LinkQ, LinkMin, LinkLoss As Integer
 

@@ -3,7 +3,7 @@
 ' device echoes what it receives (a CR as CR LF) and answers a short menu of keys from its blocks.
 Partial Public Class Device
 
-    Public TerminalMode As Boolean
+    Private TerminalMode As Boolean
 
     ''' <summary>The menu, after ESC[H, which clears the terminal window.</summary>
     Private Sub ShowMenu()
