@@ -97,9 +97,13 @@ Partial Public Class Device
         End While
     End Sub
 
-    ''' <summary>A pause in the middle of a frame drops the frame, as the program resends it whole.</summary>
+    ''' <summary>
+    ''' A pause in the middle of a frame drops the frame, as the program resends it whole. A pause is
+    ''' also when a running radio test sends its next frame.
+    ''' </summary>
     Public Sub Idle()
         Pending.Clear()
+        StreamRadioTest()
     End Sub
 
     ''' <summary>
@@ -109,6 +113,7 @@ Partial Public Class Device
     ''' commands.
     ''' </summary>
     Protected Overridable Function Handle(f As List(Of Byte)) As Integer
+        If TerminalMode AndAlso f(0) <> &HAA Then Return Terminal(f)
         If f(0) <> &HAA Then Return Loader(f)
         If f.Count < 2 Then Return 0
         Dim command As Integer = f(1)
@@ -116,9 +121,11 @@ Partial Public Class Device
             Case &H55 ' AA 55 AA xx: mode entry
                 If f.Count < 4 Then Return 0
                 If f(2) <> &HAA Then Return 2
+                TerminalMode = f(3) = &H66
                 Select Case f(3)
                     Case &H55, &H77 ' host mode, netX diagnosis
                         Send({&HAA, f(3)})
+                    Case &H66 : ShowMenu() ' terminal mode
                 End Select
                 Return 4
             Case &H10 ' write enable
@@ -127,6 +134,8 @@ Partial Public Class Device
             Case &H20 ' flash the written parameters
                 Send({&HAA, &H20})
                 Return 2
+            Case &H23 ' radio test start/stop
+                Return RadioTest(f)
             Case &H21 ' flash checksum
                 If f.Count < 3 Then Return 0
                 Send({&HAA, Checksum()})
