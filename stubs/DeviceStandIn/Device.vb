@@ -108,6 +108,7 @@ Partial Public Class Device
     ''' outside a frame is skipped.
     ''' </summary>
     Protected Overridable Function Handle(f As List(Of Byte)) As Integer
+        If f(0) = AscW("a"c) Then Return HandleText(f) ' BLE diagnostic text commands (Device.Ble.vb)
         If f(0) <> &HAA Then Return 1
         If f.Count < 2 Then Return 0
         Dim command As Integer = f(1)
@@ -118,6 +119,7 @@ Partial Public Class Device
                 Select Case f(3)
                     Case &H55, &H77 ' host mode, netX diagnosis
                         Send({&HAA, f(3)})
+                    Case &H88, &H89, &H8A : Return HandleBleMode(f) ' BLE radio mode, debug on/off (Device.Ble.vb)
                 End Select
                 Return 4
             Case &H10 ' write enable
