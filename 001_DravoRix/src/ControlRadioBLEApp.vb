@@ -93,7 +93,7 @@ Public Class ControlRadioBLEApp
 
         SerialInterface(FormMainTemplate.CurrentForm).Close()
 
-        Dim FormBLEDiagnostics As FormBLEDiagnostics = New FormBLEDiagnostics()
+        Dim FormBLEDiagnostics As FormBLEDiagnosisvb = New FormBLEDiagnosisvb()
         FormBLEDiagnostics.ShowDialog()
 
     End Sub

@@ -130,7 +130,7 @@ Partial Class ControlRadioBLEConnect
         '
         Me.ColumnBLEDeviceType.DropDownWidth = 200
         Me.ColumnBLEDeviceType.HeaderText = "Device type"
-        Me.ColumnBLEDeviceType.Items.AddRange(New Object() {"None", "General", "DATAEAGLE 2730 Slave", "DATAEAGLE X-treme IO", "Bosch CISS", "Bosch XDK Acc Sensor", "Bosch SCD", "Bosch SCD Shock Counter", "TE U5600", "Kallisto", "DATAEAGLE Beacon", "RehaStim"})
+        Me.ColumnBLEDeviceType.Items.AddRange(New Object() {"None", "General", "OBDALIX 2730 Slave", "OBDALIX X-treme IO", "Bosch CISS", "Bosch XDK Acc Sensor", "Bosch SCD", "Bosch SCD Shock counter", "TE U5600", "Kallisto", "Perma", "OBDALIX Beacon", "RehaStim"})
         Me.ColumnBLEDeviceType.Name = "ColumnBLEDeviceType"
         '
         'ColumnAdvancedSettings

@@ -58,6 +58,9 @@ Public Class ControlRadioBLEConnect
                 For mc = 32 To 43
                     pc &= Chr(de_konfig_radio(i, mc, CurrentForm))
                 Next
+                ' Unset address bytes fail the hex check and load as an empty cell, as in ControlRadioBLE;
+                ' Mono raises CellValueChanged for Rows.Add, which would report them as invalid.
+                If Not System.Text.RegularExpressions.Regex.IsMatch(pc, "^[a-fA-F0-9]+$") Then pc = ""
 
                 Dim pairing As Integer
                 pairing = de_konfig_radio(i, 44, CurrentForm)

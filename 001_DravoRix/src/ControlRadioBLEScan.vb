@@ -152,6 +152,9 @@ Public Class ControlRadioBLEScan
                 For j = 32 To 43
                     DeviceName = DeviceName + Chr(de_konfig_radio(i, j, FormMainTemplate.CurrentForm))
                 Next
+                ' Unset address bytes fail the hex check and load as an empty cell, as in ControlRadioBLE;
+                ' Mono raises CellValueChanged for Rows.Add, which would report them as invalid.
+                If Not System.Text.RegularExpressions.Regex.IsMatch(DeviceName, "^[a-fA-F0-9]+$") Then DeviceName = ""
 
                 Dim subBLEDeviceStatus As Integer = de_konfig_radio(i, 44, FormMainTemplate.CurrentForm)
                 subBLEDeviceStatus = (subBLEDeviceStatus << 8) + de_konfig_radio(i, 45, FormMainTemplate.CurrentForm)

@@ -343,7 +343,7 @@ Partial Public Class ControlRadioSettings
 
 
 
-    Private Function LoadPartnerMAC(idx As Integer) As String
+    Friend Shared Function LoadPartnerMAC(idx As Integer) As String
         Select Case idx
             Case 1 : Return LoadPartnerMAC1()
             Case 2 : Return LoadPartnerMAC2()
@@ -357,21 +357,21 @@ Partial Public Class ControlRadioSettings
         End Select
     End Function
 
-    Private Function LoadPartnerMAC1() As String
+    Private Shared Function LoadPartnerMAC1() As String
         Dim macStr As String = String.Empty
         For i = 0 To 11
             macStr &= Chr(de_konfig_buf8(i, FormMainTemplate.CurrentForm))
         Next
         Return macStr
     End Function
-    Private Function LoadPartnerMAC2() As String
+    Private Shared Function LoadPartnerMAC2() As String
         Dim macStr As String = String.Empty
         For i = 12 To 23
             macStr &= Chr(de_konfig_buf8(i, FormMainTemplate.CurrentForm))
         Next
         Return macStr
     End Function
-    Private Function LoadPartnerMAC3() As String
+    Private Shared Function LoadPartnerMAC3() As String
         Dim macStr As String = String.Empty
         ' Partner 3 is split across two ranges: 8 bytes at 24..31 and 4 at 41..44, 12 in all.
         ' Bytes 32..40 are never read or written here. SavePartnerMAC3 must use the same split.
@@ -383,21 +383,21 @@ Partial Public Class ControlRadioSettings
         Next
         Return macStr
     End Function
-    Private Function LoadPartnerMAC4() As String
+    Private Shared Function LoadPartnerMAC4() As String
         Dim macStr As String = String.Empty
         For i = 45 To 56
             macStr &= Chr(de_konfig_buf8(i, FormMainTemplate.CurrentForm))
         Next
         Return macStr
     End Function
-    Private Function LoadPartnerMAC5() As String
+    Private Shared Function LoadPartnerMAC5() As String
         Dim macStr As String = String.Empty
         For i = 57 To 68
             macStr &= Chr(de_konfig_buf8(i, FormMainTemplate.CurrentForm))
         Next
         Return macStr
     End Function
-    Private Function LoadPartnerMAC6() As String
+    Private Shared Function LoadPartnerMAC6() As String
         Dim macStr As String = String.Empty
         ' Partner 6 is split across two ranges: 4 bytes at 69..72 and 8 at 82..89. Bytes 73..81
         ' are skipped. SavePartnerMAC6 must mirror this order.
@@ -409,14 +409,14 @@ Partial Public Class ControlRadioSettings
         Next
         Return macStr
     End Function
-    Private Function LoadPartnerMAC7() As String
+    Private Shared Function LoadPartnerMAC7() As String
         Dim macStr As String = String.Empty
         For i = 90 To 101
             macStr &= Chr(de_konfig_buf8(i, FormMainTemplate.CurrentForm))
         Next
         Return macStr
     End Function
-    Private Function LoadPartnerMAC8() As String
+    Private Shared Function LoadPartnerMAC8() As String
         Dim macStr As String = String.Empty
         For i = 102 To 113
             macStr &= Chr(de_konfig_buf8(i, FormMainTemplate.CurrentForm))
@@ -427,7 +427,7 @@ Partial Public Class ControlRadioSettings
     'RETURN VALUE
     'TRUE - partner was updated
     'FALSE - partner index was out of range
-    Private Function SavePartnerMAC(ByVal idx As Integer, ByVal macStr As String) As Boolean
+    Friend Shared Function SavePartnerMAC(ByVal idx As Integer, ByVal macStr As String) As Boolean
 
 
         ' Empty input and StrMACFilterOff are both stored as StrMACDeactivate, so the buffer never
@@ -452,7 +452,7 @@ Partial Public Class ControlRadioSettings
         End Select
     End Function
 
-    Private Function SavePartnerMAC1(ByVal macStr As String) As Boolean
+    Private Shared Function SavePartnerMAC1(ByVal macStr As String) As Boolean
 
         ' Colons and dashes are removed, and only exactly 12 characters are stored, one ASCII code
         ' per byte. Example: "AA:BB:CC:DD:EE:FF" becomes "AABBCCDDEEFF", bytes 65,65,66,66... Any
@@ -470,7 +470,7 @@ Partial Public Class ControlRadioSettings
         Return True
 
     End Function
-    Private Function SavePartnerMAC2(ByVal macStr As String) As Boolean
+    Private Shared Function SavePartnerMAC2(ByVal macStr As String) As Boolean
         macStr = macStr.Trim().Replace(":", "").Replace("-", "")
 
         If macStr.Length = 12 Then
@@ -483,7 +483,7 @@ Partial Public Class ControlRadioSettings
 
         Return True
     End Function
-    Private Function SavePartnerMAC3(ByVal macStr As String) As Boolean
+    Private Shared Function SavePartnerMAC3(ByVal macStr As String) As Boolean
         macStr = macStr.Trim().Replace(":", "").Replace("-", "")
 
         If macStr.Length = 12 Then
@@ -500,7 +500,7 @@ Partial Public Class ControlRadioSettings
 
         Return True
     End Function
-    Private Function SavePartnerMAC4(ByVal macStr As String) As Boolean
+    Private Shared Function SavePartnerMAC4(ByVal macStr As String) As Boolean
         macStr = macStr.Trim().Replace(":", "").Replace("-", "")
 
         If macStr.Length = 12 Then
@@ -513,7 +513,7 @@ Partial Public Class ControlRadioSettings
 
         Return True
     End Function
-    Private Function SavePartnerMAC5(ByVal macStr As String) As Boolean
+    Private Shared Function SavePartnerMAC5(ByVal macStr As String) As Boolean
         macStr = macStr.Trim().Replace(":", "").Replace("-", "")
 
         If macStr.Length = 12 Then
@@ -526,7 +526,7 @@ Partial Public Class ControlRadioSettings
 
         Return True
     End Function
-    Private Function SavePartnerMAC6(ByVal macStr As String) As Boolean
+    Private Shared Function SavePartnerMAC6(ByVal macStr As String) As Boolean
         macStr = macStr.Trim().Replace(":", "").Replace("-", "")
 
         If macStr.Length = 12 Then
@@ -543,7 +543,7 @@ Partial Public Class ControlRadioSettings
 
         Return True
     End Function
-    Private Function SavePartnerMAC7(ByVal macStr As String) As Boolean
+    Private Shared Function SavePartnerMAC7(ByVal macStr As String) As Boolean
         macStr = macStr.Trim().Replace(":", "").Replace("-", "")
 
         If macStr.Length = 12 Then
@@ -556,7 +556,7 @@ Partial Public Class ControlRadioSettings
 
         Return True
     End Function
-    Private Function SavePartnerMAC8(ByVal macStr As String) As Boolean
+    Private Shared Function SavePartnerMAC8(ByVal macStr As String) As Boolean
         macStr = macStr.Trim().Replace(":", "").Replace("-", "")
 
         If macStr.Length = 12 Then

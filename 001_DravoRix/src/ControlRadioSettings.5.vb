@@ -168,13 +168,13 @@ Partial Public Class ControlRadioSettings
 
     End Function
 
-    Private Sub numericUpDown_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub numericUpDown_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownStationAddress.GotFocus
         ' This hides the text caret in the spin box; together with the key and wheel handlers, the
         ' value can change only through the spin buttons.
         HideCaret(CInt(CType(sender, Control).Handle))
     End Sub
 
-    Private Sub numericUpdown_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs)
+    Private Sub numericUpdown_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles NumericUpDownStationAddress.KeyPress
         ' Marking every key handled means typed characters never reach the control.
         e.Handled = True
     End Sub
@@ -182,7 +182,7 @@ Partial Public Class ControlRadioSettings
     ''' <summary>
     ''' Setting Handled on the wheel event stops the control from stepping its value.
     ''' </summary>
-    Private Sub numericUpdown_MouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub numericUpdown_MouseWheel(ByVal sender As Object, ByVal e As MouseEventArgs) Handles NumericUpDownStationAddress.MouseWheel
         ' Disables mouse scroll wheel interaction with numeric up/down controls
         DirectCast(e, HandledMouseEventArgs).Handled = True
     End Sub
@@ -456,19 +456,17 @@ Partial Public Class ControlRadioSettings
     Private Sub DataGridViewRadioPartners_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewRadioPartners.CellContentClick
         If e.RowIndex < 0 Then Exit Sub
 
-        ' Check if this is the active column/checkbox
+        ' Columns 1 to 3 are the add, remove and edit icons; the add icon stays hidden, as a free
+        ' row is added through its edit icon.
         If e.ColumnIndex = 1 Then
-            ' Something special might have to happen here if a checkbox is checked.
-            ' Tricky now is that even of unchecked, the button still returns True.
-            ' When Directly clicked it's okay, but when edited from ParseRadioPartners
-            ' the value changed does not trigger this sub, so there's no way to tell
-            ' of an unchecked checkbutton should be handled here or in ParseRadioPartners
         ElseIf e.ColumnIndex = 2 Then
-            ' Button was clicked. Cannot handle this with OnCheckBoxChanged.
-            ' Save's and Deleting's are all done with the Row index. Ordering
-            ' has to happen somewhere else.
+            ' Remove resets the row as the partner dialog's Reset does: inactive, address OFF (255)
+            ' and no MAC. Each cell raises CellValueChanged, which reparses the row.
+            DataGridViewRadioPartners.Rows(e.RowIndex).Cells(4).Value = False
+            DataGridViewRadioPartners.Rows(e.RowIndex).Cells(6).Value = 255
+            DataGridViewRadioPartners.Rows(e.RowIndex).Cells(7).Value = StrMACDeactivate
         ElseIf e.ColumnIndex = 3 Then
-            ' combo box was clicked
+            EditRadioPartner(e.RowIndex)
         ElseIf e.ColumnIndex = 4 Then
             ' confirm cell edit
             DataGridViewRadioPartners.CommitEdit(DataGridViewDataErrorContexts.Commit)
@@ -478,6 +476,28 @@ Partial Public Class ControlRadioSettings
         ' If more logic needs to be implemented for certain transtions,
         ' add a case here, catch those cases with it and do that logic here
 
+    End Sub
+
+    ''' <summary>
+    ''' Opens FormAddEditRadioPartner for a partner row; a free row (address OFF, 255) opens as a new
+    ''' partner. On OK the dialog's values go into the row's cells, and CellValueChanged parses them
+    ''' into the configuration. Addresses above 99 are shown as OFF, as when loading.
+    ''' </summary>
+    Private Sub EditRadioPartner(ByVal rowIndex As Integer)
+        Dim row As DataGridViewRow = DataGridViewRadioPartners.Rows(rowIndex)
+        Dim partner As New FormAddEditRadioPartner With {
+            .radioType = radioType,
+            .radioRole = radioRole,
+            .isNew = Convert.ToInt32(row.Cells(6).Value) = 255,
+            .active = Convert.ToBoolean(row.Cells(4).Value),
+            .partnerAddress = Convert.ToUInt16(row.Cells(6).Value),
+            .partnerMAC = Convert.ToString(row.Cells(7).Value),
+            .connectionMode = Convert.ToInt32(row.Cells(8).Value)}
+        If partner.ShowDialog() = DialogResult.OK Then
+            row.Cells(4).Value = partner.active
+            row.Cells(6).Value = If(partner.partnerAddress > 99, 255, CInt(partner.partnerAddress))
+            row.Cells(7).Value = partner.partnerMAC
+        End If
     End Sub
 
     Private Sub DataGridViewRadioPartners_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles DataGridViewRadioPartners.CellValidating
@@ -541,7 +561,7 @@ Partial Public Class ControlRadioSettings
 
     Private Sub DataGridViewRadioPartners_CellFormatting(sender As Object, e As DataGridViewCellFormattingEventArgs) Handles DataGridViewRadioPartners.CellFormatting
         ' Set correct cell tooltip containt
-        If e.Value <> Nothing Then
+        If e.Value IsNot Nothing Then
             If e.ColumnIndex = 7 Then ' BLE Address
                 Dim cell As DataGridViewCell = DataGridViewRadioPartners.Rows(e.RowIndex).Cells(e.ColumnIndex)
                 cell.ToolTipText = "BLE MAC Address should have the format XXXXXXXXXXXX (12 digit HEX, no seperators)." & vbNewLine & vbNewLine & "Ex.: 673A49CEF89B" & vbNewLine & "Leave blank or use MAC 000000000000 to deactivate partner"
@@ -590,7 +610,7 @@ Partial Public Class ControlRadioSettings
     ''' Answering Yes cancels validation and keeps focus on the grid. Answering No lets focus leave
     ''' with flagged rows.
     ''' </summary>
-    Private Sub DataGridViewRadioPartners_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub DataGridViewRadioPartners_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles DataGridViewRadioPartners.Validating
         Dim RowFail As Boolean
         Dim YesNoAns As DialogResult
 

@@ -180,7 +180,6 @@ Partial Class ControlRadioSettings
         Me.ColumnRemove.Image = My.Resources.Resources.remove_partner_icon
         Me.ColumnRemove.Name = "ColumnRemove"
         Me.ColumnRemove.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.ColumnRemove.Visible = False
         Me.ColumnRemove.Width = 35
         '
         'ColumnEdit
@@ -190,7 +189,6 @@ Partial Class ControlRadioSettings
         Me.ColumnEdit.Image = My.Resources.Resources.edit_partner_icon
         Me.ColumnEdit.Name = "ColumnEdit"
         Me.ColumnEdit.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
-        Me.ColumnEdit.Visible = False
         Me.ColumnEdit.Width = 35
         '
         'ColumnActive

@@ -79,6 +79,9 @@ Public Class ControlRadioXIO
                 y_bt_adr += Chr(x_konfig_buf(i7, FormMainTemplate.CurrentForm))
 
             Next
+            ' Unset address bytes fail the hex check and load as an empty cell, as in ControlRadioBLE;
+            ' Mono raises CellValueChanged for Rows.Add, which would report them as invalid.
+            If Not System.Text.RegularExpressions.Regex.IsMatch(y_bt_adr, "^[a-fA-F0-9]+$") Then y_bt_adr = ""
 
             Dim y_adr_name As String
             y_adr_name = ""

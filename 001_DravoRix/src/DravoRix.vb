@@ -792,7 +792,7 @@ Public Module DravoRix
                             ElseIf (cwert = 136) And (telStart = True) And (de_rec(0, FormMainTemplate.CurrentForm) = 170) Then
                                 de_rec(1, FormMainTemplate.CurrentForm) = cwert
                                 i = 2
-                            ElseIf (cwert = 137) And (telStart = True) And (de_rec(0, FormMainTemplate.CurrentForm) = 170) Then
+                            ElseIf (cwert = 137 Or cwert = 138) And (telStart = True) And (de_rec(0, FormMainTemplate.CurrentForm) = 170) Then
                                 de_rec(1, FormMainTemplate.CurrentForm) = cwert
                                 i = 2
                             Else

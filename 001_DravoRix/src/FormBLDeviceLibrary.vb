@@ -31,11 +31,12 @@ Public Class FormBLDeviceLibrary
         Me.DataGridViewDeviceTable.AutoGenerateColumns = False
         ' AutoGenerateColumns is turned off before binding, so the grid keeps only its three
         ' designer columns. The table must have columns named DeviceSelect, MACAddress and
-        ' DeviceName for the bindings below to work.
-        Me.DataGridViewDeviceTable.DataSource = BLDeviceLibrary
+        ' DeviceName for the bindings below to work. They are set before the data source, as
+        ' Mono binds a column set afterwards to nothing.
         Me.DataGridViewDeviceTable.Columns("DeviceSelect").DataPropertyName = "DeviceSelect"
         Me.DataGridViewDeviceTable.Columns("MACAddress").DataPropertyName = "MACAddress"
         Me.DataGridViewDeviceTable.Columns("DeviceName").DataPropertyName = "DeviceName"
+        Me.DataGridViewDeviceTable.DataSource = BLDeviceLibrary
     End Sub
     'Load library form -------------------------------------------------------------------------------------------
 

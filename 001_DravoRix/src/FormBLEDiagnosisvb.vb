@@ -293,6 +293,7 @@ Public Class FormBLEDiagnosisvb
                 SnifferStatus = True
                 'Activate serial event handler
                 AddHandler SerialInterface(FormMainTemplate.CurrentForm).DataReceived, AddressOf SerialDataHandler
+                SerialPollTimer.Start()
                 Return True
             Else
                 Return False
@@ -318,6 +319,7 @@ Public Class FormBLEDiagnosisvb
         Try
             'Deactivate serial event
             RemoveHandler SerialInterface(FormMainTemplate.CurrentForm).DataReceived, AddressOf SerialDataHandler
+            SerialPollTimer.Stop()
 
             If SerialInterface(FormMainTemplate.CurrentForm).IsOpen = False Then SerialInterface(FormMainTemplate.CurrentForm).Open()
             'Transmit Deactivate Sniffer command
@@ -546,6 +548,16 @@ Public Class FormBLEDiagnosisvb
         If LoggingStatus Then
             WriteToLog(indata)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Mono never raises SerialPort.DataReceived, so while debug mode is on this timer hands the
+    ''' waiting text to SerialDataHandler.
+    ''' </summary>
+    Private WithEvents SerialPollTimer As New System.Windows.Forms.Timer With {.Interval = 100}
+
+    Private Sub SerialPollTimer_Tick(sender As Object, e As EventArgs) Handles SerialPollTimer.Tick
+        If SerialInterface(FormMainTemplate.CurrentForm).BytesToRead > 0 Then SerialDataHandler(SerialInterface(FormMainTemplate.CurrentForm), e)
     End Sub
 
     ''' <summary>

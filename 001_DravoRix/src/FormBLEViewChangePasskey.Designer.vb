@@ -197,7 +197,7 @@ Partial Class FormBLEViewChangePasskey
         Me.TableLayoutPanelPasskeyFormat.Margin = New System.Windows.Forms.Padding(3, 0, 3, 0)
         Me.TableLayoutPanelPasskeyFormat.Name = "TableLayoutPanelPasskeyFormat"
         Me.TableLayoutPanelPasskeyFormat.RowCount = 1
-        Me.TableLayoutPanelPasskeyFormat.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanelPasskeyFormat.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanelPasskeyFormat.Size = New System.Drawing.Size(241, 26)
         Me.TableLayoutPanelPasskeyFormat.TabIndex = 0
         '
@@ -217,7 +217,7 @@ Partial Class FormBLEViewChangePasskey
         Me.TableLayoutPanelConfirmPasskey.Location = New System.Drawing.Point(3, 65)
         Me.TableLayoutPanelConfirmPasskey.Name = "TableLayoutPanelConfirmPasskey"
         Me.TableLayoutPanelConfirmPasskey.RowCount = 1
-        Me.TableLayoutPanelConfirmPasskey.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Percent, 100.0!))
+        Me.TableLayoutPanelConfirmPasskey.RowStyles.Add(New System.Windows.Forms.RowStyle())
         Me.TableLayoutPanelConfirmPasskey.Size = New System.Drawing.Size(362, 30)
         Me.TableLayoutPanelConfirmPasskey.TabIndex = 1
         '

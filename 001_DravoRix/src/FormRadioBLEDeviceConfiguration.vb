@@ -208,7 +208,7 @@ Public Class FormRadioBLEDeviceConfiguration
     ''' Writes byte 0 as well as enabling controls, so the call during load also stores 0 or 1 back
     ''' from the checkbox.
     ''' </summary>
-    Private Sub CheckBoxActive_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub CheckBoxActive_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxActive.CheckedChanged
         Dim Buff(,) As Byte = GetKonfigBuffer(DeviceIdx)
 
         If CheckBoxActive.Checked = False Then
@@ -240,7 +240,7 @@ Public Class FormRadioBLEDeviceConfiguration
         End If
     End Sub
 
-    Private Sub TextBoxName_Leave(sender As Object, e As EventArgs)
+    Private Sub TextBoxName_Leave(sender As Object, e As EventArgs) Handles TextBoxName.Leave
 
         Dim Buff(,) As Byte = GetKonfigBuffer(DeviceIdx)
         Dim str As String = TextBoxName.Text.Trim()
@@ -263,7 +263,7 @@ Public Class FormRadioBLEDeviceConfiguration
 
     End Sub
 
-    Private Sub TextBoxMac_Leave(sender As Object, e As EventArgs)
+    Private Sub TextBoxMac_Leave(sender As Object, e As EventArgs) Handles TextBoxMac.Leave
 
         Dim Buff(,) As Byte = GetKonfigBuffer(DeviceIdx)
         Try
@@ -297,7 +297,7 @@ Public Class FormRadioBLEDeviceConfiguration
 
     End Sub
 
-    Private Sub TextBoxPCode_Leave(sender As Object, e As EventArgs)
+    Private Sub TextBoxPCode_Leave(sender As Object, e As EventArgs) Handles TextBoxPCode.Leave
         Dim Buff(,) As Byte = GetKonfigBuffer(DeviceIdx)
         Try
             ' Empty text stores pairing code 0.
