@@ -328,6 +328,9 @@ Public Class ControlRadioBLE
         Next
 
         Me.DataGridViewBLEDeviceTable.Height += 3
+        ' Mono begins editing the first check box while the row is added, before its value is set;
+        ' cancelling that edit keeps it from writing False over the active flag when the cell is left.
+        Me.DataGridViewBLEDeviceTable.CancelEdit()
 
         If Me.DataGridViewBLEDeviceTable.Height > Me.partnerTableMaxHeight Then
             Me.DataGridViewBLEDeviceTable.Height = Me.partnerTableMaxHeight
@@ -521,6 +524,9 @@ Public Class ControlRadioBLE
         Next
 
         Me.DataGridViewBLEDeviceTable.Height += 3
+        ' Mono begins editing the first check box while the row is added, before its value is set;
+        ' cancelling that edit keeps it from writing False over the active flag when the cell is left.
+        Me.DataGridViewBLEDeviceTable.CancelEdit()
 
         If Me.DataGridViewBLEDeviceTable.Height > Me.partnerTableMaxHeight Then
             Me.DataGridViewBLEDeviceTable.Height = Me.partnerTableMaxHeight

@@ -176,6 +176,9 @@ Public Class ControlRadioBLEScan
                 DataGridViewBLEDeviceFilterTable_CellValueChanged(VariantType.Null, New DataGridViewCellEventArgs(0, i - 1))
 
             Next
+            ' Mono begins editing the first check box while the row is added, before its value is set;
+            ' cancelling that edit keeps it from writing False over the active flag when the cell is left.
+            DataGridViewBLEDeviceFilterTable.CancelEdit()
 
 
             ' de_funk_status(2) holds the found-device count. Zero and counts above one use the

@@ -119,6 +119,9 @@ Public Class ControlRadioXIO
             DataGridView1_CellValueChanged(vbNull, New DataGridViewCellEventArgs(0, x - 1))
 
         Next
+        ' Mono begins editing the first check box while the row is added, before its value is set;
+        ' cancelling that edit keeps it from writing False over the active flag when the cell is left.
+        DataGridViewBLEDeviceTable.CancelEdit()
 
 
     End Sub
