@@ -171,7 +171,11 @@ Partial Public Class ControlRadioSettings
     Private Sub numericUpDown_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownStationAddress.GotFocus
         ' This hides the text caret in the spin box; together with the key and wheel handlers, the
         ' value can change only through the spin buttons.
-        HideCaret(CInt(CType(sender, Control).Handle))
+        ' Mono's user32 has no HideCaret; there the caret simply stays.
+        Try
+            HideCaret(CInt(CType(sender, Control).Handle))
+        Catch ex As EntryPointNotFoundException
+        End Try
     End Sub
 
     Private Sub numericUpdown_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles NumericUpDownStationAddress.KeyPress

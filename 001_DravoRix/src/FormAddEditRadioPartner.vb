@@ -17,7 +17,11 @@ Public Class FormAddEditRadioPartner
     ''' buttons.
     ''' </summary>
     Private Sub numericUpDown_GotFocus(sender As Object, e As EventArgs) Handles NumericUpDownPartnerAddress.GotFocus
-        HideCaret(CType(sender, Control).Handle)
+        ' Mono's user32 has no HideCaret; there the caret simply stays.
+        Try
+            HideCaret(CType(sender, Control).Handle)
+        Catch ex As EntryPointNotFoundException
+        End Try
     End Sub
 
     Private Sub numericUpdown_KeyPress(sender As Object, e As KeyPressEventArgs) Handles NumericUpDownPartnerAddress.KeyPress
