@@ -271,6 +271,7 @@ Public Class RadioTests
     Public Sub PartnerDialogTakesAnAddressAndAMACAndResetsThePartner()
         Using answer As New ModalAnswer(SayYes), partner As New FormAddEditRadioPartner With {.radioType = 1, .isNew = True}
             partner.Show()
+            Raise(partner.NumericUpDownPartnerAddress, "OnGotFocus", EventArgs.Empty)
             Assert.Equal(2D, partner.NumericUpDownPartnerAddress.Value)
             Assert.True(partner.active)
             Assert.Equal(ControlRadioSettings.StrMACFilterOff, partner.TextBoxPartnerMAC.Text)
@@ -343,7 +344,8 @@ Public Class RadioTests
                 Assert.Equal({"Radio partners: Plausibility check"}, answer.Titles)
             End Using
 
-            ' The station address changes through the spin buttons only.
+            ' The station address changes through the spin buttons only (Mono has no HideCaret).
+            Raise(page.NumericUpDownStationAddress, "OnGotFocus", EventArgs.Empty)
             Dim typed As New KeyPressEventArgs("5"c)
             Raise(page.NumericUpDownStationAddress, "OnKeyPress", typed)
             Assert.True(typed.Handled)
