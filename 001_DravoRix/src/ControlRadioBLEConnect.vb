@@ -58,6 +58,9 @@ Public Class ControlRadioBLEConnect
                 For mc = 32 To 43
                     pc &= Chr(de_konfig_radio(i, mc, CurrentForm))
                 Next
+                ' Unset address bytes fail the hex check and load as an empty cell, as in ControlRadioBLE;
+                ' Mono raises CellValueChanged for Rows.Add, which would report them as invalid.
+                If Not System.Text.RegularExpressions.Regex.IsMatch(pc, "^[a-fA-F0-9]+$") Then pc = ""
 
                 Dim pairing As Integer
                 pairing = de_konfig_radio(i, 44, CurrentForm)
@@ -77,6 +80,9 @@ Public Class ControlRadioBLEConnect
                 DataGridView1_CellValueChanged(vbNull, New DataGridViewCellEventArgs(0, i - 1))
 
             Next
+            ' Mono begins editing the first check box while the row is added, before its value is set;
+            ' cancelling that edit keeps it from writing False over the active flag when the cell is left.
+            DataGridViewBLEDeviceTable.CancelEdit()
 
         Catch ex As Exception
 

@@ -152,6 +152,9 @@ Public Class ControlRadioBLEScan
                 For j = 32 To 43
                     DeviceName = DeviceName + Chr(de_konfig_radio(i, j, FormMainTemplate.CurrentForm))
                 Next
+                ' Unset address bytes fail the hex check and load as an empty cell, as in ControlRadioBLE;
+                ' Mono raises CellValueChanged for Rows.Add, which would report them as invalid.
+                If Not System.Text.RegularExpressions.Regex.IsMatch(DeviceName, "^[a-fA-F0-9]+$") Then DeviceName = ""
 
                 Dim subBLEDeviceStatus As Integer = de_konfig_radio(i, 44, FormMainTemplate.CurrentForm)
                 subBLEDeviceStatus = (subBLEDeviceStatus << 8) + de_konfig_radio(i, 45, FormMainTemplate.CurrentForm)
@@ -173,6 +176,9 @@ Public Class ControlRadioBLEScan
                 DataGridViewBLEDeviceFilterTable_CellValueChanged(VariantType.Null, New DataGridViewCellEventArgs(0, i - 1))
 
             Next
+            ' Mono begins editing the first check box while the row is added, before its value is set;
+            ' cancelling that edit keeps it from writing False over the active flag when the cell is left.
+            DataGridViewBLEDeviceFilterTable.CancelEdit()
 
 
             ' de_funk_status(2) holds the found-device count. Zero and counts above one use the

@@ -79,6 +79,9 @@ Public Class ControlRadioXIO
                 y_bt_adr += Chr(x_konfig_buf(i7, FormMainTemplate.CurrentForm))
 
             Next
+            ' Unset address bytes fail the hex check and load as an empty cell, as in ControlRadioBLE;
+            ' Mono raises CellValueChanged for Rows.Add, which would report them as invalid.
+            If Not System.Text.RegularExpressions.Regex.IsMatch(y_bt_adr, "^[a-fA-F0-9]+$") Then y_bt_adr = ""
 
             Dim y_adr_name As String
             y_adr_name = ""
@@ -116,6 +119,9 @@ Public Class ControlRadioXIO
             DataGridView1_CellValueChanged(vbNull, New DataGridViewCellEventArgs(0, x - 1))
 
         Next
+        ' Mono begins editing the first check box while the row is added, before its value is set;
+        ' cancelling that edit keeps it from writing False over the active flag when the cell is left.
+        DataGridViewBLEDeviceTable.CancelEdit()
 
 
     End Sub

@@ -114,6 +114,7 @@ Partial Public Class Device
     ''' </summary>
     Protected Overridable Function Handle(f As List(Of Byte)) As Integer
         If TerminalMode AndAlso f(0) <> &HAA Then Return Terminal(f)
+        If f(0) = AscW("a"c) Then Return HandleText(f) ' BLE diagnostic text commands (Device.Ble.vb)
         If f(0) <> &HAA Then Return Loader(f)
         If f.Count < 2 Then Return 0
         Dim command As Integer = f(1)
@@ -126,6 +127,7 @@ Partial Public Class Device
                     Case &H55, &H77 ' host mode, netX diagnosis
                         Send({&HAA, f(3)})
                     Case &H66 : ShowMenu() ' terminal mode
+                    Case &H88, &H89, &H8A : Return HandleBleMode(f) ' BLE radio mode, debug on/off (Device.Ble.vb)
                 End Select
                 Return 4
             Case &H10 ' write enable
