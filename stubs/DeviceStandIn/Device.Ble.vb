@@ -41,13 +41,13 @@ Partial Public Class Device
                 Case "at+dstat"
                     If DiagnosticBusy > 0 Then
                         DiagnosticBusy -= 1
-                        SendText("Busy")
+                        SendText("Busy" & vbCrLf)
                     Else
-                        SendText("Ready")
+                        SendText("Ready" & vbCrLf)
                     End If
                 Case "at+dclose"
                     status(0) = 0
-                    SendText("End")
+                    SendText("End" & vbCrLf)
             End Select
         End If
         Return lineEnd + 1
@@ -58,10 +58,6 @@ Partial Public Class Device
         Dim status As Byte() = Nothing
         Blocks.TryGetValue(243, status)
         DebugLines += 1
-        SendText("BLE debug " & DebugLines & ": radio mode " & If(status Is Nothing, 0, status(0)) & ", " & If(status Is Nothing, 0, status(2)) & " devices found")
-    End Sub
-
-    Private Sub SendText(line As String)
-        Send(Text.Encoding.ASCII.GetBytes(line & vbCrLf))
+        SendText("BLE debug " & DebugLines & ": radio mode " & If(status Is Nothing, 0, status(0)) & ", " & If(status Is Nothing, 0, status(2)) & " devices found" & vbCrLf)
     End Sub
 End Class
