@@ -101,6 +101,8 @@ Public Class DeviceWindowTests
     Public Sub SaveAsAndOpenRoundTripAndACorruptFileIsRefused()
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "DeviceWindowTests.cfg")
         IO.File.Delete(path)
+        ' Mono's file dialog hangs when the folder it used last is gone: it starts in the file's folder.
+        Type.GetType("System.Windows.Forms.MWFConfig, System.Windows.Forms").GetMethod("SetValue").Invoke(Nothing, {"FileDialog", "LastFolder", IO.Path.GetDirectoryName(path)})
         Using main As New DATAEAGLE_Wizard.FormMain, answers As New Dialogs With {.FileName = path}
             main.Show()
             Application.DoEvents()
