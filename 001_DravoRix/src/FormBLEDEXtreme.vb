@@ -21,7 +21,7 @@ Public Class FormBLEDEXtreme
             Return
         End If
 
-        Dim Buff(,) As Byte = GetKonfigBuffer(DeviceIdx)
+        Dim Buff(,) As Byte = FormRadioBLEDeviceConfiguration.GetKonfigBuffer(DeviceIdx)
 
         ' Any value other than 1 is shown as inactive.
         CheckBoxActive.Checked = Buff(0, FormMainTemplate.CurrentForm) = 1
@@ -59,7 +59,7 @@ Public Class FormBLEDEXtreme
     ''' Writes byte 0 as well as enabling the controls.
     ''' </summary>
     Private Sub CheckBoxActive_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxActive.CheckedChanged
-        Dim Buff(,) As Byte = GetKonfigBuffer(DeviceIdx)
+        Dim Buff(,) As Byte = FormRadioBLEDeviceConfiguration.GetKonfigBuffer(DeviceIdx)
         Buff(0, FormMainTemplate.CurrentForm) = If(CheckBoxActive.Checked, 1, 0)
         TextBoxMac.Enabled = CheckBoxActive.Checked
         TextBoxName.Enabled = CheckBoxActive.Checked
@@ -72,7 +72,7 @@ Public Class FormBLEDEXtreme
     ''' bytes are rewritten.
     ''' </summary>
     Private Sub TextBoxName_Leave(sender As Object, e As EventArgs) Handles TextBoxName.Leave
-        Dim Buff(,) As Byte = GetKonfigBuffer(DeviceIdx)
+        Dim Buff(,) As Byte = FormRadioBLEDeviceConfiguration.GetKonfigBuffer(DeviceIdx)
         Dim str As String = TextBoxName.Text.Trim().PadRight(14, Chr(0)).Substring(0, 14)
         For i As Integer = 0 To 13
             Buff(2 + i, FormMainTemplate.CurrentForm) = Asc(str(i))
@@ -84,7 +84,7 @@ Public Class FormBLEDEXtreme
     ''' stored as ASCII, so "AA:BB:CC:DD:EE:FF" is stored as "AABBCCDDEEFF".
     ''' </summary>
     Private Sub TextBoxMac_Leave(sender As Object, e As EventArgs) Handles TextBoxMac.Leave
-        Dim Buff(,) As Byte = GetKonfigBuffer(DeviceIdx)
+        Dim Buff(,) As Byte = FormRadioBLEDeviceConfiguration.GetKonfigBuffer(DeviceIdx)
         Try
             If Not TextBoxMac.Text.Trim().Equals(String.Empty) Then
                 Dim str As String = TextBoxMac.Text.Trim().Replace(":", "").Replace("-", "")
@@ -103,7 +103,7 @@ Public Class FormBLEDEXtreme
     ''' as it was.
     ''' </summary>
     Private Sub TextBoxPCode_Leave(sender As Object, e As EventArgs) Handles TextBoxPCode.Leave
-        Dim Buff(,) As Byte = GetKonfigBuffer(DeviceIdx)
+        Dim Buff(,) As Byte = FormRadioBLEDeviceConfiguration.GetKonfigBuffer(DeviceIdx)
         Try
             Dim n As UInteger = 0
             If Not TextBoxPCode.Text.Trim().Equals(String.Empty) Then n = UInt32.Parse(TextBoxPCode.Text.Trim())
@@ -115,30 +115,4 @@ Public Class FormBLEDEXtreme
             ShowMessageBox("Invalid Pairing Code", MsgBoxStyle.Exclamation, "Invalid Pairing Code")
         End Try
     End Sub
-
-    ''' <summary>
-    ''' Returns the shared array itself. Indexes outside 1 to 8 fall back to device 1.
-    ''' </summary>
-    Private Function GetKonfigBuffer(ByVal idx As Integer) As Byte(,)
-        Select Case idx
-            Case 1
-                Return de_konfig_funk1
-            Case 2
-                Return de_konfig_funk2
-            Case 3
-                Return de_konfig_funk3
-            Case 4
-                Return de_konfig_funk4
-            Case 5
-                Return de_konfig_funk5
-            Case 6
-                Return de_konfig_funk6
-            Case 7
-                Return de_konfig_funk7
-            Case 8
-                Return de_konfig_funk8
-            Case Else
-                Return de_konfig_funk1
-        End Select
-    End Function
 End Class

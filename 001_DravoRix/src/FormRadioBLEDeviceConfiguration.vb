@@ -338,7 +338,7 @@ Public Class FormRadioBLEDeviceConfiguration
     ''' Returns the shared array itself, so edits in this form change the configuration at once with
     ''' no separate save. Indexes outside 1 to 8 fall back to device 1.
     ''' </summary>
-    Private Function GetKonfigBuffer(ByVal idx As Integer) As Byte(,)
+    Friend Shared Function GetKonfigBuffer(ByVal idx As Integer) As Byte(,)
         Select Case idx
             Case 1
                 Return de_konfig_funk1
