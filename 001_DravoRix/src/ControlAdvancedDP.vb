@@ -303,6 +303,7 @@ Public Class ControlAdvancedDP
             RB_User2.Checked = False
             NumericUpDownP1.Enabled = False
             NumericUpDownP2.Enabled = False
+            ComboBoxP0.Enabled = False
             NumericUpDownP1.Value = 0
             NumericUpDownP2.Value = 0
 
