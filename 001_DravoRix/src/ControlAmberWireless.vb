@@ -75,7 +75,7 @@ Public Class ControlAmberWireless
 
         End If
 
-        If de_konfig_buf6(0, FormMainTemplate.CurrentForm) >= 49 And de_konfig_buf6(1, FormMainTemplate.CurrentForm) >= 56 Then
+        If de_konfig_buf6(0, FormMainTemplate.CurrentForm) > 49 Or (de_konfig_buf6(0, FormMainTemplate.CurrentForm) = 49 And de_konfig_buf6(1, FormMainTemplate.CurrentForm) >= 56) Then
             TableLayoutPanelHFRetries.Visible = True
             ' The stored value must be 0 to 3, since Value above Maximum throws.
             NumericUpDownHFRetries.Value = CInt(de_konfig_buf1(4, FormMainTemplate.CurrentForm))
@@ -86,10 +86,12 @@ Public Class ControlAmberWireless
         ' Setting SelectedIndex raises the rate handler, which writes the index back and, for 869
         ' MHz rates 2 and 3, forces channel 3 and disables the channel box. Rate must therefore be
         ' loaded before the channel check below.
-        ComboBoxHFRate.SelectedIndex = de_konfig_buf4(8, FormMainTemplate.CurrentForm)
+        If ComboBoxHFRate.Items.Count > 0 Then
+            ComboBoxHFRate.SelectedIndex = de_konfig_buf4(8, FormMainTemplate.CurrentForm)
+        End If
         ComboBoxHFPowerLevel.SelectedIndex = de_konfig_buf4(7, FormMainTemplate.CurrentForm)
 
-        If ComboBoxRadioChannel.Enabled = True Then
+        If ComboBoxRadioChannel.Enabled = True And ComboBoxRadioChannel.Items.Count > 0 Then
             ' The stored channel must lie within the list just built: 0 to 4 at 869 MHz, 0 to 52
             ' at 900 MHz.
             ComboBoxRadioChannel.SelectedIndex = de_konfig_buf1(0, FormMainTemplate.CurrentForm)
@@ -169,7 +171,7 @@ Public Class ControlAmberWireless
 
                 MessageBox.Show("This is a invalid channel.", "Channel Invalid", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
-                If CurrentRadioChannel = 2 Or CurrentRadioChannel = 4 Then
+                If CurrentRadioChannel = 0 Or CurrentRadioChannel = 2 Or CurrentRadioChannel = 4 Then
                     ComboBoxRadioChannel.SelectedIndex = 1
                 Else
                     ComboBoxRadioChannel.SelectedIndex = CurrentRadioChannel
