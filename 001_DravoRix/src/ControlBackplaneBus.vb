@@ -185,6 +185,7 @@ Public Class ControlBackplaneBus
         form.ModuleType = CByte(ComboBoxModuleType.SelectedIndex)
         form.ModuleIdx = CByte(TreeViewBPBModules.SelectedNode.Index)
         form.ShowDialog()
+        form.Dispose()
         TreeViewBPBModules.Select()
     End Sub
 
