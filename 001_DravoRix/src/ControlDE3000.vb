@@ -165,11 +165,13 @@ Public Class ControlDE3000
                 Try
                     ' Only 0 to 125 pass this check. A negative number passes here but makes CByte
                     ' throw below, which the Catch reports as wrong input.
+                    Slave_Add = CStr(Math.Round(CDbl(Slave_Add)))
                     If (CDbl(Slave_Add) < 126) Then
                         Master_add = InputBox("Please enter DP-Masteraddress", "DP-Masteraddress", "2")
 
                         If Master_add <> "" Then
                             Try
+                                Master_add = CStr(Math.Round(CDbl(Master_add)))
                                 If (CDbl(Master_add) < 126) Then
                                     slave_bool = False
 
@@ -291,11 +293,13 @@ Public Class ControlDE3000
 
             If Slave_Add <> "" Then
                 Try
+                    Slave_Add = CStr(Math.Round(CDbl(Slave_Add)))
                     If (CDbl(Slave_Add) < 126) Then
                         Master_add = InputBox("Please enter Diagslave DP-Masteraddress", "DP-Masteraddress", "2")
 
                         If Master_add <> "" Then
                             Try
+                                Master_add = CStr(Math.Round(CDbl(Master_add)))
                                 If (CDbl(Master_add) < 126) Then
                                     slave_bool = False
 

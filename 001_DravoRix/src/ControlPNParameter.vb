@@ -214,11 +214,13 @@ Public Class ControlPNParameter
                 Try
                     ' Accepted addresses are below 126, so 127 stays free as the empty-slot
                     ' marker.
+                    Slave_Add = CStr(Math.Round(CDbl(Slave_Add)))
                     If ((CDbl(Slave_Add) < 126)) Then
 
                         Master_add = InputBox("Please enter DP-Masteradress", "DP-Masteradress", "2")
                         If (Master_add <> "") Then
                             Try
+                                Master_add = CStr(Math.Round(CDbl(Master_add)))
                                 If ((CDbl(Master_add) < 126)) Then
                                     'check Adress already exists
                                     slave_bool = False
@@ -324,11 +326,13 @@ Public Class ControlPNParameter
             Slave_Add = InputBox("Please enter Diagslaveadress", "Diagslaveadress", "127")
             If (Slave_Add <> "") Then
                 Try
+                    Slave_Add = CStr(Math.Round(CDbl(Slave_Add)))
                     If ((CDbl(Slave_Add) < 126)) Then
 
                         Master_add = InputBox("Please enter Diagslave DP-Masteradress", "DP-Masteradress", "2")
                         If (Master_add <> "") Then
                             Try
+                                Master_add = CStr(Math.Round(CDbl(Master_add)))
                                 If ((CDbl(Master_add) < 126)) Then
                                     'check Adress already exists
                                     slave_bool = False
