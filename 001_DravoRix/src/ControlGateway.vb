@@ -11,8 +11,8 @@ Public Class ControlGateway
         'Fieldbus type
         Me.ComboBoxFieldbusType.Items.Clear()
         Me.ComboBoxFieldbusType.Items.AddRange(FB_Type)
-        ' Both &H9 and &H10 show as entry 5. Because the change handler runs on load, the Yes/No
-        ' prompt also appears whenever either code is stored.
+        ' Both &H9 and &H10 show as entry 5. The change handler runs on load and keeps either
+        ' stored code without a prompt.
         Select Case de_konfig_buf1(16, FormMainTemplate.CurrentForm)
             Case &H9 'PROFINETS
                 ComboBoxFieldbusType.SelectedIndex = 5
@@ -90,17 +90,27 @@ Public Class ControlGateway
         'Data mapping mode
         Me.ComboBoxDataMappingMode.Items.Clear()
         Me.ComboBoxDataMappingMode.Items.AddRange(Datamapp_Mode)
-        ' Only the bare values 0, &H80, &H40 and &H20 select an entry. A byte that also carries
-        ' routing bits, such as &H83, leaves nothing selected. In that case the change handler
-        ' does not run and the checkboxes keep their designer state.
-        If (de_konfig_buf4(1, FormMainTemplate.CurrentForm) = 0) Then
+        ' The mode bit &H80 selects entry 1 and &H40 entry 2, whatever routing bits the byte also
+        ' carries. Otherwise only the bare values 0 and &H20 select an entry. Selecting a mode
+        ' clears the routing bits and boxes, so the stored targets are ticked again afterwards and
+        ' their handlers write the bits back.
+        Dim MappingByte As Integer = de_konfig_buf4(1, FormMainTemplate.CurrentForm)
+        If (MappingByte = 0) Then
             Me.ComboBoxDataMappingMode.SelectedIndex = 0
-        ElseIf (de_konfig_buf4(1, FormMainTemplate.CurrentForm) = 128) Then
+        ElseIf ((MappingByte And &H80) <> 0) Then
             Me.ComboBoxDataMappingMode.SelectedIndex = 1
-        ElseIf (de_konfig_buf4(1, FormMainTemplate.CurrentForm) = 64) Then
+        ElseIf ((MappingByte And &H40) <> 0) Then
             Me.ComboBoxDataMappingMode.SelectedIndex = 2
-        ElseIf (de_konfig_buf4(1, FormMainTemplate.CurrentForm) = 32) Then
+        ElseIf (MappingByte = 32) Then
             Me.ComboBoxDataMappingMode.SelectedIndex = 3
+        End If
+        If ((MappingByte And &HC0) <> 0) Then
+            Me.CheckBoxRadio2FB.Checked = ((MappingByte And &H1) <> 0)
+            Me.CheckBoxRadio2TBUS1.Checked = ((MappingByte And &H2) <> 0)
+            Me.CheckBoxRadio2TBUS2.Checked = ((MappingByte And &H4) <> 0)
+            Me.CheckBoxRadio2TBUS3.Checked = ((MappingByte And &H8) <> 0)
+            Me.CheckBoxRadio2TBUS4.Checked = ((MappingByte And &H10) <> 0)
+            Me.CheckBoxRadio2TBUS5.Checked = ((MappingByte And &H20) <> 0)
         End If
 
     End Sub
@@ -122,14 +132,16 @@ Public Class ControlGateway
             Case 4 'EtherCAT-Slave
                 de_konfig_buf1(16, FormMainTemplate.CurrentForm) = &HF
             Case 5 'PROFINET
-                ' Entry 5 covers two codes, so the user decides: Yes stores &H9 and No stores
-                ' &H10.
-                Dim Mb As DialogResult
-                Mb = MessageBox.Show("Old Profinet??", "Confirm", MessageBoxButtons.YesNo)
-                If (Mb = Windows.Forms.DialogResult.Yes) Then
-                    de_konfig_buf1(16, FormMainTemplate.CurrentForm) = &H9
-                Else
-                    de_konfig_buf1(16, FormMainTemplate.CurrentForm) = &H10
+                ' Entry 5 covers two codes. A code already stored for it is kept; otherwise the
+                ' user decides: Yes stores &H9 and No stores &H10.
+                If (de_konfig_buf1(16, FormMainTemplate.CurrentForm) <> &H9) AndAlso (de_konfig_buf1(16, FormMainTemplate.CurrentForm) <> &H10) Then
+                    Dim Mb As DialogResult
+                    Mb = MessageBox.Show("Old Profinet??", "Confirm", MessageBoxButtons.YesNo)
+                    If (Mb = Windows.Forms.DialogResult.Yes) Then
+                        de_konfig_buf1(16, FormMainTemplate.CurrentForm) = &H9
+                    Else
+                        de_konfig_buf1(16, FormMainTemplate.CurrentForm) = &H10
+                    End If
                 End If
             Case 6 'MODBUS - Master 
                 de_konfig_buf1(16, FormMainTemplate.CurrentForm) = &H11
@@ -203,6 +215,13 @@ Public Class ControlGateway
     ''' them, even in exclusive mode, where ticking one box then disables the rest.
     ''' </summary>
     Private Sub ComboBoxDataMappingMode_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxDataMappingMode.SelectedIndexChanged
+        ' The routing boxes are cleared so that they match the byte written below.
+        Me.CheckBoxRadio2FB.Checked = False
+        Me.CheckBoxRadio2TBUS1.Checked = False
+        Me.CheckBoxRadio2TBUS2.Checked = False
+        Me.CheckBoxRadio2TBUS3.Checked = False
+        Me.CheckBoxRadio2TBUS4.Checked = False
+        Me.CheckBoxRadio2TBUS5.Checked = False
         If (ComboBoxDataMappingMode.SelectedIndex <> 0) Then
             Me.CheckBoxRadio2FB.Enabled = True
             Me.CheckBoxRadio2TBUS1.Enabled = True
@@ -469,8 +488,8 @@ Public Class ControlGateway
 
     ''' <summary>
     ''' Same pattern, with bit &amp;H20, which equals the bare value for data mapping mode 3. The
-    ''' byte becomes &amp;HA0 in &amp;H80 mode or &amp;H60 in exclusive mode, and neither reloads as
-    ''' a mode entry. The mask &amp;H9F clears the bit.
+    ''' byte becomes &amp;HA0 in &amp;H80 mode or &amp;H60 in exclusive mode, and each reloads as
+    ''' mode entry 1 or 2 with this box ticked. The mask &amp;H9F clears the bit.
     ''' </summary>
     Private Sub CheckBoxRadio2TBUS5_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxRadio2TBUS5.CheckedChanged
         If Me.CheckBoxRadio2TBUS5.Checked Then
