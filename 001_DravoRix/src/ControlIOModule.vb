@@ -5,13 +5,13 @@ Public Class ControlIOModule
                 LabelModuleName.Text = "OBDALIX X-treme IO"
             End If
 
-            ' Stored codes 20..38 map to list positions 0..18, e.g. code 25 selects index 5. A
-            ' code outside that range throws here, and the failsafe line below is then skipped.
-            ComboBoxModuleType.SelectedIndex = DravoRix.de_konfig_buf4(21, FormMainTemplate.CurrentForm) - 20
             NumericUpDownFailsafeTimeout.Value = DravoRix.de_konfig_buf4(5, FormMainTemplate.CurrentForm)
+            ' Stored codes 20..38 map to list positions 0..18, e.g. code 25 selects index 5. A
+            ' code outside that range throws here, after the failsafe line above has loaded.
+            ComboBoxModuleType.SelectedIndex = DravoRix.de_konfig_buf4(21, FormMainTemplate.CurrentForm) - 20
 
         Catch ex As Exception
-
+            MessageBox.Show("Invalid value in stored configuration", "Format error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
