@@ -9,10 +9,10 @@ Public Class ControlProfinet
     Private Sub PROFINET_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim str As String = ""
         Try
-            ' Reading stops at the first space (32). If byte 4 is a space, the text box is never
+            ' Reading stops at the first space (32) or zero (0). If byte 4 is a space, the text box is never
             ' assigned.
             For i = 4 To 31
-                If (de_konfig_buf2(i, FormMainTemplate.CurrentForm) <> 32) Then
+                If (de_konfig_buf2(i, FormMainTemplate.CurrentForm) <> 32) AndAlso (de_konfig_buf2(i, FormMainTemplate.CurrentForm) <> 0) Then
                     str = str & Chr(de_konfig_buf2(i, FormMainTemplate.CurrentForm))
                 Else
                     Exit For
@@ -82,7 +82,7 @@ Public Class ControlProfinet
         If MyInput.Contains(" ") Then PNErrorString = "PROFINET name shall not contain empty spaces"
         ' Needs at least two characters, a lowercase first letter, and a last character that is a
         ' letter or digit. The last failing check decides the message shown.
-        If Not Regex.IsMatch(MyInput, "^[a-z][a-z0-9-.]*[a-z0-9]$") Then
+        If Not Regex.IsMatch(MyInput, "^[a-z][a-z0-9-.]*[a-z0-9]$") OrElse Regex.IsMatch(MyInput, "^port-[0-9]{3}-") Then
             PNErrorString = "The given name does not follow the prescribed rules for a PROFINET Device name"
         End If
         ' An invalid name is not written, so the buffer keeps the previous name.
@@ -94,10 +94,10 @@ Public Class ControlProfinet
         Try
             ' Stores one character code per byte from offset 4 and zero-fills up to 31. For
             ' example, "ab" gives 97 and 98 in bytes 4 and 5, then zeros in bytes 6 to 31.
-            For i = 0 To TextBoxProfinetName.Text.Length - 1
-                de_konfig_buf2(i + 4, FormMainTemplate.CurrentForm) = Asc(TextBoxProfinetName.Text(i))
+            For i = 0 To MyInput.Length - 1
+                de_konfig_buf2(i + 4, FormMainTemplate.CurrentForm) = Asc(MyInput(i))
             Next
-            For i = TextBoxProfinetName.Text.Length + 4 To 31
+            For i = MyInput.Length + 4 To 31
                 de_konfig_buf2(i, FormMainTemplate.CurrentForm) = 0
             Next
         Catch ex As Exception
