@@ -91,6 +91,8 @@ Public Class ControlRadio
                 ' Each branch first enables Add and then disables it once anz_slaves reaches the
                 ' limit for the buf1(9)/buf1(8) pair. For example, '2' with '0' allows 7 partners
                 ' in this branch.
+                Button1.Visible = True
+                Button_remove.Visible = True
                 If de_konfig_buf1(6, CurrentForm) = Asc("3") And de_konfig_buf4(9, CurrentForm) = Asc("A") And de_konfig_buf1(5, CurrentForm) = 0 Then
                     Button1.Enabled = True
                     TB_Partneradresse.Multiline = True
@@ -300,6 +302,8 @@ Public Class ControlRadio
     Private Sub TB_Partneradresse_TextChanged(sender As Object, e As EventArgs) Handles TB_Partneradresse.Leave
 
         Try
+            ' A read-only box shows the partner list, which is edited through Add and Remove.
+            If TB_Partneradresse.ReadOnly Then Exit Sub
             If de_konfig_buf1(6, CurrentForm) <> Asc("3") Or de_konfig_buf4(9, CurrentForm) <> Asc("A") Then
                 Try
                     If TB_Partneradresse.Text.Length > 0 Then
