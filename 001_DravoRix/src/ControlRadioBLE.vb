@@ -228,7 +228,7 @@ Public Class ControlRadioBLE
 
         'Scan device pattern
         Me.TextBoxAddressPattern.Text = String.Empty
-        For y = 0 To 29
+        For y = 0 To 11
             Me.TextBoxAddressPattern.Text += Chr(de_konfig_buf9(66 + y, FormMainTemplate.CurrentForm))
         Next
 
@@ -306,7 +306,7 @@ Public Class ControlRadioBLE
                 PairCode = (PairCode << 8) + de_konfig_radio(count, 47, FormMainTemplate.CurrentForm)
 
                 Dim DevType As Integer = de_konfig_radio(count, 48, FormMainTemplate.CurrentForm)
-                If (DevType > ListDeviceTypes.Count) Then DevType = 0
+                If (DevType >= ListDeviceTypes.Count) Then DevType = 0
 
                 Dim CustName As String = String.Empty
                 For ListIdx As Integer = 61 To 132
@@ -1245,11 +1245,12 @@ Public Class ControlRadioBLE
     ' Output:  none
     '##############################################################################################################################
     Private Sub TextBoxAddressPattern_TextChanged(sender As Object, e As EventArgs) Handles TextBoxAddressPattern.Leave
-        ' A mismatch, including an empty box, only warns and moves focus back; the steps below
-        ' still run.
+        ' A mismatch, including an empty box, warns and moves focus back; the steps below
+        ' still run only for an empty box, which clears the pattern.
         If Not Regex.IsMatch(TextBoxAddressPattern.Text, "^[a-fA-F0-9]+$") Then
             MessageBox.Show("BLE MAC Address can only have characters from A-F and 0-9", "Address format", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TextBoxAddressPattern.Focus()
+            If TextBoxAddressPattern.Text <> String.Empty Then Return
         End If
         If TextBoxAddressPattern.Text.Length > 12 Then
             MessageBox.Show("Address pattern cannot be more than 12 Characters")
