@@ -72,6 +72,9 @@ Public Class ControlRadioBLEApp
 
         de_konfig_buf9(33, FormMainTemplate.CurrentForm) = ComboBoxBLEApplicationBaseMode.SelectedIndex
 
+        For i As Integer = PanelBLEApplication.Controls.Count - 1 To 0 Step -1
+            PanelBLEApplication.Controls(i).Dispose()
+        Next
         PanelBLEApplication.Controls.Clear()
 
         Select Case ComboBoxBLEApplicationBaseMode.SelectedIndex
@@ -95,6 +98,7 @@ Public Class ControlRadioBLEApp
 
         Dim FormBLEDiagnostics As FormBLEDiagnosisvb = New FormBLEDiagnosisvb()
         FormBLEDiagnostics.ShowDialog()
+        FormBLEDiagnostics.Dispose()
 
     End Sub
 
