@@ -282,7 +282,7 @@ Public Class ControlRadioBLE
 
 
                 Dim DevName As String = ""
-                For AddrByte As Integer = 2 To 31
+                For AddrByte As Integer = 2 To 15
                     DevName = DevName + Chr(de_konfig_radio(count, AddrByte, FormMainTemplate.CurrentForm))
 
                 Next
@@ -487,7 +487,7 @@ Public Class ControlRadioBLE
 
                     'Read Device Name
                     Dim DevName As String = ""
-                    For AddrByte As Integer = 2 To 31
+                    For AddrByte As Integer = 2 To 15
                         DevName += Chr(de_konfig_radio(Count, AddrByte, FormMainTemplate.CurrentForm))
                     Next
 

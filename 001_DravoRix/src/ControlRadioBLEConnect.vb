@@ -47,13 +47,13 @@ Public Class ControlRadioBLEConnect
                     addr_typ = de_konfig_radio(i, 1, CurrentForm) + 1
                 End If
                 Dim mac As String = ""
-                For mc = 2 To 31
+                For mc = 2 To 15
                     mac &= Chr(de_konfig_radio(i, mc, CurrentForm))
                 Next
                 Dim pc As String = ""
 
                 ' pc holds bytes 32 to 43 and fills column 1, the Bluetooth address. mac holds
-                ' bytes 2 to 31 and fills the device name column. Cases 1 and 2 below write the
+                ' bytes 2 to 15 and fills the device name column. Cases 1 and 2 below write the
                 ' same ranges.
                 For mc = 32 To 43
                     pc &= Chr(de_konfig_radio(i, mc, CurrentForm))
@@ -72,7 +72,7 @@ Public Class ControlRadioBLEConnect
                 Dim devtyp As Integer
 
                 devtyp = de_konfig_radio(i, 48, CurrentForm)
-                DataGridViewBLEDeviceTable.Rows.Add(item_active, pc, mac, Addr_Type(addr_typ), pairing, Dev_Types_New(devtyp))
+                DataGridViewBLEDeviceTable.Rows.Add(item_active, pc, mac, If(addr_typ < Addr_Type.Length, Addr_Type(addr_typ), Addr_Type(0)), pairing, If(devtyp < Dev_Types_New.Length, Dev_Types_New(devtyp), Nothing))
 
 
                 ' Applies the locked or editable look to each new row and writes byte 0 back, so
@@ -140,6 +140,7 @@ Public Class ControlRadioBLEConnect
                         Dim macaddr_Cnt = 32
 
                         ' Text shorter than 12 characters ends in the error message below.
+                        If mac_new.Length <> 12 Then Throw New FormatException()
                         For mac_idx = 0 To 11
 
                             de_konfig_radio(e.RowIndex + 1, macaddr_Cnt, CurrentForm) = Asc(mac_new(mac_idx))
@@ -297,7 +298,7 @@ Public Class ControlRadioBLEConnect
                 ' dialog. Other types open nothing.
                 If i = 1 Then
 
-                    Dim frm As New FormRadioBLEDeviceConfiguration With {
+                    Using frm As New FormRadioBLEDeviceConfiguration With {
                         .DeviceIdx = rowIdx + 1,
                         .StartPosition = FormStartPosition.CenterParent
                     }
@@ -308,10 +309,11 @@ Public Class ControlRadioBLEConnect
                     Else
 
                     End If
+                    End Using
 
                     Exit For
                 ElseIf i = 3 Then  'DataEagleXTreme
-                    Dim frm As New FormBLEDEXtreme With {
+                    Using frm As New FormBLEDEXtreme With {
                         .DeviceIdx = rowIdx + 1,
                         .StartPosition = FormStartPosition.CenterParent
                     }
@@ -322,6 +324,7 @@ Public Class ControlRadioBLEConnect
                     Else
 
                     End If
+                    End Using
 
                 End If
 
