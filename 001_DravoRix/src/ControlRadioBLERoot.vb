@@ -116,10 +116,22 @@ Public Class ControlRadioBLERoot
             NumericUpDownConnectionScanWindow.Value = 30
         End Try
 
-        ' These three have no fallback, so a byte past the last list index throws out of Load.
-        ComboBoxBLERangeMode.SelectedIndex = de_konfig_buf9(21, FormMainTemplate.CurrentForm)
-        ComboBoxLLPDUType.SelectedIndex = de_konfig_buf9(22, FormMainTemplate.CurrentForm)
-        ComboBoxBLEInterfaceMode.SelectedIndex = de_konfig_buf9(23, FormMainTemplate.CurrentForm)
+        ' For these three, a byte past the last list index leaves the box as it was and nothing is
+        ' written back.
+        Try
+            ComboBoxBLERangeMode.SelectedIndex = de_konfig_buf9(21, FormMainTemplate.CurrentForm)
+        Catch ex As Exception
+        End Try
+
+        Try
+            ComboBoxLLPDUType.SelectedIndex = de_konfig_buf9(22, FormMainTemplate.CurrentForm)
+        Catch ex As Exception
+        End Try
+
+        Try
+            ComboBoxBLEInterfaceMode.SelectedIndex = de_konfig_buf9(23, FormMainTemplate.CurrentForm)
+        Catch ex As Exception
+        End Try
 
         ' The variable is reused for the role byte. Values 0 and 2 show Master and anything else
         ' shows Slave. The handler then stores the index, so 2 becomes 0 and every other value
