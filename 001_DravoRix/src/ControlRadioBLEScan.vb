@@ -123,7 +123,7 @@ Public Class ControlRadioBLEScan
 
             TextBoxAddressPattern.Text = String.Empty
 
-            For i = 0 To 29
+            For i = 0 To 11
                 TextBoxAddressPattern.Text = TextBoxAddressPattern.Text + Chr(de_konfig_buf9(66 + i, FormMainTemplate.CurrentForm))
             Next
 
@@ -169,7 +169,7 @@ Public Class ControlRadioBLEScan
                     Status = Status + Chr(de_konfig_radio(i, j, FormMainTemplate.CurrentForm))
                 Next
 
-                DataGridViewBLEDeviceFilterTable.Rows.Add(activated, DeviceName, Dev_Types_New(DeviceType), Status)
+                DataGridViewBLEDeviceFilterTable.Rows.Add(activated, DeviceName, Dev_Types_New(DeviceType), Nothing, Status)
                 ' Rows.Add does not raise CellValueChanged, so the column-0 handler is called
                 ' directly. It applies the read-only and grey styling for the row's active state.
                 ' The handler ignores sender.
@@ -269,13 +269,15 @@ Public Class ControlRadioBLEScan
     ''' <summary>
     ''' This runs on Leave. The text is cut to 12 characters and upper-cased, then stored as ASCII
     ''' in bytes 66–77. It is zero-terminated when shorter than 12. Empty text fails the pattern,
-    ''' because "+" needs at least one character.
+    ''' because "+" needs at least one character, but is still stored and clears the pattern; other
+    ''' text that fails is not stored.
     ''' </summary>
     Private Sub TextBoxAddressPattern_TextChanged(sender As Object, e As EventArgs) Handles TextBoxAddressPattern.Leave
 
         If Not System.Text.RegularExpressions.Regex.IsMatch(TextBoxAddressPattern.Text, "^[a-fA-F0-9]+$") Then
             MessageBox.Show("BLE MAC Address can only have characters from A-F and 0-9", "Address format", MessageBoxButtons.OK, MessageBoxIcon.Error)
             TextBoxAddressPattern.Focus()
+            If TextBoxAddressPattern.Text <> String.Empty Then Return
         End If
         If TextBoxAddressPattern.Text.Length > 12 Then
             MessageBox.Show("Address pattern cannot be more than 12 Characters")
