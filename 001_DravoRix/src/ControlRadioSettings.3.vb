@@ -145,7 +145,7 @@ Partial Public Class ControlRadioSettings
         End If
 
 
-        For i = 1 To 99
+        For i = i To 99
 
             ListPartnerAddress.Add(New DisplayValue(i.ToString(), i))
 
@@ -169,6 +169,8 @@ Partial Public Class ControlRadioSettings
             Me.ComboBoxRelais.Items.Add((i * 50).ToString() + " ms")
 
         Next
+
+        Try
 
         Me.ComboBoxRelais.SelectedIndex = de_konfig_buf1((27), CurrentForm)
 
@@ -232,7 +234,13 @@ Partial Public Class ControlRadioSettings
 
         End Select
 
+        Finally
+
+        Me.isLoading = False
+
         Me.ResumeDrawing()
+
+        End Try
 
 
     End Sub
@@ -461,7 +469,7 @@ Partial Public Class ControlRadioSettings
                                                   "",
                                                   address,
                                                   "",
-                                                  vbNull)
+                                                  Nothing)
 
             Me.DataGridViewRadioPartners.Height += partnerTableRowHeight
 
