@@ -37,7 +37,7 @@ Partial Public Class ControlRadioSettings
         For j = 13 To 24
             BLEtable = BLEtable + Chr(de_konfig_buf6(j, FormMainTemplate.CurrentForm))
         Next
-        If BLEtable <> "" Then
+        If BLEtable.Trim(Chr(0)) <> "" Then
             TextBoxStationMAC.Clear()
             TextBoxStationMAC.AppendText(BLEtable)
             TextBoxStationMAC.ReadOnly = True
@@ -628,7 +628,7 @@ Partial Public Class ControlRadioSettings
             If radioType = 1 Then
                 ' MAC and mode are written only for a row inside the configured partner count.
                 If updIdx >= 0 And updIdx < radioPartnerCount Then
-                    partnerMAC = Convert.ToString(DataGridViewRadioPartners.Rows(updIdx).Cells(7).Value)
+                    partnerMAC = Convert.ToString(DataGridViewRadioPartners.Rows(updIdx).Cells(7).Value).Trim().ToUpper()
                     If partnerMAC = StrMACFilterOff Then
                         partnerMAC = StrMACDeactivate
                     End If
