@@ -121,7 +121,7 @@ Partial Public Class ControlRadioSettings
                         If RP_Active Then
                             ' This row is active. Check address and MAC address value
                             RP_Addr = DataGridViewRadioPartners.Rows(i).Cells(6).Value
-                            RP_MAC = DataGridViewRadioPartners.Rows(i).Cells(7).Value.ToString.Trim
+                            RP_MAC = Convert.ToString(DataGridViewRadioPartners.Rows(i).Cells(7).Value).Trim
 
                             If (RP_Addr = 255 Or RP_MAC = StrMACDeactivate Or RP_MAC = String.Empty) Then
                                 RowCountSet(i) = 1 ' Flag this Row with warning = 1
@@ -590,7 +590,7 @@ Partial Public Class ControlRadioSettings
         Dim DPartnerAddress As Integer
         Dim DActive As Integer
 
-        DPartnerAddress = 0
+        DPartnerAddress = Convert.ToInt32(DataGridViewRadioPartners.Rows(e.RowIndex).Cells(6).Value) ' Partner address
 
         ' In VB, CInt(True) is -1 and CInt(False) is 0. So Not DActive is 0 (False) for an active
         ' row and -1 (True) for an inactive one. A Nothing cell converts to False, which means
