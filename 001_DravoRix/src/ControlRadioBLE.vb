@@ -300,7 +300,7 @@ Public Class ControlRadioBLE
                 End If
 
                 ' Pairing code is four bytes, big-endian: 00 00 04 D2 gives 1234.
-                Dim PairCode As Integer = de_konfig_radio(count, 44, FormMainTemplate.CurrentForm)
+                Dim PairCode As UInteger = de_konfig_radio(count, 44, FormMainTemplate.CurrentForm)
                 PairCode = (PairCode << 8) + de_konfig_radio(count, 45, FormMainTemplate.CurrentForm)
                 PairCode = (PairCode << 8) + de_konfig_radio(count, 46, FormMainTemplate.CurrentForm)
                 PairCode = (PairCode << 8) + de_konfig_radio(count, 47, FormMainTemplate.CurrentForm)
@@ -457,7 +457,7 @@ Public Class ControlRadioBLE
                     If (DevActive) Then Addr_Val = konfig_buf(1, FormMainTemplate.CurrentForm) + 1
 
                     ' Bytes 28 to 31 hold the pairing code, high byte first.
-                    Dim PairCode As Integer = konfig_buf(28, FormMainTemplate.CurrentForm)
+                    Dim PairCode As UInteger = konfig_buf(28, FormMainTemplate.CurrentForm)
                     PairCode = (PairCode << 8) + konfig_buf(29, FormMainTemplate.CurrentForm)
                     PairCode = (PairCode << 8) + konfig_buf(30, FormMainTemplate.CurrentForm)
                     PairCode = (PairCode << 8) + konfig_buf(31, FormMainTemplate.CurrentForm)
@@ -502,7 +502,7 @@ Public Class ControlRadioBLE
                     End If
 
 
-                    Dim PairCode As Integer = de_konfig_radio(Count, 44, FormMainTemplate.CurrentForm)
+                    Dim PairCode As UInteger = de_konfig_radio(Count, 44, FormMainTemplate.CurrentForm)
                     PairCode = (PairCode << 8) + de_konfig_radio(Count, 45, FormMainTemplate.CurrentForm)
                     PairCode = (PairCode << 8) + de_konfig_radio(Count, 46, FormMainTemplate.CurrentForm)
                     PairCode = (PairCode << 8) + de_konfig_radio(Count, 47, FormMainTemplate.CurrentForm)

@@ -62,7 +62,7 @@ Public Class ControlRadioBLEConnect
                 ' Mono raises CellValueChanged for Rows.Add, which would report them as invalid.
                 If Not System.Text.RegularExpressions.Regex.IsMatch(pc, "^[a-fA-F0-9]+$") Then pc = ""
 
-                Dim pairing As Integer
+                Dim pairing As UInteger
                 pairing = de_konfig_radio(i, 44, CurrentForm)
                 ' Bytes 44 to 47 form the pairing code big-endian, with 44 the highest. Example:
                 ' 0, 1, 226, 64 gives 123456.

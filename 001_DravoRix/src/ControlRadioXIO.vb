@@ -100,7 +100,7 @@ Public Class ControlRadioXIO
             ' shown here.
             x_konfig_buf(1, FormMainTemplate.CurrentForm) = 1
 
-            Dim y_pairing_code As Integer
+            Dim y_pairing_code As UInteger
             ' Bytes 28–31 are the code, high byte first. For example, bytes 0, 1, 226, 64 give
             ' 65536 + 57856 + 64 = 123456.
             y_pairing_code = x_konfig_buf(28, FormMainTemplate.CurrentForm)
@@ -217,7 +217,7 @@ Public Class ControlRadioXIO
                         ' FormatException on non-hex or odd-length input.
                         mac_address = mac_address.Trim().Replace(":", "").Replace("-", "")
 
-                        If mac_address.Length > 12 Then
+                        If mac_address.Length <> 12 Then
 
                             Throw New FormatException()
 
@@ -229,8 +229,8 @@ Public Class ControlRadioXIO
                         Dim x7 As Integer
                         x7 = 16
 
-                        ' If there are fewer than 12 digits, indexing fails here and the general
-                        ' Catch shows the same message.
+                        ' Exactly 12 digits are present here, since other lengths are rejected
+                        ' above.
                         For i7 As Integer = 0 To 11
 
                             ' The hex characters are stored as typed, not the parsed bytes.
