@@ -137,6 +137,7 @@ Public Class FormAddEditRadioPartner
             TextBoxPartnerMAC.Enabled = False
             TextBoxPartnerMAC.ReadOnly = True
             TextBoxPartnerMAC.Text = ControlRadioSettings.StrMACFilterOff
+            partnerMAC = ControlRadioSettings.StrMACFilterOff
         End If
     End Sub
 
