@@ -70,6 +70,7 @@ Public Class FormBLDeviceLibrary
             'Refresh device table
             Me.DataGridViewDeviceTable.Refresh()
         End If
+        FormAddBLDevice.Dispose()
     End Sub
     'Add a new bluetooth device to the library --------------------------------------------------------------------------------------
 
@@ -107,6 +108,8 @@ Public Class FormBLDeviceLibrary
 
         DeletedDevices = 0
         ' Only rows whose tick box is True match.
+        Me.DataGridViewDeviceTable.EndEdit()
+        Me.BindingContext(Me.BLDeviceLibrary).EndCurrentEdit()
         BLDeviceRows = Me.BLDeviceLibrary.Select("DeviceSelect = True")
         DeletedDevices = BLDeviceRows.Length
         If DeletedDevices = 0 Then
