@@ -29,6 +29,7 @@ Public Class FormBLEDiagnosisvb
     Private CurrentLogFileSize As Integer
     Private MaxLogFileSize As Integer
     Private logFileWriter As System.IO.StreamWriter
+    Private ReadOnly logLock As New Object
     Private CurrentLogFolderPath As String
     Private CurrentLogFileName As String
 
@@ -155,8 +156,7 @@ Public Class FormBLEDiagnosisvb
             ToggleSnifferButton(False)
         Else
             'Sniffer not active. Activate
-            ActivateSniffer()
-            ToggleSnifferButton(True)
+            If ActivateSniffer() Then ToggleSnifferButton(True)
         End If
     End Sub
 
@@ -170,6 +170,7 @@ Public Class FormBLEDiagnosisvb
                 ActivateDiagnosticMode()
             End If
         Catch ex As Exception
+            MessageBox.Show("Error when accessing the serial port", "Diagnostic mode error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
         End Try
 
     End Sub
@@ -378,8 +379,6 @@ Public Class FormBLEDiagnosisvb
 
 
         If ComboBoxRadioMode.SelectedIndex <> RadioModes.RADIO_MODE_DIAGNOSTIC Then
-            ' Also updates RadioMode through SelectedIndexChanged, since the index changes here.
-            ComboBoxRadioMode.SelectedIndex = RadioModes.RADIO_MODE_DIAGNOSTIC
             Dim [sByte] As Byte
             Dim wByte(4) As Byte
             wByte(0) = &HAA And &HFF
@@ -441,6 +440,8 @@ Public Class FormBLEDiagnosisvb
                         If stringRead.Contains("Ready") Then
                             ToggleDiagnosticButton(True)
                             DiagnosticStatus = True
+                            ' Also updates RadioMode through SelectedIndexChanged, since the index changes here.
+                            ComboBoxRadioMode.SelectedIndex = RadioModes.RADIO_MODE_DIAGNOSTIC
                             ButtonOpenUwTerminal.Enabled = True
                             BusyActive = True
                             Exit While
@@ -580,6 +581,8 @@ Public Class FormBLEDiagnosisvb
         Dim lineHeader As String
 
         Try
+            SyncLock logLock
+            If Not LoggingStatus Then Return
             If MaxLogFileSize <> 0 Then
                 If (CurrentLogFileSize >= MaxLogFileSize) Then
                     logFileWriter.Close()
@@ -620,6 +623,7 @@ Public Class FormBLEDiagnosisvb
             logFileWriter.Write(logstring)
 
             logFileWriter.Flush()
+            End SyncLock
         Catch ex As Exception
             MessageBox.Show("Error when writing log file", "Logging Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)
             DeactivateLogging()
@@ -681,11 +685,13 @@ Public Class FormBLEDiagnosisvb
 
     Private Sub DeactivateLogging()
         ' Cleared before the writer is closed so SerialDataHandler stops calling WriteToLog.
-        LoggingStatus = False
+        SyncLock logLock
+            LoggingStatus = False
 
-        If logFileWriter IsNot Nothing Then
-            logFileWriter.Close()
-        End If
+            If logFileWriter IsNot Nothing Then
+                logFileWriter.Close()
+            End If
+        End SyncLock
 
         ' Invoke is needed because WriteToLog calls this from the DataReceived worker thread after
         ' a write error.
