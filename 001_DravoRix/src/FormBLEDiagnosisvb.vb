@@ -67,8 +67,8 @@ Public Class FormBLEDiagnosisvb
                 Dim ScanStatus As String = ""
                 Dim ExitCounter As Integer = 0
                 ' Polls "at+dstat" until the reply contains "Ready". A "Busy" reply waits one
-                ' second and does not count as a failure. No reply, or any other reply, counts as
-                ' a failure, and the sixth failure ends the loop with diagnostics shown OFF.
+                ' second and then counts as a failure, as does no reply or any other reply; the
+                ' sixth failure ends the loop with diagnostics shown OFF.
                 While ScanStatus.Contains("Ready") = False
                     ScanStatus = ""
                     SerialInterface(FormMainTemplate.CurrentForm).Write("at+dstat" & vbCr)
@@ -96,6 +96,7 @@ Public Class FormBLEDiagnosisvb
                         ElseIf ScanStatus.Contains("Busy") Then
                             Threading.Thread.Sleep(1000)
                             'Wait and try again
+                            ExitCounter += 1
                         Else
                             'Invalid response. Increment error counter
                             ExitCounter += 1
@@ -419,8 +420,8 @@ Public Class FormBLEDiagnosisvb
 
                 stringRead = ""
                 ErrorCounter = 0
-                ' Same polling rule as in the Load handler: "Busy" waits a second without
-                ' counting, and six other failures give up with a message.
+                ' Same polling rule as in the Load handler: "Busy" waits a second, and six
+                ' failures give up with a message.
                 While (stringRead.Contains("Ready") = False)
                     stringRead = ""
                     SerialInterface(FormMainTemplate.CurrentForm).Write("at+dstat" & vbCr)
@@ -448,6 +449,7 @@ Public Class FormBLEDiagnosisvb
                         ElseIf stringRead.Contains("Busy") Then
                             Threading.Thread.Sleep(1000)
                             'Wait and try again
+                            ErrorCounter += 1
                         Else
                             'Invalid response. Increment error counter
                             ErrorCounter += 1

@@ -19,6 +19,7 @@ Public Class FormBLEDiagnostics
     Private CurrentLogFileSize As Integer
     Private MaxLogFileSize As Integer
     Private logFileWriter As StreamWriter
+    Private ReadOnly LogLock As New Object
     Private CurrentLogFolderPath As String
     Private CurrentLogFileName As String
 
@@ -118,6 +119,7 @@ Public Class FormBLEDiagnostics
 
                         ElseIf response.Contains("Busy") Then
                             Thread.Sleep(1000)  ' Allow functionality to complete execution
+                            threadTimerCounter += 1
                         Else
                             threadTimerCounter += 1
                         End If
@@ -192,8 +194,7 @@ Public Class FormBLEDiagnostics
             ToggleSnifferButton(False)
         Else
             ' Sniffer OFF, so turn ON and update UI
-            ActivateSniffer()
-            ToggleSnifferButton(True)
+            If ActivateSniffer() Then ToggleSnifferButton(True)
         End If
     End Sub
 
@@ -217,7 +218,7 @@ Public Class FormBLEDiagnostics
             End If
 
         Catch ex As Exception
-
+            MessageBox.Show("Error when changing Diagnostic mode: " & ex.Message, "Diagnostic mode error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -497,6 +498,7 @@ Public Class FormBLEDiagnostics
                             Exit While
                         ElseIf response.Contains("Busy") Then
                             Thread.Sleep(1000)  ' Allow functionality to complete execution
+                            threadTimerCounter += 1
                         Else
                             threadTimerCounter += 1
                         End If
@@ -594,7 +596,7 @@ Public Class FormBLEDiagnostics
             If threadTimerCounter > 5 Then
                 ToggleDiagnosticButton(False)
                 DiagnosticStatus = False
-                MessageBox.Show("Error when deactivating Diagnostic mode. Make sure the USB Cable is connected and Try again\n\n " & _
+                MessageBox.Show("Error when deactivating Diagnostic mode. Make sure the USB Cable is connected and Try again" & vbCrLf & vbCrLf & " " & _
                     "If problem persists, restart OBDALIX Wizard and the OBDALIX device.", "Diagnostic mode error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
@@ -640,6 +642,9 @@ Public Class FormBLEDiagnostics
 
     Private Sub WriteToLog(logstring As String)
         Try
+            SyncLock LogLock
+            ' Logging may have been turned off after SerialDataHandler read the flag
+            If Not LoggingStatus Then Exit Sub
 
             ' Check if current file size is above max size threshold
             If MaxLogFileSize <> 0 Then
@@ -690,6 +695,7 @@ Public Class FormBLEDiagnostics
             CurrentLogFileSize += System.Text.Encoding.ASCII.GetByteCount(logstring)
             logFileWriter.Write(logstring)
             logFileWriter.Flush()
+            End SyncLock
 
 
         Catch ex As Exception
@@ -762,7 +768,9 @@ Public Class FormBLEDiagnostics
         ' WriteToLog. Invoke is needed because this also runs from the error path of WriteToLog on
         ' the serial thread.
         LoggingStatus = False
-        If logFileWriter IsNot Nothing Then logFileWriter.Close()
+        SyncLock LogLock
+            If logFileWriter IsNot Nothing Then logFileWriter.Close()
+        End SyncLock
         ButtonToggleLogging.Invoke(Sub()
                                        ButtonToggleLogging.BackColor = Color.Red
                                        ButtonToggleLogging.Text = "Logging OFF"
