@@ -140,10 +140,10 @@ Public Class FormBackplaneConfigurevb
             ComboBoxModuleDevice.Items.Clear()
             ComboBoxModuleDevice.Enabled = False
 
-            ' Each size is two bytes, high byte first. The bytes 2, 0 give 512. A value above 1024
-            ' throws, and the Catch skips the rest of the setup.
-            NumericUpDownInputDataSize.Value = (CUShort(config(1, CurrentForm)) << 8) + CUShort(config(2, CurrentForm))
-            NumericUpDownOutputDataSize.Value = (CUShort(config(3, CurrentForm)) << 8) + CUShort(config(4, CurrentForm))
+            ' Each size is two bytes, high byte first. The bytes 2, 0 give 512. A value above the
+            ' box maximum is shown as that maximum.
+            NumericUpDownInputDataSize.Value = ClampToBox(NumericUpDownInputDataSize, (CUShort(config(1, CurrentForm)) << 8) + CUShort(config(2, CurrentForm)))
+            NumericUpDownOutputDataSize.Value = ClampToBox(NumericUpDownOutputDataSize, (CUShort(config(3, CurrentForm)) << 8) + CUShort(config(4, CurrentForm)))
             If config(5, CurrentForm) = 0 Then config(5, CurrentForm) = ModuleIdx + 1
             NumericUpDownModuleAddress.Value = config(5, CurrentForm)
             Dim _baudrate As Integer = (CUInt(config(6, CurrentForm)) << 24) + (CUInt(config(7, CurrentForm)) << 16) + (CUInt(config(8, CurrentForm)) << 8) + CUShort(config(9, CurrentForm))
@@ -152,11 +152,11 @@ Public Class FormBackplaneConfigurevb
 
             ComboBoxBaudrate.Enabled = False
 
-            ' The box accepts only 1000 to 10000 ms. A stored value outside that range throws
-            ' here.
+            ' The box accepts only 1000 to 10000 ms. A stored value outside that range is shown
+            ' as the nearest limit.
             Dim _timeoutMS = (CUShort(config(10, CurrentForm)) << 8) + CUShort(config(11, CurrentForm))
             If _timeoutMS = 0 Then _timeoutMS = 3000
-            NumericUpDownRXTimoutMS.Value = _timeoutMS
+            NumericUpDownRXTimoutMS.Value = ClampToBox(NumericUpDownRXTimoutMS, _timeoutMS)
             NumericUpDownRXTimoutMS.Enabled = False
             CheckBoxAutoConfig.Checked = True
             CheckBoxAutoConfig_CheckedChanged(Me, EventArgs.Empty)
@@ -167,6 +167,10 @@ Public Class FormBackplaneConfigurevb
 
         End Try
     End Sub
+
+    Private Function ClampToBox(box As NumericUpDown, value As Decimal) As Decimal
+        Return Math.Max(box.Minimum, Math.Min(box.Maximum, value))
+    End Function
 
     Private Sub CheckBoxAutoConfig_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBoxAutoConfig.CheckedChanged
         Try
