@@ -76,6 +76,11 @@ Public Class FormCANWhitelistAdd
                             Exit Sub
                         End If
 
+                        If id > CANIDMax Then
+                            MessageBox.Show("The entered ID cannot be greater than " & CANIDMaxStr)
+                            Exit Sub
+                        End If
+
                         ' Stored entries can carry flag bits (0x8000 and bit 31), so each entry is
                         ' masked with CANIDMax before comparing. For example, a stored 0x8123 with
                         ' CANIDMax 0x7FF compares as 0x123. Empty slots hold 0 and id is never 0
@@ -190,8 +195,20 @@ Public Class FormCANWhitelistAdd
                 Exit Sub
             End If
 
-            ' An IDMin of 0 marks an empty range slot. The loop ends at the first slot that
-            ' matches any case, so later slots are not examined once a match is found.
+            If id > CANIDMax Or idmax > CANIDMax Then
+                MessageBox.Show("The CAN IDs in range cannot be greater than " & CANIDMaxStr)
+                Exit Sub
+            End If
+
+            ' Single IDs are compared without flag bits. Empty slots hold 0 and never match.
+            If WhiteListCANIDs.Any(Function(x) (x And CANIDMax) >= id And (x And CANIDMax) <= idmax) Then
+                MessageBox.Show("The input range contains an ID that already exists in the whitelist")
+                Exit Sub
+            End If
+
+            ' An IDMin of 0 marks an empty range slot. Every slot is examined, and any conflict
+            ' ends the check before the whitelist is changed.
+            Dim replaceContained As Boolean = False
             For i = 0 To 15
                 If (WhiteListCANIDRanges(i).IDMin = 0) Then
                     Continue For
@@ -201,13 +218,9 @@ Public Class FormCANWhitelistAdd
                 ElseIf (id < WhiteListCANIDRanges(i).IDMin And WhiteListCANIDRanges(i).IDMax < idmax) = True Then
                     Dim result As DialogResult = MessageBox.Show("The input range: 0x" & id.ToString("X4") & " - 0x" & idmax.ToString("X4") & vbCrLf & vbCrLf & "is superset of" & vbCrLf & vbCrLf & "an existing range: 0x" & WhiteListCANIDRanges(i).IDMin.ToString("X4") & " - 0x" & WhiteListCANIDRanges(i).IDMax.ToString("X4") & vbCrLf & vbCrLf & "Would like to replace the existing range?", "Whitelist range", MessageBoxButtons.YesNo, MessageBoxIcon.Warning)
                     If result = DialogResult.Yes Then
-                        ' The replacement overwrites the contained range's slot in place instead
-                        ' of taking a new slot.
-                        WhiteListCANIDRanges(i).IDMin = id
-                        WhiteListCANIDRanges(i).IDMax = idmax
-                        Me.DialogResult = DialogResult.OK
-                        Me.Close()
-                        Exit Sub
+                        ' Contained ranges are cleared after every slot has been checked, and the
+                        ' input range then takes the first free slot.
+                        replaceContained = True
                     Else
                         Exit Sub
                     End If
@@ -219,6 +232,15 @@ Public Class FormCANWhitelistAdd
                     Exit Sub
                 End If
             Next
+
+            If replaceContained Then
+                For i = 0 To 15
+                    If WhiteListCANIDRanges(i).IDMin <> 0 And id < WhiteListCANIDRanges(i).IDMin And WhiteListCANIDRanges(i).IDMax < idmax Then
+                        WhiteListCANIDRanges(i).IDMin = 0
+                        WhiteListCANIDRanges(i).IDMax = 0
+                    End If
+                Next
+            End If
 
             'wihtelist RangeCan ID valid
             IDMinValue = id
