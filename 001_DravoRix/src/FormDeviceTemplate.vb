@@ -583,7 +583,7 @@ Public Class FormDeviceTemplate
         Try
             testPort(CurrentForm) = ComboBoxSerialPorts.SelectedItem
 
-            If Not testPort(CurrentForm) = " " Then
+            If testPort(CurrentForm) <> Nothing Then
                 ButtonConnect.Enabled = True
 
                 ' A loaded device tree is recognised by root text that contains the device name
@@ -594,6 +594,8 @@ Public Class FormDeviceTemplate
                     SerialInterface(CurrentForm).PortName = ComboBoxSerialPorts.SelectedItem
 
                 End If
+            ElseIf Not CheckBoxAutoCOMPort.Checked Then
+                ButtonConnect.Enabled = False
             End If
             ToolStripStatusLabelConnection.Text = "Please connect " & GlobalDeviceName & " to PC and press <Connect>"
         Catch ex As Exception
@@ -681,11 +683,15 @@ Public Class FormDeviceTemplate
                     ToolStripStatusLabelConnection.Text = "Scanning... "
                     Me.Update()
                     ScanAllSerialDevices()
-                    ' The dialog's SelectedIndex is used as an index into COMPorts, which relies
-                    ' on ScanAllSerialDevices adding its entries in COMPorts order.
+                    ' The port name is taken from the start of the selected entry, before the
+                    ' " -> " separator that ScanAllSerialDevices writes.
                     If FormSerialPortsTemplate.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
                         If FormSerialPortsTemplate.ComboBoxDESelection.SelectedIndex >= 0 Then
-                            ComboBoxSerialPorts.SelectedText = COMPorts(FormSerialPortsTemplate.ComboBoxDESelection.SelectedIndex, CurrentForm)
+                            Dim selectedEntry As String = FormSerialPortsTemplate.ComboBoxDESelection.SelectedItem.ToString()
+                            testPort(CurrentForm) = selectedEntry.Substring(0, selectedEntry.IndexOf(" -> "))
+                            ComboBoxSerialPorts.SelectedText = testPort(CurrentForm)
+                        Else
+                            testPort(CurrentForm) = Nothing
                         End If
                     Else
                         ' Cancel clears testPort, so the flow below reports that no device was
@@ -885,7 +891,7 @@ Public Class FormDeviceTemplate
 
             ' Blocks are read in a fixed order and each step needs the previous one to return 1.
             ' only_basicParameter is set True here only when the whole chain passes, but the
-            ' device-specific part below can still set it True or False.
+            ' device-specific part below can still set it False.
             If ReadConfiguration(1) = 1 Then
                 ToolStripProgressBarReadWriteProgress.Value = 1
 
@@ -996,11 +1002,7 @@ Public Class FormDeviceTemplate
                                     Exit For
                                 End If
                             Next
-                            ' This sets the flag back to True, so on this path the result depends
-                            ' only on the radio-select reads below and not on the 208..223 loop
-                            ' above.
                             If (de_konfig_buf6(0, CurrentForm) >= 49 And de_konfig_buf6(2, CurrentForm) >= 49 And de_konfig_buf6(3, CurrentForm) > 49) Or de_konfig_buf6(0, CurrentForm) > 49 Then
-                                only_basicParameter = True
                                 'Radioselect
                                 For j = 1 To 20
                                     ' Block 173 is read 20 times with the second argument running
@@ -1021,7 +1023,6 @@ Public Class FormDeviceTemplate
                         End If
                     Else : XTremeIO = True
 
-                        only_basicParameter = True
                         'Gateway for x-treme
 
                         If Not de_konfig_buf4(23, CurrentForm) = 0 Then
@@ -1046,11 +1047,9 @@ Public Class FormDeviceTemplate
                             'READ BT-Name
                             If ReadConfiguration(70) <> 0 Then
                                 ToolStripProgressBarReadWriteProgress.Value += 1
-                                only_basicParameter = True
                             Else : only_basicParameter = False
                             End If
                         End If
-                    Else : only_basicParameter = True
                     End If
                 End If
 
@@ -1063,11 +1062,9 @@ Public Class FormDeviceTemplate
                         'READ BT-Name
                         If ReadConfiguration(70) <> 0 Then
                             ToolStripProgressBarReadWriteProgress.Value += 1
-                            only_basicParameter = True
                         Else : only_basicParameter = False
                         End If
                     End If
-                Else : only_basicParameter = True
                 End If
             End If
 
@@ -1120,11 +1117,13 @@ Public Class FormDeviceTemplate
                 If SerialInterface(CurrentForm).BytesToRead >= 2 Then
                     ProcessSerial(2)
 
+                Else
+                    ShowMessageBox("Error", MsgBoxStyle.OkOnly)
+                    Exit Sub
                 End If
 
 
-                ' When fewer than two bytes arrived, ProcessSerial is skipped and de_rec still
-                ' holds the previous exchange.
+                ' The reply is checked only after ProcessSerial has filled de_rec.
                 If de_rec(0, CurrentForm) = &HAA And de_rec(1, CurrentForm) > 0 Then
                     ShowMessageBox("Flash Checksum: " & Hex(de_rec(1, CurrentForm)), MsgBoxStyle.OkOnly)
 
@@ -1597,7 +1596,8 @@ Public Class FormDeviceTemplate
                                                                         ElseIf de_konfig_buf1(30, CurrentForm) = 5 Then
                                                                             'x-treme Gateway
 
-                                                                            For j = 208 To 223
+                                                                            If Not de_konfig_buf4(23, CurrentForm) = 0 Then
+                                                                            For j = 208 To 215
 
                                                                                 If SendConfiguration(j) = 1 Then
                                                                                     ToolStripProgressBarReadWriteProgress.Value += 1
@@ -1606,6 +1606,7 @@ Public Class FormDeviceTemplate
                                                                                     Exit For
                                                                                 End If
                                                                             Next
+                                                                            End If
 
                                                                         End If
 
@@ -1990,6 +1991,11 @@ Public Class FormDeviceTemplate
                     End If
                 End If
             End If
+
+            Try
+                SerialInterface(CurrentForm).Close()
+            Catch ex As Exception
+            End Try
         End If
     End Sub
 
