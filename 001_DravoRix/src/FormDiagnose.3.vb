@@ -51,56 +51,67 @@ Partial Public Class FormDiagnose
             ' are reached by the loops below.
             For Each tb As Control In Me.Controls
                 If TypeOf tb Is TextBox Then
+                    RemoveHandler tb.TextChanged, AddressOf tb_TextChanged
                     AddHandler tb.TextChanged, AddressOf tb_TextChanged
                 End If
             Next
             For Each tb As Control In GB_Basic.Controls
                 If TypeOf tb Is TextBox Then
+                    RemoveHandler tb.TextChanged, AddressOf tb_TextChanged
                     AddHandler tb.TextChanged, AddressOf tb_TextChanged
                 End If
             Next
             For Each tb As Control In GB_DX.Controls
                 If TypeOf tb Is TextBox Then
+                    RemoveHandler tb.TextChanged, AddressOf tb_TextChanged
                     AddHandler tb.TextChanged, AddressOf tb_TextChanged
                 End If
             Next
             For Each tb As Control In GB_INITS.Controls
                 If TypeOf tb Is TextBox Then
+                    RemoveHandler tb.TextChanged, AddressOf tb_TextChanged
                     AddHandler tb.TextChanged, AddressOf tb_TextChanged
                 End If
             Next
             For Each tb As Control In GB_IP.Controls
                 If TypeOf tb Is TextBox Then
+                    RemoveHandler tb.TextChanged, AddressOf tb_TextChanged
                     AddHandler tb.TextChanged, AddressOf tb_TextChanged
                 End If
             Next
             For Each tb As Control In GB_PN_NAMES.Controls
                 If TypeOf tb Is TextBox Then
+                    RemoveHandler tb.TextChanged, AddressOf tb_TextChanged
                     AddHandler tb.TextChanged, AddressOf tb_TextChanged
                 End If
             Next
             For Each tb As Control In GB_RADIO.Controls
                 If TypeOf tb Is TextBox Then
+                    RemoveHandler tb.TextChanged, AddressOf tb_TextChanged
                     AddHandler tb.TextChanged, AddressOf tb_TextChanged
                 End If
             Next
             For Each tb As Control In GB_RADIO_RET.Controls
                 If TypeOf tb Is TextBox Then
+                    RemoveHandler tb.TextChanged, AddressOf tb_TextChanged
                     AddHandler tb.TextChanged, AddressOf tb_TextChanged
                 End If
             Next
             For Each tb As Control In GB_REQ.Controls
                 If TypeOf tb Is TextBox Then
+                    RemoveHandler tb.TextChanged, AddressOf tb_TextChanged
                     AddHandler tb.TextChanged, AddressOf tb_TextChanged
                 End If
             Next
             For Each tb As Control In GB_RES.Controls
                 If TypeOf tb Is TextBox Then
+                    RemoveHandler tb.TextChanged, AddressOf tb_TextChanged
                     AddHandler tb.TextChanged, AddressOf tb_TextChanged
                 End If
             Next
             For Each tb As Control In GB_Statemachine.Controls
                 If TypeOf tb Is TextBox Then
+                    RemoveHandler tb.TextChanged, AddressOf tb_TextChanged
                     AddHandler tb.TextChanged, AddressOf tb_TextChanged
                 End If
             Next
@@ -112,7 +123,7 @@ Partial Public Class FormDiagnose
             End If
 
         Catch ex As Exception
-
+            ShowMessageBox(ex.Message, MsgBoxStyle.OkOnly, "")
         End Try
     End Sub
 
