@@ -36,6 +36,7 @@ Partial Public Class FormDiagnose
                 ' page, then advances Page, skipping unchecked pages. Application.DoEvents
                 ' keeps the form responsive while it cycles.
                 While sent = False
+                    If CheckedListBox1.CheckedItems.Count = 0 And reset_counters = False And send_zone = False Then Exit Sub
 
                     ' Page changes only at the skip, the page 10 step and the increment after
                     ' these checks. So at most one page request is sent per pass.
@@ -438,7 +439,8 @@ Partial Public Class FormDiagnose
             Else
                 retries -= 1
             End If
-
+        Finally
+            client.Close()
         End Try
 
     End Sub
