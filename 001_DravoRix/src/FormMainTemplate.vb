@@ -16,6 +16,8 @@ Public Class FormMainTemplate
 
     Private _filename(10) As String
 
+    Private _quickSave As Boolean = False
+
     Public OpenFileFilter As String
     Public SaveFileFilter As String
 
@@ -299,11 +301,11 @@ Public Class FormMainTemplate
         md5Hasher = New System.Security.Cryptography.MD5CryptoServiceProvider
 
         SaveFileDialog.Filter = SaveFileFilter
-        If SaveFileDialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
+        If _quickSave OrElse SaveFileDialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
             Dim offset As Integer
             Dim offset1 As Integer
             ToolStripStatusLabel.Text = "Saving ..."
-            _filename(CurrentForm) = SaveFileDialog.FileName
+            If Not _quickSave Then _filename(CurrentForm) = SaveFileDialog.FileName
             For i As Integer = 0 To 40
                 b_konfig_buf1(i) = de_konfig_buf1(i, CurrentForm)
                 b_buffer(i) = de_konfig_buf1(i, CurrentForm)
@@ -476,6 +478,11 @@ Public Class FormMainTemplate
         Next
     End Sub
 
+    Private Function IsExtendedLayout() As Boolean
+        Dim os_name As String = Chr(de_konfig_buf1(6, CurrentForm)) & Chr(de_konfig_buf1(7, CurrentForm)) & Chr(de_konfig_buf1(8, CurrentForm)) & Chr(de_konfig_buf1(9, CurrentForm))
+        Return (de_konfig_buf4(28, CurrentForm) >= 49 And de_konfig_buf4(29, CurrentForm) >= 55) Or (os_name = "7050") Or (os_name = "2730")
+    End Function
+
     Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
         Dim b_konfig_buf1(40) As Byte
         Dim b_konfig_buf2(40) As Byte
@@ -489,7 +496,14 @@ Public Class FormMainTemplate
         Dim md5Hasher As System.Security.Cryptography.MD5CryptoServiceProvider
         md5Hasher = New System.Security.Cryptography.MD5CryptoServiceProvider
 
-        If Not _filename(CurrentForm) = Nothing Then
+        If Not _filename(CurrentForm) = Nothing AndAlso IsExtendedLayout() Then
+            _quickSave = True
+            Try
+                Call SaveAsToolStripMenuItem_Click(Me, EventArgs.Empty)
+            Finally
+                _quickSave = False
+            End Try
+        ElseIf Not _filename(CurrentForm) = Nothing Then
             ToolStripStatusLabel.Text = "Saving ..."
             For i As Integer = 0 To 40
                 b_konfig_buf1(i) = de_konfig_buf1(i, CurrentForm)
@@ -589,7 +603,14 @@ Public Class FormMainTemplate
         Dim md5Hasher As System.Security.Cryptography.MD5CryptoServiceProvider
         md5Hasher = New System.Security.Cryptography.MD5CryptoServiceProvider
 
-        If Not _filename(CurrentForm) = Nothing Then
+        If Not _filename(CurrentForm) = Nothing AndAlso IsExtendedLayout() Then
+            _quickSave = True
+            Try
+                Call SaveAsToolStripMenuItem_Click(Me, EventArgs.Empty)
+            Finally
+                _quickSave = False
+            End Try
+        ElseIf Not _filename(CurrentForm) = Nothing Then
             ToolStripStatusLabel.Text = "Saving ..."
             For i As Integer = 0 To 40
                 b_konfig_buf1(i) = de_konfig_buf1(i, CurrentForm)
@@ -741,6 +762,7 @@ Public Class FormMainTemplate
                 Next
 
                 sr.Flush()
+                sr.Close()
             End If
         End If
     End Sub
