@@ -180,7 +180,7 @@ Public Class FormRadioBLEDeviceConfiguration
                 End While
 
 
-                If "".Equals(str.Trim) Then
+                If "".Equals(str.Replace(Chr(0), "").Trim) Then
                     Me.Text = "<noname>"
                 Else
                     Me.Text = str
@@ -189,7 +189,7 @@ Public Class FormRadioBLEDeviceConfiguration
                 ' The title becomes "name - mac", replacing the designer's text.
                 Me.Text = Me.Text & " - "
 
-                If "".Equals(str2.Trim) Then
+                If "".Equals(str2.Replace(Chr(0), "").Trim) Then
                     Me.Text = Me.Text & "<nomac>"
                 Else
                     Me.Text = Me.Text & str2
@@ -279,6 +279,7 @@ Public Class FormRadioBLEDeviceConfiguration
                 ' Gives you a fixed byte array which contains the address bytes.
                 ' The length is always six under normal conditions
                 Dim bytes() As Byte = address.GetAddressBytes()
+                If bytes.Length <> 6 Then Throw New System.FormatException()
 
                 Dim b As Integer = 16
 
@@ -325,6 +326,7 @@ Public Class FormRadioBLEDeviceConfiguration
     Private Sub ButtonReadGATTTable_Click(sender As Object, e As EventArgs)
         Dim frm As New BluetoothGATTTable
         Dim rtn As DialogResult = frm.ShowDialog()
+        frm.Dispose()
         If (rtn = DialogResult.OK) Then
 
             'Die Settings wurden geladen
@@ -381,8 +383,13 @@ Public Class FormRadioBLEDeviceConfiguration
                         DataGridViewStartup.Rows(e.RowIndex).Cells(1).Value = str
                     End If
 
-                    Buff(Ix + 1, FormMainTemplate.CurrentForm) = (UInt16.Parse(str) >> 8) And &HFF
-                    Buff(Ix + 2, FormMainTemplate.CurrentForm) = (UInt16.Parse(str) And &HFF)
+                    Dim handle1 As UInt16
+                    If UInt16.TryParse(CStr(str), handle1) Then
+                        Buff(Ix + 1, FormMainTemplate.CurrentForm) = (handle1 >> 8) And &HFF
+                        Buff(Ix + 2, FormMainTemplate.CurrentForm) = (handle1 And &HFF)
+                    Else
+                        ShowMessageBox("Invalid Handle", MsgBoxStyle.Exclamation, "Invalid Handle")
+                    End If
 
                 Case 2  ' value text
                     Dim str As Object = DataGridViewStartup.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
@@ -491,6 +498,7 @@ Public Class FormRadioBLEDeviceConfiguration
 
             End If
         Catch ex As Exception
+            ShowMessageBox("Invalid Value", MsgBoxStyle.Exclamation, "Invalid Value")
         End Try
 
     End Sub
@@ -556,6 +564,7 @@ Public Class FormRadioBLEDeviceConfiguration
                 End Select
             End If
         Catch ex As Exception
+            ShowMessageBox("Invalid Value", MsgBoxStyle.Exclamation, "Invalid Value")
         End Try
 
 
