@@ -44,6 +44,7 @@ Public Class FormRadioDiagnostics
     Private MaxLogFilePeriod As TimeSpan
 
     Private logFileWriter As StreamWriter
+    Private LogWriterLock As New Object
     Private CurrentLogFolderPath As String
     Private CurrentLogFileName As String
     Private CurrentLogFileTime As DateTime
@@ -161,7 +162,7 @@ Public Class FormRadioDiagnostics
         RSSIYAxis.DisableAnimations = True
         RSSIYAxis.MinValue = RSSIYAxisMin
         RSSIYAxis.Title = "RSSI (dBm)"
-        RSSIYAxis.MinValue = -120
+        RSSIYAxis.MinValue = RSSIYAxisMin
         RSSIYAxis.Position = AxisPosition.RightTop
         RSSIYAxis.DisableAnimations = True
         RSSIYAxis.Unit = 1
@@ -428,7 +429,7 @@ Public Class FormRadioDiagnostics
 
             ' Compares version characters 0, 1 and 3 by ASCII code; 49, 55 and 52 are the digits
             ' 1, 7 and 4.
-            If (Asc(DeviceVersion(0)) >= 49 And Asc(DeviceVersion(1)) >= 55 And Asc(DeviceVersion(3)) >= 52) Or (Asc(DeviceVersion(0)) >= 49 And Asc(DeviceVersion(1)) >= 8) Then 'version ge 1.7.4
+            If (Asc(DeviceVersion(0)) >= 49 And Asc(DeviceVersion(1)) >= 55 And Asc(DeviceVersion(3)) >= 52) Or (Asc(DeviceVersion(0)) >= 49 And Asc(DeviceVersion(1)) >= 56) Or Asc(DeviceVersion(0)) > 49 Then 'version ge 1.7.4
                 ' Zero in this byte is shown as Master. Any other value is treated as slave, and
                 ' the test stays disabled.
                 If de_konfig_buf1(5, FormMainTemplate.CurrentForm) = 0 Then
@@ -513,6 +514,7 @@ Public Class FormRadioDiagnostics
                 ButtonStopRadioTest_Click(Me, EventArgs.Empty)
 
                 IsThreadActive = False
+                If LoggingStatus Then DeactivateLogging()
                 FormMainTemplate.CurrentForm = TempCurrentForm
 
                 If SerialInterface(0) IsNot Nothing Then
@@ -852,6 +854,7 @@ Public Class FormRadioDiagnostics
                 ' On a wrong or missing reply RadioTestStatus keeps its value and the buttons stay
                 ' as they were.
                 RadioTestStatus = False
+                IsThreadActive = False
             Else
                 Throw New Exception
             End If
@@ -953,28 +956,32 @@ Public Class FormRadioDiagnostics
 
     Private Sub WriteToLog(ByVal logstring As String)
         Try
-            If LoggingMode = LoggingModes.LOG_MODE_FILE Or LoggingMode = LoggingModes.LOG_MODE_FILE_LIVE Then
+            SyncLock LogWriterLock
+                If LoggingStatus = False Then Exit Sub
 
-                ' The age is checked only when a line is written, and only changes are written, so
-                ' a file can run past the period by the gap to the next change. The new file
-                ' starts with a full sample because IsFirstLogEntry is set again.
-                If Now - CurrentLogFileTime > MaxLogFilePeriod Then
-                    logFileWriter.Close()
+                If LoggingMode = LoggingModes.LOG_MODE_FILE Or LoggingMode = LoggingModes.LOG_MODE_FILE_LIVE Then
 
-                    CurrentLogFileSize = 0
+                    ' The age is checked only when a line is written, and only changes are written, so
+                    ' a file can run past the period by the gap to the next change. The new file
+                    ' starts with a full sample because IsFirstLogEntry is set again.
+                    If Now - CurrentLogFileTime > MaxLogFilePeriod Then
+                        logFileWriter.Close()
 
-                    CurrentLogFileTime = Now
+                        CurrentLogFileSize = 0
 
-                    IsFirstLogEntry = True
+                        CurrentLogFileTime = Now
 
-                    logFileWriter = New StreamWriter(CurrentLogFolderPath & "\" & "RadioTest_" & CurrentLogFileTime.ToString("yyyy_MM_dd_HH_mm_ss") & ".rdd", False)
+                        IsFirstLogEntry = True
+
+                        logFileWriter = New StreamWriter(CurrentLogFolderPath & "\" & "RadioTest_" & CurrentLogFileTime.ToString("yyyy_MM_dd_HH_mm_ss") & ".rdd", False)
+                    End If
                 End If
-            End If
 
-            logFileWriter.Write(logstring)
-            ' Flushed on every line, so the file is complete up to the last write if the program
-            ' stops.
-            logFileWriter.Flush()
+                logFileWriter.Write(logstring)
+                ' Flushed on every line, so the file is complete up to the last write if the program
+                ' stops.
+                logFileWriter.Flush()
+            End SyncLock
         Catch ex As Exception
 
             ' WriteToLog runs on the updater thread, so this message box and DeactivateLogging are
@@ -987,11 +994,13 @@ Public Class FormRadioDiagnostics
 
     Private Sub DeactivateLogging()
 
-        LoggingStatus = False
+        SyncLock LogWriterLock
+            LoggingStatus = False
 
-        If logFileWriter IsNot Nothing Then
-            logFileWriter.Close()
-        End If
+            If logFileWriter IsNot Nothing Then
+                logFileWriter.Close()
+            End If
+        End SyncLock
 
         ' DeactivateLogging is called both from the UI and from the updater thread, so control
         ' changes go through Invoke.
@@ -1011,7 +1020,7 @@ Public Class FormRadioDiagnostics
             ComboBoxLoggingMode.Enabled = True
         Else
             ActivateLogging()
-            ComboBoxLoggingMode.Enabled = False
+            ComboBoxLoggingMode.Enabled = Not LoggingStatus
         End If
     End Sub
 
@@ -1206,8 +1215,9 @@ Public Class FormRadioDiagnostics
                 End If
 
                 ChartModel.Clear() ' Clear current model and load from file
+                LastDiag = New DiagDataSet
 
-                Dim LogFileReader As New StreamReader(fullFilePath)
+                Using LogFileReader As New StreamReader(fullFilePath)
 
                 Dim LogParts() As String
                 Dim LogData As DiagDataSet
@@ -1268,6 +1278,7 @@ Public Class FormRadioDiagnostics
                 ElseIf LogFileLength.Hours >= 4 Then
                     CartesianChartPacketLoss.AxisX(0).Separator.Step = TimeSpan.FromHours(1).Ticks
                 End If
+                End Using
 
             End If
 
