@@ -15,13 +15,14 @@ Public Class FormSerialPortsTemplate
 
             LabelChooseDataeagle.Text = "Devices found. Please choose:"
             TextBox1.Text = CStr(COMPortsCnt(FormMainTemplate.CurrentForm))
+
+
+        Catch ex As Exception
+        Finally
             ButtonOK.Enabled = False
             ' OK stays disabled until a device is picked; its DialogResult tells the caller OK was
             ' confirmed.
             ButtonOK.DialogResult = DialogResult.OK
-
-
-        Catch ex As Exception
         End Try
 
     End Sub
