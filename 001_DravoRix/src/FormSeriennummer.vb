@@ -191,6 +191,9 @@ Public Class FormSeriennummer
 
                 If (SerialInterface(FormMainTemplate.CurrentForm).BytesToRead >= 2) Then
                     ProcessSerial(2, False)
+                Else
+                    ShowMessageBox("Error", vbOKOnly, "")
+                    Return
                 End If
 
                 If ((de_rec(0, FormMainTemplate.CurrentForm) = 170) And (de_rec(1, FormMainTemplate.CurrentForm) = 16)) Then
@@ -216,7 +219,7 @@ Public Class FormSeriennummer
             End If
 
         Catch ex As Exception
-
+            ShowMessageBox("Error", vbOKOnly, "")
         End Try
 
     End Sub
