@@ -382,6 +382,7 @@ Public Class SONDERMENUE
                 Dim ax2 As Integer = 1
                 If de_konfig_buf1(7, FormMainTemplate.CurrentForm) = 55 Then
                     If de_konfig_buf1(8, FormMainTemplate.CurrentForm) = 50 Then ' Promag Special
+                        If Not IsHexText(TB_Bluetoothnr.Text) Then Throw New FormatException()
                         For ia As Integer = 0 To 11 Step 2
                             Dim hx1 As String = ""
                             ' Two characters form one byte: "3E" is read as &h3E = 62. It is
@@ -430,6 +431,7 @@ Public Class SONDERMENUE
                     If de_konfig_buf1(8, FormMainTemplate.CurrentForm) = 50 Then ' Promag Special
                         ' ax2 starts at 11, so the six pairs go to bytes 11 to 16, the same bytes
                         ' Load shows here.
+                        If Not IsHexText(TextBox1.Text) Then Throw New FormatException()
                         For ia As Integer = 0 To 11 Step 2
                             Dim hx1 As String = ""
                             hx1 = TextBox1.Text(ia) & TextBox1.Text(ia + 1)
@@ -474,6 +476,7 @@ Public Class SONDERMENUE
                 If de_konfig_buf1(7, FormMainTemplate.CurrentForm) = 55 Then
                     If de_konfig_buf1(8, FormMainTemplate.CurrentForm) = 50 Then ' Promag Special
                         ' The six pairs go to bytes 21 to 26.
+                        If Not IsHexText(TextBox2.Text) Then Throw New FormatException()
                         For ia As Integer = 0 To 11 Step 2
                             hx1 = TextBox2.Text(ia) & TextBox2.Text(ia + 1)
                             de_konfig_buf8(ax2, FormMainTemplate.CurrentForm) = CByte(Val("&h" & hx1))
@@ -522,6 +525,7 @@ Public Class SONDERMENUE
                         ' Reading starts at character 2 because the first two characters are the
                         ' message counter from byte 31. The counter is shown but not written back;
                         ' the remaining 10 digits go to bytes 41 to 45.
+                        If Not IsHexText(TextBox3.Text) Then Throw New FormatException()
                         For ia As Integer = 2 To 11 Step 2
                             hx1 = TextBox3.Text(ia) & TextBox3.Text(ia + 1)
                             de_konfig_buf8(ax2, FormMainTemplate.CurrentForm) = CByte(Val("&h" & hx1))
@@ -690,4 +694,9 @@ Public Class SONDERMENUE
         End Try
         SONDERMENUE_Load(Me, System.EventArgs.Empty)
     End Sub
+
+    Private Function IsHexText(text As String) As Boolean
+        Dim hv As Long
+        Return Long.TryParse(text, System.Globalization.NumberStyles.HexNumber, System.Globalization.CultureInfo.InvariantCulture, hv)
+    End Function
 End Class
