@@ -96,7 +96,7 @@ Public Class DeviceWindowTests
         End Using
     End Sub
 
-    ''' <summary>Save as writes the buffers and their MD5 to a .cfg file; Open reads it into a new window with its tree, and a changed byte gives "File is corrupt".</summary>
+    ''' <summary>Save as, and then Save, write the buffers and their MD5 to a .cfg file; Open reads it into a new window with its tree, and a changed byte gives "File is corrupt".</summary>
     <Fact>
     Public Sub SaveAsAndOpenRoundTripAndACorruptFileIsRefused()
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "DeviceWindowTests.cfg")
@@ -112,9 +112,11 @@ Public Class DeviceWindowTests
             de_konfig_funk8(100, 1) = &H42
             de_konfig_tbus5(200, 1) = &H43
             main.SaveAsToolStripMenuItem.PerformClick()
+            de_konfig_funk8(100, 1) = &H44
+            main.SaveToolStripButton.PerformClick()
             main.OpenToolStripMenuItem.PerformClick()
             Application.DoEvents()
-            Assert.Equal(&H42, CInt(de_konfig_funk8(100, 2)))
+            Assert.Equal(&H44, CInt(de_konfig_funk8(100, 2)))
             Assert.Equal(&H43, CInt(de_konfig_tbus5(200, 2)))
             Dim opened = CType(main.MdiChildren.Single(Function(f) f.Text.StartsWith("DeviceWindowTests.cfg")), FormDeviceTemplate)
             Assert.StartsWith("Dataeagle X-treme IO 2730 Master(", Render(opened.TreeViewDevice.Nodes))

@@ -140,15 +140,19 @@ Public Class PageTests
 
     ''' <summary>Intern only (the "Gateway" node).</summary>
     <Fact>
-    Public Sub GatewayShowsTheFieldbusAndStoresABackplaneSlot()
+    Public Sub GatewayShowsTheFieldbusAndRoutingAndStoresABackplaneSlot()
         Blank()
         de_konfig_buf1(16, 1) = 14
+        de_konfig_buf4(1, 1) = &H83 ' mode &H80 with the targets FB and TBUS 1
         Using host As New Form
             Dim page = Open(Of ControlGateway)(host)
             Assert.Equal(3, page.ComboBoxFieldbusType.SelectedIndex)
+            Assert.Equal(1, page.ComboBoxDataMappingMode.SelectedIndex)
+            Assert.True(page.CheckBoxRadio2FB.Checked And page.CheckBoxRadio2TBUS1.Checked)
             page.ComboBoxBackplaneSlot5.SelectedIndex = 4
         End Using
         Assert.Equal(4, de_konfig_buf4(21, 1))
+        Assert.Equal(&H83, de_konfig_buf4(1, 1))
     End Sub
 
     <Fact>
