@@ -566,4 +566,17 @@ Public Class RadioTests
             End Using
         End Using
     End Sub
+
+    ' ---- ControlAmberWireless ----
+
+    ''' <summary>An 869 MHz page whose stored channel is the invalid channel 0 warns and stores channel 1.</summary>
+    <Fact>
+    Public Sub AmberPageReplacesAStoredInvalidChannel()
+        ClearSlot()
+        de_konfig_buf1(7, 1) = &H33 : de_konfig_buf1(8, 1) = &H33
+        Using answers As New ModalAnswer(Close), window = Host(New ControlAmberWireless)
+            Assert.Equal({"Channel Invalid"}, answers.Titles)
+        End Using
+        Assert.Equal(1, CInt(de_konfig_buf1(0, 1)))
+    End Sub
 End Class
