@@ -13,5 +13,5 @@ mono stubs/DeviceStandIn/bin/Debug/net48/DeviceStandIn.exe "$link" "$device" &
 standin=$!
 trap 'kill $standin 2>/dev/null; rm -f "$link"' EXIT
 export LD_PRELOAD=$PWD/stubs/pty/ptyshim.so MONO_IOMAP=all FONTCONFIG_FILE=$PWD/fonts.conf
-exe=002_DATAEAGLEWizard/src/bin/Debug/net48/DATAEAGLEWizard.exe
+exe=DATAEAGLEWizard/src/bin/Debug/net48/DATAEAGLEWizard.exe
 if [ -n "${DISPLAY:-}" ]; then mono "$exe"; else xvfb-run -a -s "-screen 0 1600x1000x24" mono "$exe"; fi
