@@ -82,7 +82,7 @@ Public Class ControlAdvancedEthernet
         End Try
     End Sub
 
-    Private Sub TB_SubnetMask_TextChanged(sender As Object, e As EventArgs) Handles TB_SubnetMask.Leave
+    Private Sub TB_SubnetMask_Leave(sender As Object, e As EventArgs) Handles TB_SubnetMask.Leave
         Try
 
 
@@ -112,7 +112,7 @@ Public Class ControlAdvancedEthernet
         End Try
     End Sub
 
-    Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles TextBox2.Leave
+    Private Sub TextBox2_Leave(sender As Object, e As EventArgs) Handles TextBox2.Leave
         Try
 
 

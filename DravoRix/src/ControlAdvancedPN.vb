@@ -284,7 +284,7 @@ Public Class ControlAdvancedPN
     ''' This handler is bound to Leave, so the rate reaches byte 6 only when focus leaves the
     ''' control, not on each arrow click.
     ''' </summary>
-    Private Sub NumericUpDownCyclicOutputRate_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownCyclicOutputRate.Leave
+    Private Sub NumericUpDownCyclicOutputRate_Leave(sender As Object, e As EventArgs) Handles NumericUpDownCyclicOutputRate.Leave
         de_konfig_buf4(6, FormMainTemplate.CurrentForm) = Convert.ToByte(NumericUpDownCyclicOutputRate.Value)
     End Sub
 

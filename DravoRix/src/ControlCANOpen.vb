@@ -30,7 +30,7 @@ Public Class ControlCANOpen
                 ComboBoxCANOpenBaudrate.SelectedIndex = 0
                 ' Setting index 0 already stores the baud index in bytes 4..7, and this call
                 ' stores the node ID, so the defaults land in the buffer and not just on screen.
-                NumericUpDownCANOpenNodeID_ValueChanged(vbNull, System.EventArgs.Empty)
+                NumericUpDownCANOpenNodeID_Leave(vbNull, System.EventArgs.Empty)
             End If
 
             NumericUpDownCANOpenInputSize.Value() = CInt(Convert.ToInt16(de_konfig_buf2(0, FormMainTemplate.CurrentForm)) << 8 Or
@@ -46,7 +46,7 @@ Public Class ControlCANOpen
     ''' <summary>
     ''' Runs on Leave, not ValueChanged, so the buffer changes only when focus leaves the box.
     ''' </summary>
-    Private Sub NumericUpDownCANOpenNodeID_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownCANOpenNodeID.Leave
+    Private Sub NumericUpDownCANOpenNodeID_Leave(sender As Object, e As EventArgs) Handles NumericUpDownCANOpenNodeID.Leave
         Try
             ' Bytes 0..3 hold the value high byte first, e.g. 127 gives 0, 0, 0, 127.
             de_konfig_buf8(0, FormMainTemplate.CurrentForm) = (NumericUpDownCANOpenNodeID.Value >> 24) And 255
@@ -73,7 +73,7 @@ Public Class ControlCANOpen
         de_konfig_buf2(1, FormMainTemplate.CurrentForm) = (NumericUpDownCANOpenInputSize.Value) And 255
     End Sub
 
-    Private Sub NumericUpDownCANOpenOutputSize_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownCANOpenOutputSize.Leave
+    Private Sub NumericUpDownCANOpenOutputSize_Leave(sender As Object, e As EventArgs) Handles NumericUpDownCANOpenOutputSize.Leave
         de_konfig_buf2(2, FormMainTemplate.CurrentForm) = (NumericUpDownCANOpenOutputSize.Value >> 8) And 255
         de_konfig_buf2(3, FormMainTemplate.CurrentForm) = (NumericUpDownCANOpenOutputSize.Value) And 255
     End Sub

@@ -360,7 +360,7 @@ Public Class ControlEthernetIP
     ''' <summary>
     ''' Runs on Leave like the input size handler and fills bytes 2-3.
     ''' </summary>
-    Private Sub NumericUpDownEIPOutputSize_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles NumericUpDownEIPOutputSize.Leave
+    Private Sub NumericUpDownEIPOutputSize_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles NumericUpDownEIPOutputSize.Leave
         de_konfig_buf2(2, CurrentForm) = CType((Convert.ToInt64(NumericUpDownEIPOutputSize.Value) >> 8) And &HFFL, Byte)
         de_konfig_buf2(3, CurrentForm) = CType(Convert.ToInt64(NumericUpDownEIPOutputSize.Value) And &HFFL, Byte)
     End Sub

@@ -195,7 +195,7 @@ Public Class ControlModbusTCP
     ''' <summary>
     ''' Despite its name, this handles Leave, not ValueChanged.
     ''' </summary>
-    Private Sub NumericUpDownOutputSize_ValueChanged(sender As Object, e As System.EventArgs) Handles NumericUpDownMBUSOutputSize.Leave
+    Private Sub NumericUpDownMBUSOutputSize_Leave(sender As Object, e As System.EventArgs) Handles NumericUpDownMBUSOutputSize.Leave
         DravoRix.de_konfig_buf2(2, FormMainTemplate.CurrentForm) = (Convert.ToInt64(NumericUpDownMBUSOutputSize.Value) >> 8) And &HFF
         DravoRix.de_konfig_buf2(3, FormMainTemplate.CurrentForm) = Convert.ToInt64(NumericUpDownMBUSOutputSize.Value) And &HFF
     End Sub

@@ -412,7 +412,7 @@ Public Class ControlPNParameter
     ''' <summary>
     ''' Handles Leave, not TextChanged, so the value is written only when focus leaves the box.
     ''' </summary>
-    Private Sub TB_ipadress_TextChanged(sender As Object, e As EventArgs) Handles TB_ipadress.Leave
+    Private Sub TB_ipadress_Leave(sender As Object, e As EventArgs) Handles TB_ipadress.Leave
         Try
             If isIP(TB_ipadress.Text) Then
                 Dim myVal As Integer = 0
@@ -444,7 +444,7 @@ Public Class ControlPNParameter
 
     End Function
 
-    Private Sub TB_Port_TextChanged(sender As Object, e As EventArgs) Handles TB_Port.Leave
+    Private Sub TB_Port_Leave(sender As Object, e As EventArgs) Handles TB_Port.Leave
         Try
             Dim mTcpPort As UInt16
 

@@ -74,7 +74,7 @@ Public Class ControlProfinet
     ''' <summary>
     ''' Runs on Leave, so the name is checked and stored only when focus leaves the box.
     ''' </summary>
-    Private Sub TextBoxProfinetName_TextChanged(sender As Object, e As EventArgs) Handles TextBoxProfinetName.Leave
+    Private Sub TextBoxProfinetName_Leave(sender As Object, e As EventArgs) Handles TextBoxProfinetName.Leave
         Dim MyInput As String = TextBoxProfinetName.Text.Trim
         Dim PNErrorString As String = ""
 

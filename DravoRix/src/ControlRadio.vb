@@ -299,7 +299,7 @@ Public Class ControlRadio
     ''' Runs when focus leaves the box, not on each keystroke. Exactly one of the two blocks runs,
     ''' because the second condition is the negation of the first.
     ''' </summary>
-    Private Sub TB_Partneradresse_TextChanged(sender As Object, e As EventArgs) Handles TB_Partneradresse.Leave
+    Private Sub TB_Partneradresse_Leave(sender As Object, e As EventArgs) Handles TB_Partneradresse.Leave
 
         Try
             ' A read-only box shows the partner list, which is edited through Add and Remove.
@@ -372,7 +372,7 @@ Public Class ControlRadio
     ''' Runs on Leave. Accepts 1 to 99; 0 is refused, unlike partner addresses. Fractions pass the
     ''' range check and are then rounded by CByte, so 12.6 is stored as 13.
     ''' </summary>
-    Private Sub TB_Stationsadresse_TextChanged(sender As Object, e As EventArgs) Handles TB_Stationsadresse.Leave
+    Private Sub TB_Stationsadresse_Leave(sender As Object, e As EventArgs) Handles TB_Stationsadresse.Leave
 
         Try
             If TB_Stationsadresse.Text.Length > 0 Then

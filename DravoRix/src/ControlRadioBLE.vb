@@ -1181,12 +1181,12 @@ Public Class ControlRadioBLE
     End Sub
 
     '##############################################################################################################################
-    ' Name  :  TextBoxDeviceNamePattern_TextChanged
+    ' Name  :  TextBoxDeviceNamePattern_Leave
     ' Descr :  Sets pattern for names, which should be scanned (excluded from or added to the whitelist)
     ' Input :  none
     ' Output:  none
     '##############################################################################################################################
-    Private Sub TextBoxDeviceNamePattern_TextChanged(sender As Object, e As EventArgs) Handles TextBoxDeviceNamePattern.Leave
+    Private Sub TextBoxDeviceNamePattern_Leave(sender As Object, e As EventArgs) Handles TextBoxDeviceNamePattern.Leave
         ' Runs on Leave, so the bytes are written only when the box loses focus. The pattern fills
         ' bytes 35 to 64.
         If TextBoxDeviceNamePattern.Text.Length > 30 Then
@@ -1239,12 +1239,12 @@ Public Class ControlRadioBLE
     End Sub
 
     '##############################################################################################################################
-    ' Name  :  TextBoxAddressPattern_TextChanged
+    ' Name  :  TextBoxAddressPattern_Leave
     ' Descr :  Sets pattern for addresses, which should be scanned (excluded from or added to the whitelist)
     ' Input :  none
     ' Output:  none
     '##############################################################################################################################
-    Private Sub TextBoxAddressPattern_TextChanged(sender As Object, e As EventArgs) Handles TextBoxAddressPattern.Leave
+    Private Sub TextBoxAddressPattern_Leave(sender As Object, e As EventArgs) Handles TextBoxAddressPattern.Leave
         ' A mismatch, including an empty box, warns and moves focus back; the steps below
         ' still run only for an empty box, which clears the pattern.
         If Not Regex.IsMatch(TextBoxAddressPattern.Text, "^[a-fA-F0-9]+$") Then
@@ -1389,7 +1389,7 @@ Public Class ControlRadioBLE
     ''' Runs on Leave, so spinner changes reach byte 96 only when focus moves away. The range 0 to
     ''' 240 fits a byte.
     ''' </summary>
-    Private Sub NumericUpDownStartupScanTime_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownStartupScanTime.Leave
+    Private Sub NumericUpDownStartupScanTime_Leave(sender As Object, e As EventArgs) Handles NumericUpDownStartupScanTime.Leave
         de_konfig_buf9(96, FormMainTemplate.CurrentForm) = Convert.ToByte(Me.NumericUpDownStartupScanTime.Value)
     End Sub
 

@@ -432,7 +432,7 @@ Public Class ControlRadioBLEConnect
     ''' This handles Leave, not ValueChanged, so the value is stored only when focus leaves the
     ''' control. The range of 5 to 240 always fits a byte.
     ''' </summary>
-    Private Sub NumericUpDownStartupScanTime_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownStartupScanTime.Leave
+    Private Sub NumericUpDownStartupScanTime_Leave(sender As Object, e As EventArgs) Handles NumericUpDownStartupScanTime.Leave
         de_konfig_buf9(96, CurrentForm) = Convert.ToByte(NumericUpDownStartupScanTime.Value)
     End Sub
 

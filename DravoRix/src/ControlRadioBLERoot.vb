@@ -198,7 +198,7 @@ Public Class ControlRadioBLERoot
     ''' 0.625 is rounded to the nearest count and stored high byte first. For example 1000 ms gives
     ''' 1600, stored as 0x06, 0x40. The maximum 10240 gives 16384, which still fits in UInt16.
     ''' </summary>
-    Private Sub NumericUpDownAdvertisingIntervalMin_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownAdvertisingIntervalMin.Leave
+    Private Sub NumericUpDownAdvertisingIntervalMin_Leave(sender As Object, e As EventArgs) Handles NumericUpDownAdvertisingIntervalMin.Leave
 
         Dim Interval As UInt16
 
@@ -209,7 +209,7 @@ Public Class ControlRadioBLERoot
 
     End Sub
 
-    Private Sub NumericUpDownAdvertisingIntervalMax_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownAdvertisingIntervalMax.Leave
+    Private Sub NumericUpDownAdvertisingIntervalMax_Leave(sender As Object, e As EventArgs) Handles NumericUpDownAdvertisingIntervalMax.Leave
 
         Dim Interval As UInt16
 
@@ -269,7 +269,7 @@ Public Class ControlRadioBLERoot
     ''' <summary>
     ''' Units of 1.25 ms, so 30 ms gives 24 and the maximum 4000 gives 3200.
     ''' </summary>
-    Private Sub NumericUpDownConnectionIntervalMin_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownConnectionIntervalMin.Leave
+    Private Sub NumericUpDownConnectionIntervalMin_Leave(sender As Object, e As EventArgs) Handles NumericUpDownConnectionIntervalMin.Leave
 
         Dim Interval As UInt16
 
@@ -280,7 +280,7 @@ Public Class ControlRadioBLERoot
 
     End Sub
 
-    Private Sub NumericUpDownConnectionIntervalMax_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownConnectionIntervalMax.Leave
+    Private Sub NumericUpDownConnectionIntervalMax_Leave(sender As Object, e As EventArgs) Handles NumericUpDownConnectionIntervalMax.Leave
 
         Dim Interval As UInt16
 
@@ -291,7 +291,7 @@ Public Class ControlRadioBLERoot
 
     End Sub
 
-    Private Sub NumericUpDownConnectionLatency_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownConnectionLatency.Leave
+    Private Sub NumericUpDownConnectionLatency_Leave(sender As Object, e As EventArgs) Handles NumericUpDownConnectionLatency.Leave
 
         Dim Interval As UInt16
 
@@ -303,7 +303,7 @@ Public Class ControlRadioBLERoot
 
     End Sub
 
-    Private Sub NumericUpDownConnectionLinkLossTimeout_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownConnectionLinkLossTimeout.Leave
+    Private Sub NumericUpDownConnectionLinkLossTimeout_Leave(sender As Object, e As EventArgs) Handles NumericUpDownConnectionLinkLossTimeout.Leave
 
         Dim Interval As UInt16
 
@@ -314,7 +314,7 @@ Public Class ControlRadioBLERoot
 
     End Sub
 
-    Private Sub NumericUpDownCreateConnectionTimeout_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownCreateConnectionTimeout.Leave
+    Private Sub NumericUpDownCreateConnectionTimeout_Leave(sender As Object, e As EventArgs) Handles NumericUpDownCreateConnectionTimeout.Leave
 
         Dim Interval As UInt16
 
@@ -325,7 +325,7 @@ Public Class ControlRadioBLERoot
 
     End Sub
 
-    Private Sub NumericUpDownConnectionScanInterval_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownConnectionScanInterval.Leave
+    Private Sub NumericUpDownConnectionScanInterval_Leave(sender As Object, e As EventArgs) Handles NumericUpDownConnectionScanInterval.Leave
 
         Dim Interval As UInt16
 
@@ -336,7 +336,7 @@ Public Class ControlRadioBLERoot
 
     End Sub
 
-    Private Sub NumericUpDownConnectionScanWindow_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownConnectionScanWindow.Leave
+    Private Sub NumericUpDownConnectionScanWindow_Leave(sender As Object, e As EventArgs) Handles NumericUpDownConnectionScanWindow.Leave
 
         Dim Interval As UInt16
 

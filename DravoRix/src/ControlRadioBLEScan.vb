@@ -221,7 +221,7 @@ Public Class ControlRadioBLEScan
     ''' terminator is written only when the text is shorter than 30, and bytes after it keep their
     ''' old contents.
     ''' </summary>
-    Private Sub TextBoxDeviceNamePattern_TextChanged(sender As Object, e As EventArgs) Handles TextBoxDeviceNamePattern.Leave
+    Private Sub TextBoxDeviceNamePattern_Leave(sender As Object, e As EventArgs) Handles TextBoxDeviceNamePattern.Leave
         If TextBoxDeviceNamePattern.Text.Length > 30 Then
             MessageBox.Show("Scan name pattern cannot be more than 30 Characters")
             TextBoxDeviceNamePattern.Text = TextBoxDeviceNamePattern.Text.Substring(0, 30)
@@ -272,7 +272,7 @@ Public Class ControlRadioBLEScan
     ''' because "+" needs at least one character, but is still stored and clears the pattern; other
     ''' text that fails is not stored.
     ''' </summary>
-    Private Sub TextBoxAddressPattern_TextChanged(sender As Object, e As EventArgs) Handles TextBoxAddressPattern.Leave
+    Private Sub TextBoxAddressPattern_Leave(sender As Object, e As EventArgs) Handles TextBoxAddressPattern.Leave
 
         If Not System.Text.RegularExpressions.Regex.IsMatch(TextBoxAddressPattern.Text, "^[a-fA-F0-9]+$") Then
             MessageBox.Show("BLE MAC Address can only have characters from A-F and 0-9", "Address format", MessageBoxButtons.OK, MessageBoxIcon.Error)

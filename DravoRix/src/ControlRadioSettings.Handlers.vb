@@ -374,7 +374,7 @@ Partial Public Class ControlRadioSettings
     ''' <summary>
     ''' This handler is wired to Leave, so the value is stored only when focus leaves the control.
     ''' </summary>
-    Private Sub NumericUpDownConnectionInterval_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownConnectionInterval.Leave
+    Private Sub NumericUpDownConnectionInterval_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDownConnectionInterval.Leave
         Try
             DravoRix.de_konfig_buf4(18, FormMainTemplate.CurrentForm) = Convert.ToByte(NumericUpDownConnectionInterval.Value)
         Catch ex As Exception

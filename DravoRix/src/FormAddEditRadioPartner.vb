@@ -92,7 +92,7 @@ Public Class FormAddEditRadioPartner
     ''' "aa:bb:cc:dd:ee:ff" becomes "AABBCCDDEEFF". On a parse error, partnerMAC and partnerMACBytes
     ''' keep their previous values.
     ''' </summary>
-    Private Sub TextBoxPartnerMAC_TextChanged(sender As Object, e As EventArgs) Handles TextBoxPartnerMAC.Leave
+    Private Sub TextBoxPartnerMAC_Leave(sender As Object, e As EventArgs) Handles TextBoxPartnerMAC.Leave
         Dim mac As String = TextBoxPartnerMAC.Text
         Try
             If mac.Trim <> String.Empty Then

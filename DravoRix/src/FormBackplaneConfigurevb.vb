@@ -192,7 +192,7 @@ Public Class FormBackplaneConfigurevb
     ''' <summary>
     ''' Runs on Leave, not on each value change. A value of 600 is stored as the bytes 2 and 88.
     ''' </summary>
-    Private Sub NumericUpDownInputDataSize_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownInputDataSize.Leave
+    Private Sub NumericUpDownInputDataSize_Leave(sender As Object, e As EventArgs) Handles NumericUpDownInputDataSize.Leave
         Try
             source(1, CurrentForm) = Convert.ToByte((Convert.ToInt64(NumericUpDownInputDataSize.Value) >> 8) And &HFF)
             source(2, CurrentForm) = Convert.ToByte(Convert.ToInt64(NumericUpDownInputDataSize.Value) And &HFF)
@@ -200,7 +200,7 @@ Public Class FormBackplaneConfigurevb
 
         End Try
     End Sub
-    Private Sub NumericUpDownOutputDataSize_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownOutputDataSize.Leave
+    Private Sub NumericUpDownOutputDataSize_Leave(sender As Object, e As EventArgs) Handles NumericUpDownOutputDataSize.Leave
         Try
             source(3, CurrentForm) = Convert.ToByte((Convert.ToInt64(NumericUpDownOutputDataSize.Value) >> 8) And &HFF)
             source(4, CurrentForm) = Convert.ToByte(Convert.ToInt64(NumericUpDownOutputDataSize.Value) And &HFF)
@@ -208,7 +208,7 @@ Public Class FormBackplaneConfigurevb
 
         End Try
     End Sub
-    Private Sub NumericUpDownModuleAddress_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDownModuleAddress.Leave
+    Private Sub NumericUpDownModuleAddress_Leave(sender As Object, e As EventArgs) Handles NumericUpDownModuleAddress.Leave
         Try
             source(5, CurrentForm) = Convert.ToByte(NumericUpDownModuleAddress.Value)
         Catch ex As Exception

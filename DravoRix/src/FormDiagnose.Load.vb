@@ -130,7 +130,7 @@ Partial Public Class FormDiagnose
     ''' <summary>
     ''' This runs when the field loses focus, not on every keystroke.
     ''' </summary>
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.Leave
+    Private Sub TextBox1_Leave(sender As Object, e As EventArgs) Handles TextBox1.Leave
 
         Try
             If isIP(TextBox1.Text) Then
@@ -154,7 +154,7 @@ Partial Public Class FormDiagnose
         Dim ipRegex As Regex = New Regex("^([1]?\d{1,2}|2[0-4]{1}\d{1}|25[0-5]{1})(\.([1]?\d{1,2}|2[0-4]{1}\d{1}|25[0-5]{1})){3}$")
         Return ipRegex.IsMatch(ip)
     End Function
-    Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles TextBox2.Leave
+    Private Sub TextBox2_Leave(sender As Object, e As EventArgs) Handles TextBox2.Leave
         Try
             ' A negative number, a number above 65535, or text that is not a number throws while
             ' converting and ends in the Catch. A decimal such as "80.6" is rounded to 81.

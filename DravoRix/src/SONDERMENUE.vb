@@ -363,7 +363,7 @@ Public Class SONDERMENUE
         End Try
     End Sub
 
-    Private Sub TB_Bluetoothnr_TextChanged(sender As Object, e As EventArgs) Handles TB_Bluetoothnr.Leave
+    Private Sub TB_Bluetoothnr_Leave(sender As Object, e As EventArgs) Handles TB_Bluetoothnr.Leave
         Dim ax1 As Boolean = True
         Try
             ' Characters 0 to 11 are checked before the length. Text shorter than 12 characters
@@ -415,7 +415,7 @@ Public Class SONDERMENUE
         SONDERMENUE_Load(Me, System.EventArgs.Empty)
     End Sub
 
-    Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.Leave
+    Private Sub TextBox1_Leave(sender As Object, e As EventArgs) Handles TextBox1.Leave
         Dim ax1 As Boolean = True
         Try
             For ia As Integer = 0 To 11 Step 1
@@ -460,7 +460,7 @@ Public Class SONDERMENUE
 
     End Sub
 
-    Private Sub TextBox2_TextChanged(sender As Object, e As EventArgs) Handles TextBox2.Leave
+    Private Sub TextBox2_Leave(sender As Object, e As EventArgs) Handles TextBox2.Leave
         Dim ax1 As Boolean = True
         Try
             For ia As Integer = 0 To 11 Step 1
@@ -507,7 +507,7 @@ Public Class SONDERMENUE
         SONDERMENUE_Load(Me, System.EventArgs.Empty)
     End Sub
 
-    Private Sub TextBox3_TextChanged(sender As Object, e As EventArgs) Handles TextBox3.Leave
+    Private Sub TextBox3_Leave(sender As Object, e As EventArgs) Handles TextBox3.Leave
         Dim ax1 As Boolean = True
         Try
             For ia As Integer = 0 To 11 Step 1
@@ -551,7 +551,7 @@ Public Class SONDERMENUE
         SONDERMENUE_Load(Me, System.EventArgs.Empty)
     End Sub
 
-    Private Sub TextBox7_TextChanged(sender As Object, e As EventArgs) Handles TextBox7.Leave
+    Private Sub TextBox7_Leave(sender As Object, e As EventArgs) Handles TextBox7.Leave
         Dim ax1 As Boolean = True
         Try
             For ia As Integer = 0 To 11 Step 1
@@ -587,7 +587,7 @@ Public Class SONDERMENUE
         SONDERMENUE_Load(Me, System.EventArgs.Empty)
     End Sub
 
-    Private Sub TextBox6_TextChanged(sender As Object, e As EventArgs) Handles TextBox6.Leave
+    Private Sub TextBox6_Leave(sender As Object, e As EventArgs) Handles TextBox6.Leave
         Dim ax1 As Boolean = True
         Try
             For ia As Integer = 0 To 11 Step 1
@@ -626,7 +626,7 @@ Public Class SONDERMENUE
         SONDERMENUE_Load(Me, System.EventArgs.Empty)
     End Sub
 
-    Private Sub TextBox5_TextChanged(sender As Object, e As EventArgs) Handles TextBox5.Leave
+    Private Sub TextBox5_Leave(sender As Object, e As EventArgs) Handles TextBox5.Leave
         Dim ax1 As Boolean = True
         Try
             For ia As Integer = 0 To 11 Step 1
@@ -661,7 +661,7 @@ Public Class SONDERMENUE
         SONDERMENUE_Load(Me, System.EventArgs.Empty)
     End Sub
 
-    Private Sub TextBox4_TextChanged(sender As Object, e As EventArgs) Handles TextBox4.Leave
+    Private Sub TextBox4_Leave(sender As Object, e As EventArgs) Handles TextBox4.Leave
         Dim ax1 As Boolean = True
         Try
             For ia As Integer = 0 To 11 Step 1
