@@ -30,7 +30,7 @@ Public Class ControlCANOpen
                 ComboBoxCANOpenBaudrate.SelectedIndex = 0
                 ' Setting index 0 already stores the baud index in bytes 4..7, and this call
                 ' stores the node ID, so the defaults land in the buffer and not just on screen.
-                NumericUpDownCANOpenNodeID_Leave(vbNull, System.EventArgs.Empty)
+                NumericUpDownCANOpenNodeID_Leave(Nothing, System.EventArgs.Empty)
             End If
 
             NumericUpDownCANOpenInputSize.Value() = CInt(Convert.ToInt16(de_konfig_buf2(0, FormMainTemplate.CurrentForm)) << 8 Or

@@ -79,7 +79,7 @@ Public Class ControlEthernetIP
             ComboBoxPort1OperationMode.SelectedIndex = 4 ' All capable, Auto Negotiation enabled
             ' The handler is also called directly, because SelectedIndexChanged does not fire when
             ' the index was already 4. This forces the MDI combo to Auto MDI-X and disables it.
-            ComboBoxPort1OperationMode_SelectedIndexChanged(DirectCast(VariantType.Null, Object), System.EventArgs.Empty)
+            ComboBoxPort1OperationMode_SelectedIndexChanged(Nothing, System.EventArgs.Empty)
         Else
             If (configflags8 And CType(&H800, UInt16)) <> 0 Then
                 If (configflags8 And CType(&H1000, UInt16)) <> 0 Then
@@ -108,7 +108,7 @@ Public Class ControlEthernetIP
 
         If (configflags82 And CType(&H400, UInt16)) <> 0 Then
             ComboBoxPort2OperationMode.SelectedIndex = 4 ' All capable, Auto Negotiation enabled
-            ComboBoxPort2OperationMode_SelectedIndexChanged(DirectCast(VariantType.Null, Object), System.EventArgs.Empty)
+            ComboBoxPort2OperationMode_SelectedIndexChanged(Nothing, System.EventArgs.Empty)
         Else
             If (configflags82 And CType(&H800, UInt16)) <> 0 Then
                 If (configflags82 And CType(&H1000, UInt16)) <> 0 Then

@@ -87,7 +87,7 @@ Public Class ControlProfibusDP
                 ComboBoxBaudrate.SelectedIndex = 6 ' 187.5 kBit/s
                 ' An unknown code is replaced by 187.5 kBit/s. It is written back as code 3 so the
                 ' buffer holds a listed rate.
-                ComboBoxBaudrate_SelectedIndexChanged(vbNull, EventArgs.Empty)
+                ComboBoxBaudrate_SelectedIndexChanged(Nothing, EventArgs.Empty)
         End Select
 
         ' Profibus Address
@@ -98,7 +98,7 @@ Public Class ControlProfibusDP
         Else
             NumericUpDownProfibusAddress.Value = 2
             ' An out-of-range address is reset to 2 and stored, as if the user had left the field.
-            NumericUpDownProfibusAddress_Leave(vbNull, EventArgs.Empty)
+            NumericUpDownProfibusAddress_Leave(Nothing, EventArgs.Empty)
         End If
 
         ' Get configuration

@@ -317,7 +317,7 @@ Public Class ControlRadioBLE
                 ' Rows.Add raises no CellValueChanged, so the handler is called directly for
                 ' column 0. This applies the read-only, grey look of inactive rows and writes the
                 ' active flag back unchanged. The sender is not used by the handler.
-                Me.DataGridViewBLEDeviceTable_CellValueChanged(VariantType.Null, New System.Windows.Forms.DataGridViewCellEventArgs(0, (count - 1)))
+                Me.DataGridViewBLEDeviceTable_CellValueChanged(Nothing, New System.Windows.Forms.DataGridViewCellEventArgs(0, (count - 1)))
             Catch ex As Exception
                 ' A failed read still adds a blank inactive row. This keeps the invariant that
                 ' grid row r belongs to configuration slot r + 1, which every write in the cell
@@ -468,7 +468,7 @@ Public Class ControlRadioBLE
                     ' Device types outside the list positions fall back to "None".
                     If DevType < 0 Or DevType >= ListDeviceTypes.Count Then DevType = 0
                     Me.DataGridViewBLEDeviceTable.Rows.Add(DevActive, DevMAC, DevName, Addr_Type(Addr_Val), PairCode, DevType)
-                    Me.DataGridViewBLEDeviceTable_CellValueChanged(VariantType.Null, New System.Windows.Forms.DataGridViewCellEventArgs(0, (Count - 1)))
+                    Me.DataGridViewBLEDeviceTable_CellValueChanged(Nothing, New System.Windows.Forms.DataGridViewCellEventArgs(0, (Count - 1)))
                 Catch ex As Exception
                     ' Blank inactive row on failure, so row r stays bound to slot r + 1.
                     Me.DataGridViewBLEDeviceTable.Rows.Add(False, "", "", Addr_Type(0), 0, 0)
@@ -513,7 +513,7 @@ Public Class ControlRadioBLE
                     ' makes Addr_Type(Addr_Val) throw, and the catch below adds a blank row
                     ' instead.
                     Me.DataGridViewBLEDeviceTable.Rows.Add(DevActive, DevMAC, DevName, Addr_Type(Addr_Val), PairCode, DevType)
-                    Me.DataGridViewBLEDeviceTable_CellValueChanged(VariantType.Null, New System.Windows.Forms.DataGridViewCellEventArgs(0, (Count - 1)))
+                    Me.DataGridViewBLEDeviceTable_CellValueChanged(Nothing, New System.Windows.Forms.DataGridViewCellEventArgs(0, (Count - 1)))
                 Catch ex As Exception
                     ' Blank inactive row on failure, so row r stays bound to slot r + 1.
                     Me.DataGridViewBLEDeviceTable.Rows.Add(False, "", "", Addr_Type(0), 0, 0)

@@ -77,7 +77,7 @@ Public Class ControlRadioBLEConnect
 
                 ' Applies the locked or editable look to each new row and writes byte 0 back, so
                 ' any stored value other than 1 becomes 0.
-                DataGridView1_CellValueChanged(vbNull, New DataGridViewCellEventArgs(0, i - 1))
+                DataGridView1_CellValueChanged(Nothing, New DataGridViewCellEventArgs(0, i - 1))
 
             Next
             ' Mono begins editing the first check box while the row is added, before its value is set;

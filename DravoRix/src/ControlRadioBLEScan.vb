@@ -173,7 +173,7 @@ Public Class ControlRadioBLEScan
                 ' Rows.Add does not raise CellValueChanged, so the column-0 handler is called
                 ' directly. It applies the read-only and grey styling for the row's active state.
                 ' The handler ignores sender.
-                DataGridViewBLEDeviceFilterTable_CellValueChanged(VariantType.Null, New DataGridViewCellEventArgs(0, i - 1))
+                DataGridViewBLEDeviceFilterTable_CellValueChanged(Nothing, New DataGridViewCellEventArgs(0, i - 1))
 
             Next
             ' Mono begins editing the first check box while the row is added, before its value is set;

@@ -116,7 +116,7 @@ Public Class ControlRadioXIO
 
             ' Applies the column 0 rules to the new row: it locks or unlocks the cells and writes
             ' bytes 0 and 1.
-            DataGridView1_CellValueChanged(vbNull, New DataGridViewCellEventArgs(0, x - 1))
+            DataGridView1_CellValueChanged(Nothing, New DataGridViewCellEventArgs(0, x - 1))
 
         Next
         ' Mono begins editing the first check box while the row is added, before its value is set;

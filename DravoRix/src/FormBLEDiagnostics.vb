@@ -114,7 +114,7 @@ Public Class FormBLEDiagnostics
                             ' Setting SelectedIndex to its current value raises no
                             ' SelectedIndexChanged, so the handler is called directly to keep
                             ' RadioMode in step.
-                            ComboBoxRadioMode_SelectedIndexChanged(vbNull, EventArgs.Empty)
+                            ComboBoxRadioMode_SelectedIndexChanged(Nothing, EventArgs.Empty)
                             Exit While
 
                         ElseIf response.Contains("Busy") Then
@@ -413,7 +413,7 @@ Public Class FormBLEDiagnostics
         ' Read the diag open state
         If ReadConfiguration(243, 0, 0) = 1 Then
             ComboBoxRadioMode.SelectedIndex = de_funk_status(0, CurrentForm)
-            ComboBoxRadioMode_SelectedIndexChanged(vbNull, EventArgs.Empty)
+            ComboBoxRadioMode_SelectedIndexChanged(Nothing, EventArgs.Empty)
         Else
         End If
 
@@ -578,7 +578,7 @@ Public Class FormBLEDiagnostics
                     ' Get Radio Diagnostic mode
                     If ReadConfiguration(243, 0, 0) = 1 Then
                         ComboBoxRadioMode.SelectedIndex = de_funk_status(0, CurrentForm)
-                        ComboBoxRadioMode_SelectedIndexChanged(vbNull, EventArgs.Empty)
+                        ComboBoxRadioMode_SelectedIndexChanged(Nothing, EventArgs.Empty)
                     Else
                     End If
 

@@ -891,7 +891,7 @@ Public Class FormRadioDiagnostics
             TextBoxFolderPath.Text = FileDialog.SelectedPath
             If LoggingMode = LoggingModes.LOG_MODE_VIEWER Then
                 ' The handler ignores sender, so the value passed does not matter.
-                ButtonRefreshLogBrowser_Click(vbNull, EventArgs.Empty)
+                ButtonRefreshLogBrowser_Click(Nothing, EventArgs.Empty)
             End If
         End If
     End Sub
