@@ -387,13 +387,7 @@ Public Class FormMainTemplate
             w_stream.Write(b_konfig_buf7, 0, 40)
             w_stream.Write(b_konfig_buf8, 0, 163)
 
-            Dim os_name As String = ""
-            os_name = os_name + Chr(de_konfig_buf1(6, CurrentForm))
-            os_name = os_name + Chr(de_konfig_buf1(7, CurrentForm))
-            os_name = os_name + Chr(de_konfig_buf1(8, CurrentForm))
-            os_name = os_name + Chr(de_konfig_buf1(9, CurrentForm))
-
-            If (de_konfig_buf4(28, CurrentForm) >= 49 And de_konfig_buf4(29, CurrentForm) >= 55) Or (os_name = "7050") Or (os_name = "2730") Then
+            If IsExtendedLayout() Then
                 w_stream.Write(b_konfig_buf9, 0, 163)
                 w_stream.Write(b_konfig_buf10, 0, 163)
                 w_stream.Write(b_konfig_funk1, 0, 481)
