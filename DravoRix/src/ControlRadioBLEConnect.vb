@@ -302,13 +302,13 @@ Public Class ControlRadioBLEConnect
                         .DeviceIdx = rowIdx + 1,
                         .StartPosition = FormStartPosition.CenterParent
                     }
-                    Dim res As DialogResult = frm.ShowDialog()
+                        Dim res As DialogResult = frm.ShowDialog()
 
-                    If res = Windows.Forms.DialogResult.OK Then
+                        If res = Windows.Forms.DialogResult.OK Then
 
-                    Else
+                        Else
 
-                    End If
+                        End If
                     End Using
 
                     Exit For
@@ -317,13 +317,13 @@ Public Class ControlRadioBLEConnect
                         .DeviceIdx = rowIdx + 1,
                         .StartPosition = FormStartPosition.CenterParent
                     }
-                    Dim res As DialogResult = frm.ShowDialog()
+                        Dim res As DialogResult = frm.ShowDialog()
 
-                    If res = Windows.Forms.DialogResult.OK Then
+                        If res = Windows.Forms.DialogResult.OK Then
 
-                    Else
+                        Else
 
-                    End If
+                        End If
                     End Using
 
                 End If

@@ -172,73 +172,73 @@ Partial Public Class ControlRadioSettings
 
         Try
 
-        Me.ComboBoxRelais.SelectedIndex = de_konfig_buf1((27), CurrentForm)
+            Me.ComboBoxRelais.SelectedIndex = de_konfig_buf1((27), CurrentForm)
 
-        ' isLoading is cleared before the module-specific lists and selections are filled.
-        Me.isLoading = False
+            ' isLoading is cleared before the module-specific lists and selections are filled.
+            Me.isLoading = False
 
-        Dim version As String = ""
+            Dim version As String = ""
 
-        ' The module version is the seven characters in bytes 25..31 of de_konfig_buf6.
-        For i = 25 To 31
+            ' The module version is the seven characters in bytes 25..31 of de_konfig_buf6.
+            For i = 25 To 31
 
-            version = version + Chr(de_konfig_buf6((i), CurrentForm))
+                version = version + Chr(de_konfig_buf6((i), CurrentForm))
 
-        Next
+            Next
 
-        Me.LabelRadioModuleVersionValue.Text = version
+            Me.LabelRadioModuleVersionValue.Text = version
 
-        SetTooltips()
+            SetTooltips()
 
-        Select Case Me.radioType
+            Select Case Me.radioType
 
-            Case -1
+                Case -1
 
-                Me.GroupBoxRadioAppSettings.Visible = False
-
-
-            Case 0
-
-                Me.GroupBoxRadioAppSettings.Visible = False
-
-            Case 1
-
-                Me.GroupBoxRadioAppSettings.Text = "Bluetooth LE"
-
-                Me.FlowLayoutPanelAmber.Visible = False
-
-                Me.TableLayoutPanelBLEHFSettings.Visible = True
-
-                LoadBLESettingsDisplay()
-
-            Case 2
-
-                Me.GroupBoxRadioAppSettings.Text = "869 MHz"
-
-                Me.FlowLayoutPanelAmber.Visible = True
-
-                Me.TableLayoutPanelBLEHFSettings.Visible = False
-
-                LoadAmberSettingsDisplay()
-
-            Case 3
-
-                Me.GroupBoxRadioAppSettings.Text = "900 MHz"
-
-                Me.FlowLayoutPanelAmber.Visible = True
-
-                Me.TableLayoutPanelBLEHFSettings.Visible = False
-
-                LoadAmberSettingsDisplay()
+                    Me.GroupBoxRadioAppSettings.Visible = False
 
 
-        End Select
+                Case 0
+
+                    Me.GroupBoxRadioAppSettings.Visible = False
+
+                Case 1
+
+                    Me.GroupBoxRadioAppSettings.Text = "Bluetooth LE"
+
+                    Me.FlowLayoutPanelAmber.Visible = False
+
+                    Me.TableLayoutPanelBLEHFSettings.Visible = True
+
+                    LoadBLESettingsDisplay()
+
+                Case 2
+
+                    Me.GroupBoxRadioAppSettings.Text = "869 MHz"
+
+                    Me.FlowLayoutPanelAmber.Visible = True
+
+                    Me.TableLayoutPanelBLEHFSettings.Visible = False
+
+                    LoadAmberSettingsDisplay()
+
+                Case 3
+
+                    Me.GroupBoxRadioAppSettings.Text = "900 MHz"
+
+                    Me.FlowLayoutPanelAmber.Visible = True
+
+                    Me.TableLayoutPanelBLEHFSettings.Visible = False
+
+                    LoadAmberSettingsDisplay()
+
+
+            End Select
 
         Finally
 
-        Me.isLoading = False
+            Me.isLoading = False
 
-        Me.ResumeDrawing()
+            Me.ResumeDrawing()
 
         End Try
 

@@ -584,47 +584,47 @@ Public Class FormBLEDiagnosisvb
 
         Try
             SyncLock logLock
-            If Not LoggingStatus Then Return
-            If MaxLogFileSize <> 0 Then
-                If (CurrentLogFileSize >= MaxLogFileSize) Then
-                    logFileWriter.Close()
+                If Not LoggingStatus Then Return
+                If MaxLogFileSize <> 0 Then
+                    If (CurrentLogFileSize >= MaxLogFileSize) Then
+                        logFileWriter.Close()
 
-                    CurrentLogFileSize = 0
-                    ' "Add new file" opens a fresh time-stamped file in the session folder.
-                    ' Otherwise the current file is reopened with append False, so its earlier
-                    ' contents are lost.
-                    If RadioButtonAddNewFiles.Checked Then
-                        logFileWriter = New System.IO.StreamWriter((CurrentLogFolderPath & "\de_ble_log_" & Now.ToString("yy_MM_dd_HH_mm_ss") & ".txt"), False)
-                    Else
-                        logFileWriter = New System.IO.StreamWriter(CurrentLogFileName, False)
+                        CurrentLogFileSize = 0
+                        ' "Add new file" opens a fresh time-stamped file in the session folder.
+                        ' Otherwise the current file is reopened with append False, so its earlier
+                        ' contents are lost.
+                        If RadioButtonAddNewFiles.Checked Then
+                            logFileWriter = New System.IO.StreamWriter((CurrentLogFolderPath & "\de_ble_log_" & Now.ToString("yy_MM_dd_HH_mm_ss") & ".txt"), False)
+                        Else
+                            logFileWriter = New System.IO.StreamWriter(CurrentLogFileName, False)
+                        End If
                     End If
                 End If
-            End If
 
-            ' A chunk without a line feed is written unchanged and gets no timestamp. Otherwise
-            ' the chunk is split on LF, Trim drops the CR, and blank lines are skipped. Each kept
-            ' line is followed by LF and then a header, so a header labels the line that comes
-            ' after it. For "a" CR LF "b" CR LF the output is "a", LF, header, "b", LF, header.
-            If logstring.Contains(vbCrLf) Or logstring.Contains(vbLf) Then
-                logLines = logstring.Split(vbLf)
-                logstring = ""
+                ' A chunk without a line feed is written unchanged and gets no timestamp. Otherwise
+                ' the chunk is split on LF, Trim drops the CR, and blank lines are skipped. Each kept
+                ' line is followed by LF and then a header, so a header labels the line that comes
+                ' after it. For "a" CR LF "b" CR LF the output is "a", LF, header, "b", LF, header.
+                If logstring.Contains(vbCrLf) Or logstring.Contains(vbLf) Then
+                    logLines = logstring.Split(vbLf)
+                    logstring = ""
 
-                For Each line As String In logLines
-                    If line.Trim Is String.Empty Or line.Trim = vbLf Then
-                    Else
-                        logstring += line.Trim & vbLf
-                        lineHeader = Now.ToString("[dd-MM-yy HH:mm:ss.fff]")
-                        logstring += lineHeader
-                    End If
-                Next
-            End If
+                    For Each line As String In logLines
+                        If line.Trim Is String.Empty Or line.Trim = vbLf Then
+                        Else
+                            logstring += line.Trim & vbLf
+                            lineHeader = Now.ToString("[dd-MM-yy HH:mm:ss.fff]")
+                            logstring += lineHeader
+                        End If
+                    Next
+                End If
 
-            ' Counts the formatted text, headers included, toward the size limit.
-            CurrentLogFileSize += System.Text.Encoding.ASCII.GetByteCount(logstring)
+                ' Counts the formatted text, headers included, toward the size limit.
+                CurrentLogFileSize += System.Text.Encoding.ASCII.GetByteCount(logstring)
 
-            logFileWriter.Write(logstring)
+                logFileWriter.Write(logstring)
 
-            logFileWriter.Flush()
+                logFileWriter.Flush()
             End SyncLock
         Catch ex As Exception
             MessageBox.Show("Error when writing log file", "Logging Error", MessageBoxButtons.OK, MessageBoxIcon.Hand)

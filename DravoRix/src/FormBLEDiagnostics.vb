@@ -643,58 +643,58 @@ Public Class FormBLEDiagnostics
     Private Sub WriteToLog(logstring As String)
         Try
             SyncLock LogLock
-            ' Logging may have been turned off after SerialDataHandler read the flag
-            If Not LoggingStatus Then Exit Sub
+                ' Logging may have been turned off after SerialDataHandler read the flag
+                If Not LoggingStatus Then Exit Sub
 
-            ' Check if current file size is above max size threshold
-            If MaxLogFileSize <> 0 Then
-                If CurrentLogFileSize >= MaxLogFileSize Then
+                ' Check if current file size is above max size threshold
+                If MaxLogFileSize <> 0 Then
+                    If CurrentLogFileSize >= MaxLogFileSize Then
 
-                    ' Reset UI options regardless of method chosen.. this is to create new file
-                    logFileWriter.Close()
-                    CurrentLogFileSize = 0
+                        ' Reset UI options regardless of method chosen.. this is to create new file
+                        logFileWriter.Close()
+                        CurrentLogFileSize = 0
 
 
-                    ' New files go into the current session folder, named to the second. Overwrite
-                    ' reopens the session's first file with append off, which truncates it, so
-                    ' only the latest stretch of traffic is kept. Two file names made within the
-                    ' same second are identical, so the later one truncates the earlier.
-                    If RadioButtonAddNewFiles.Checked = True Then
-                        ' Create a new file as current file is full
-                        logFileWriter = New StreamWriter(CurrentLogFolderPath + "\de_ble_log_" + Now.ToString("yy_MM_dd_HH_mm_ss") + ".txt", False)
-                    Else
-                        ' Overwrite the same existing file
-                        logFileWriter = New StreamWriter(CurrentLogFileName, False)
+                        ' New files go into the current session folder, named to the second. Overwrite
+                        ' reopens the session's first file with append off, which truncates it, so
+                        ' only the latest stretch of traffic is kept. Two file names made within the
+                        ' same second are identical, so the later one truncates the earlier.
+                        If RadioButtonAddNewFiles.Checked = True Then
+                            ' Create a new file as current file is full
+                            logFileWriter = New StreamWriter(CurrentLogFolderPath + "\de_ble_log_" + Now.ToString("yy_MM_dd_HH_mm_ss") + ".txt", False)
+                        Else
+                            ' Overwrite the same existing file
+                            logFileWriter = New StreamWriter(CurrentLogFileName, False)
+                        End If
+
                     End If
-
                 End If
-            End If
 
-            ' Strip leading and trailling whitespaces if any
-            Dim tokens() As String
-            ' A chunk with no line feed is written as received, with no timestamp. Otherwise it is
-            ' split on line feeds and each piece is trimmed, which also drops the carriage return
-            ' of a CRLF ending. Each kept piece is followed by a line feed and then a timestamp,
-            ' so every stamp opens the line that the next piece or chunk continues. Example: "abc"
-            ' CR LF "def" becomes "abc" LF stamp "def" LF stamp.
-            If logstring.Contains(vbCrLf) Or logstring.Contains(vbLf) Then
-                tokens = logstring.Split(vbLf)
-                logstring = ""
-                For Each token As String In tokens
-                    If token.Trim Is String.Empty Or token.Trim = vbLf Then
-                        'Do nothing
-                    Else
-                        logstring = logstring + token.Trim + vbLf
-                        Dim localTime As String = Now.ToString("[dd-MM-yy HH:mm:ss.fff]")
-                        logstring = logstring + localTime
-                    End If
-                Next
-            End If
+                ' Strip leading and trailling whitespaces if any
+                Dim tokens() As String
+                ' A chunk with no line feed is written as received, with no timestamp. Otherwise it is
+                ' split on line feeds and each piece is trimmed, which also drops the carriage return
+                ' of a CRLF ending. Each kept piece is followed by a line feed and then a timestamp,
+                ' so every stamp opens the line that the next piece or chunk continues. Example: "abc"
+                ' CR LF "def" becomes "abc" LF stamp "def" LF stamp.
+                If logstring.Contains(vbCrLf) Or logstring.Contains(vbLf) Then
+                    tokens = logstring.Split(vbLf)
+                    logstring = ""
+                    For Each token As String In tokens
+                        If token.Trim Is String.Empty Or token.Trim = vbLf Then
+                            'Do nothing
+                        Else
+                            logstring = logstring + token.Trim + vbLf
+                            Dim localTime As String = Now.ToString("[dd-MM-yy HH:mm:ss.fff]")
+                            logstring = logstring + localTime
+                        End If
+                    Next
+                End If
 
-            ' Write to log
-            CurrentLogFileSize += System.Text.Encoding.ASCII.GetByteCount(logstring)
-            logFileWriter.Write(logstring)
-            logFileWriter.Flush()
+                ' Write to log
+                CurrentLogFileSize += System.Text.Encoding.ASCII.GetByteCount(logstring)
+                logFileWriter.Write(logstring)
+                logFileWriter.Flush()
             End SyncLock
 
 

@@ -1597,15 +1597,15 @@ Public Class FormDeviceTemplate
                                                                             'x-treme Gateway
 
                                                                             If Not de_konfig_buf4(23, CurrentForm) = 0 Then
-                                                                            For j = 208 To 215
+                                                                                For j = 208 To 215
 
-                                                                                If SendConfiguration(j) = 1 Then
-                                                                                    ToolStripProgressBarReadWriteProgress.Value += 1
-                                                                                Else
-                                                                                    writeStatus = False
-                                                                                    Exit For
-                                                                                End If
-                                                                            Next
+                                                                                    If SendConfiguration(j) = 1 Then
+                                                                                        ToolStripProgressBarReadWriteProgress.Value += 1
+                                                                                    Else
+                                                                                        writeStatus = False
+                                                                                        Exit For
+                                                                                    End If
+                                                                                Next
                                                                             End If
 
                                                                         End If
