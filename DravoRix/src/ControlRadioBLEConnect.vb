@@ -46,21 +46,21 @@ Public Class ControlRadioBLEConnect
                     ' shows the blank entry.
                     addr_typ = de_konfig_radio(i, 1, CurrentForm) + 1
                 End If
-                Dim mac As String = ""
+                Dim devName As String = ""
                 For mc = 2 To 15
-                    mac &= Chr(de_konfig_radio(i, mc, CurrentForm))
+                    devName &= Chr(de_konfig_radio(i, mc, CurrentForm))
                 Next
-                Dim pc As String = ""
+                Dim mac As String = ""
 
-                ' pc holds bytes 32 to 43 and fills column 1, the Bluetooth address. mac holds
+                ' mac holds bytes 32 to 43 and fills column 1, the Bluetooth address. devName holds
                 ' bytes 2 to 15 and fills the device name column. Cases 1 and 2 below write the
                 ' same ranges.
                 For mc = 32 To 43
-                    pc &= Chr(de_konfig_radio(i, mc, CurrentForm))
+                    mac &= Chr(de_konfig_radio(i, mc, CurrentForm))
                 Next
                 ' Unset address bytes fail the hex check and load as an empty cell, as in ControlRadioBLE;
                 ' Mono raises CellValueChanged for Rows.Add, which would report them as invalid.
-                If Not System.Text.RegularExpressions.Regex.IsMatch(pc, "^[a-fA-F0-9]+$") Then pc = ""
+                If Not System.Text.RegularExpressions.Regex.IsMatch(mac, "^[a-fA-F0-9]+$") Then mac = ""
 
                 Dim pairing As UInteger
                 pairing = de_konfig_radio(i, 44, CurrentForm)
@@ -72,7 +72,7 @@ Public Class ControlRadioBLEConnect
                 Dim devtyp As Integer
 
                 devtyp = de_konfig_radio(i, 48, CurrentForm)
-                DataGridViewBLEDeviceTable.Rows.Add(item_active, pc, mac, If(addr_typ < Addr_Type.Length, Addr_Type(addr_typ), Addr_Type(0)), pairing, If(devtyp < Dev_Types_New.Length, Dev_Types_New(devtyp), Nothing))
+                DataGridViewBLEDeviceTable.Rows.Add(item_active, mac, devName, If(addr_typ < Addr_Type.Length, Addr_Type(addr_typ), Addr_Type(0)), pairing, If(devtyp < Dev_Types_New.Length, Dev_Types_New(devtyp), Nothing))
 
 
                 ' Applies the locked or editable look to each new row and writes byte 0 back, so

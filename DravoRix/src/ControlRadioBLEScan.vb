@@ -141,20 +141,20 @@ Public Class ControlRadioBLEScan
                     address_type = de_konfig_radio(i, 1, FormMainTemplate.CurrentForm) + 1
                 End If
 
-                Dim BLEAddr As String = ""
+                Dim DeviceName As String = ""
                 For j = 2 To 31
-                    BLEAddr = BLEAddr + Chr(de_konfig_radio(i, j, FormMainTemplate.CurrentForm))
+                    DeviceName = DeviceName + Chr(de_konfig_radio(i, j, FormMainTemplate.CurrentForm))
                 Next
 
-                Dim DeviceName As String = ""
+                Dim BLEAddr As String = ""
                 ' Bytes 32–43 hold the 12 address characters written by the grid's address column.
                 ' This string fills the address column.
                 For j = 32 To 43
-                    DeviceName = DeviceName + Chr(de_konfig_radio(i, j, FormMainTemplate.CurrentForm))
+                    BLEAddr = BLEAddr + Chr(de_konfig_radio(i, j, FormMainTemplate.CurrentForm))
                 Next
                 ' Unset address bytes fail the hex check and load as an empty cell, as in ControlRadioBLE;
                 ' Mono raises CellValueChanged for Rows.Add, which would report them as invalid.
-                If Not System.Text.RegularExpressions.Regex.IsMatch(DeviceName, "^[a-fA-F0-9]+$") Then DeviceName = ""
+                If Not System.Text.RegularExpressions.Regex.IsMatch(BLEAddr, "^[a-fA-F0-9]+$") Then BLEAddr = ""
 
                 Dim subBLEDeviceStatus As Integer = de_konfig_radio(i, 44, FormMainTemplate.CurrentForm)
                 subBLEDeviceStatus = (subBLEDeviceStatus << 8) + de_konfig_radio(i, 45, FormMainTemplate.CurrentForm)
@@ -169,7 +169,7 @@ Public Class ControlRadioBLEScan
                     Status = Status + Chr(de_konfig_radio(i, j, FormMainTemplate.CurrentForm))
                 Next
 
-                DataGridViewBLEDeviceFilterTable.Rows.Add(activated, DeviceName, Dev_Types_New(DeviceType), Nothing, Status)
+                DataGridViewBLEDeviceFilterTable.Rows.Add(activated, BLEAddr, Dev_Types_New(DeviceType), Nothing, Status)
                 ' Rows.Add does not raise CellValueChanged, so the column-0 handler is called
                 ' directly. It applies the read-only and grey styling for the row's active state.
                 ' The handler ignores sender.
