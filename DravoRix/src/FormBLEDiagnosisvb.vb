@@ -386,8 +386,7 @@ Public Class FormBLEDiagnosisvb
             wByte(1) = &H55 And &HFF
             wByte(2) = &HAA And &HFF
             wByte(3) = &H88 And &HFF
-            ' Same value as RadioModes.RADIO_MODE_DIAGNOSTIC.
-            wByte(4) = &H3 'Diagnostic mode ID
+            wByte(4) = RadioModes.RADIO_MODE_DIAGNOSTIC 'Diagnostic mode ID
 
             'Transmit Activate Diagnostic command
             While SerialInterface(FormMainTemplate.CurrentForm).BytesToRead > 0
