@@ -477,7 +477,7 @@ Public Class FormMainTemplate
         Return (de_konfig_buf4(28, CurrentForm) >= 49 And de_konfig_buf4(29, CurrentForm) >= 55) Or (os_name = "7050") Or (os_name = "2730")
     End Function
 
-    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click
+    Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click, SaveToolStripMenuItem.Click
         Dim b_konfig_buf1(40) As Byte
         Dim b_konfig_buf2(40) As Byte
         Dim b_konfig_buf3(40) As Byte
@@ -582,80 +582,6 @@ Public Class FormMainTemplate
     ' Seriennummer ändern
     Private Sub ChangeSerialnrToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeSerialnrToolStripMenuItem.Click
         FormSeriennummer.Show()
-    End Sub
-
-    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripMenuItem.Click
-        Dim b_konfig_buf1(40) As Byte
-        Dim b_konfig_buf2(40) As Byte
-        Dim b_konfig_buf3(40) As Byte
-        Dim b_konfig_buf4(40) As Byte
-        Dim b_konfig_buf5(40) As Byte
-        Dim b_konfig_buf6(40) As Byte
-        Dim b_konfig_buf7(40) As Byte
-        Dim b_konfig_buf8(163) As Byte
-        Dim b_buffer(459) As Byte
-        Dim md5Hasher As System.Security.Cryptography.MD5CryptoServiceProvider
-        md5Hasher = New System.Security.Cryptography.MD5CryptoServiceProvider
-
-        If Not _filename(CurrentForm) = Nothing AndAlso IsExtendedLayout() Then
-            _quickSave = True
-            Try
-                Call SaveAsToolStripMenuItem_Click(Me, EventArgs.Empty)
-            Finally
-                _quickSave = False
-            End Try
-        ElseIf Not _filename(CurrentForm) = Nothing Then
-            ToolStripStatusLabel.Text = "Saving ..."
-            For i As Integer = 0 To 40
-                b_konfig_buf1(i) = de_konfig_buf1(i, CurrentForm)
-                b_buffer(i) = de_konfig_buf1(i, CurrentForm)
-                b_konfig_buf2(i) = de_konfig_buf2(i, CurrentForm)
-                b_buffer(i + 41) = de_konfig_buf2(i, CurrentForm)
-                b_konfig_buf3(i) = de_konfig_buf3(i, CurrentForm)
-                b_buffer(i + 82) = de_konfig_buf3(i, CurrentForm)
-                b_konfig_buf4(i) = de_konfig_buf4(i, CurrentForm)
-                b_buffer(i + 123) = de_konfig_buf4(i, CurrentForm)
-                b_konfig_buf5(i) = de_konfig_buf5(i, CurrentForm)
-                b_buffer(i + 164) = de_konfig_buf5(i, CurrentForm)
-                b_konfig_buf6(i) = de_konfig_buf6(i, CurrentForm)
-                b_buffer(i + 205) = de_konfig_buf6(i, CurrentForm)
-                b_konfig_buf7(i) = de_konfig_buf7(i, CurrentForm)
-                b_buffer(i + 246) = de_konfig_buf7(i, CurrentForm)
-                b_konfig_buf8(i) = de_konfig_buf8(i, CurrentForm)
-                b_buffer(i + 287) = de_konfig_buf8(i, CurrentForm)
-                b_konfig_buf8(i + 41) = de_konfig_buf8(i + 41, CurrentForm)
-                b_buffer(i + 328) = de_konfig_buf8(i + 41, CurrentForm)
-                b_konfig_buf8(i + 82) = de_konfig_buf8(i + 82, CurrentForm)
-                b_buffer(i + 369) = de_konfig_buf8(i + 82, CurrentForm)
-                b_konfig_buf8(i + 123) = de_konfig_buf8(i + 123, CurrentForm)
-                b_buffer(i + 410) = de_konfig_buf8(i + 123, CurrentForm)
-            Next
-            Dim w_stream As System.IO.FileStream
-            w_stream = System.IO.File.Open(_filename(CurrentForm), System.IO.FileMode.Create)
-            w_stream.Write(b_konfig_buf1, 0, 40)
-            w_stream.Write(b_konfig_buf2, 0, 40)
-            w_stream.Write(b_konfig_buf3, 0, 40)
-            w_stream.Write(b_konfig_buf4, 0, 40)
-            w_stream.Write(b_konfig_buf5, 0, 40)
-            w_stream.Write(b_konfig_buf6, 0, 40)
-            w_stream.Write(b_konfig_buf7, 0, 40)
-            w_stream.Write(b_konfig_buf8, 0, 163)
-            b_buffer(451) = Asc("S")
-            b_buffer(452) = Asc("A")
-            b_buffer(453) = Asc("L")
-            b_buffer(454) = Asc("T")
-            b_buffer(455) = Asc("V")
-            b_buffer(456) = Asc("A")
-            b_buffer(457) = Asc("L")
-            b_buffer(458) = Asc("U")
-            b_buffer(459) = Asc("E")
-            ToolStripStatusLabel.Text = "Saved"
-            md5Hasher.ComputeHash(b_buffer)
-            w_stream.Write(md5Hasher.Hash, 0, md5Hasher.Hash.Length)
-            w_stream.Close()
-        Else
-            Call SaveAsToolStripMenuItem_Click(Me, EventArgs.Empty)
-        End If
     End Sub
 
     Private Sub ToolsMenu_Click(sender As Object, e As EventArgs) Handles ToolsMenu.Click
