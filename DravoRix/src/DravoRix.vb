@@ -395,7 +395,7 @@ Public Module DravoRix
 
     Public Function SendConfiguration(ByVal command As Integer, Optional ByVal key As Integer = 0, Optional ByVal writeLength As Integer = 0) As Integer
         Dim cnt As Integer = 0
-        Dim senddata(512) As Byte
+        Dim senddata(515) As Byte
         Dim crc As Byte = 0
         Dim cnt_byte As Integer = 0
         Dim maxRetry As Integer = 3

@@ -18,10 +18,14 @@ Public Class ProtocolTests
         Using device As New StandIn("blegateway2730.txt"), serial = device.Connect()
             de_konfig_buf2(4, 1) = Asc("p")
             de_konfig_radio(5, 255, 1) = &H5A
+            de_konfig_radio(5, 767, 1) = &H5B
+            device.Device.Blocks(DeviceStandIn.Device.BlockId(174, 5)) = New Byte(511) {}
             Assert.Equal(1, SendConfiguration(2))
             Assert.Equal(1, SendConfiguration(173, 5, 256))
+            Assert.Equal(1, SendConfiguration(174, 5, 512))
             Assert.Equal(Asc("p"), CInt(device.Device.Blocks(2)(4)))
             Assert.Equal(&H5A, CInt(device.Device.Blocks(DeviceStandIn.Device.BlockId(173, 5))(255)))
+            Assert.Equal(&H5B, CInt(device.Device.Blocks(DeviceStandIn.Device.BlockId(174, 5))(511)))
         End Using
     End Sub
 
