@@ -85,6 +85,7 @@ Public Class FormTerminal
     Private Sub Form1_close(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.FormClosed
         'wen Formular close schließen wir die com schnittstelle
         Me.SerialPort1.Close()
+        If Filestream IsNot Nothing Then Filestream.Close()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -151,7 +152,7 @@ Public Class FormTerminal
 
 
                         ShowMessageBox("Error" & vbCrLf & ex.Message, MsgBoxStyle.OkOnly, "")
-
+                        Exit Sub
                     End Try
                 End If
                 Try
@@ -190,100 +191,102 @@ Public Class FormTerminal
 
     ''' <summary>
     ''' Runs on a worker thread, not the UI thread. It only fills Display; Timer1_Tick moves that
-    ''' buffer into the RichTextBox.
+    ''' buffer into the RichTextBox. Both hold the lock on Display while they use it.
     ''' </summary>
     Private Sub Serialread(ByVal sender As Object, ByVal e As System.EventArgs) Handles SerialPort1.DataReceived 'routine die ausgelöst wird wenn com daten ankommen
         Try ' auffangen von überlauf bzw falscher zuwesenheit vom serialport
-            While (SerialPort1.BytesToRead > 0) ' solange daten am Serialport ankommen
+            SyncLock Display
+                While (SerialPort1.BytesToRead > 0) ' solange daten am Serialport ankommen
 
-                Dim _data As Byte = SerialPort1.ReadByte
-                ' Decoder state: 0 plain text, 1 after ESC, 2 after ESC [, 3 after CR, 4 after ESC
-                ' [ d, 5 after 0xAA. The state survives between events, so a sequence split across
-                ' two reads still decodes.
-                Select Case terminal_pos
-                    Case 0
-                        If _data = &H1B Then
-                            terminal_pos = 1
-                        ElseIf _data = &HD Then
-                            terminal_pos = 3
-                        ElseIf _data = &H84 Then
-                            ' Log follows the checkbox, so Filestream must have been opened before
-                            ' logging is switched on while connected.
-                            If Log = True Then
-                                Filestream.WriteByte(&HE4)
+                    Dim _data As Byte = SerialPort1.ReadByte
+                    ' Decoder state: 0 plain text, 1 after ESC, 2 after ESC [, 3 after CR, 4 after ESC
+                    ' [ d, 5 after 0xAA. The state survives between events, so a sequence split across
+                    ' two reads still decodes.
+                    Select Case terminal_pos
+                        Case 0
+                            If _data = &H1B Then
+                                terminal_pos = 1
+                            ElseIf _data = &HD Then
+                                terminal_pos = 3
+                            ElseIf _data = &H84 Then
+                                ' Log follows the checkbox, so Filestream must have been opened before
+                                ' logging is switched on while connected.
+                                If Log = True Then
+                                    Filestream.WriteByte(&HE4)
+                                End If
+                                Display(Display_pos) = Chr(&HE4)
+                                Display_pos += 1
+                            ElseIf _data = &HAA Then
+                                _data = 0
+                                terminal_pos = 5
+                            Else
+                                If Log = True Then
+                                    Filestream.WriteByte(_data)
+                                End If
+                                Display(Display_pos) = Chr(_data)
+                                Display_pos += 1
+                                _data = 0
+                                terminal_pos = 0
                             End If
-                            Display(Display_pos) = Chr(&HE4)
-                            Display_pos += 1
-                        ElseIf _data = &HAA Then
-                            _data = 0
-                            terminal_pos = 5
-                        Else
-                            If Log = True Then
-                                Filestream.WriteByte(_data)
+                        ' ESC not followed by '[' drops both bytes.
+                        Case 1
+                            If _data = &H5B Then
+                                terminal_pos = 2
+                            Else
+                                _data = 0
+                                terminal_pos = 0
                             End If
-                            Display(Display_pos) = Chr(_data)
-                            Display_pos += 1
-                            _data = 0
-                            terminal_pos = 0
-                        End If
-                    ' ESC not followed by '[' drops both bytes.
-                    Case 1
-                        If _data = &H5B Then
-                            terminal_pos = 2
-                        Else
-                            _data = 0
-                            terminal_pos = 0
-                        End If
-                    Case 2
-                        If _data = &H48 Then
-                            ' ESC [ H clears the screen. Writing restarts at slot 0, and the flag
-                            ' in slot 10000 makes the next tick replace the box contents instead
-                            ' of appending to them.
-                            Display_pos = 0
+                        Case 2
+                            If _data = &H48 Then
+                                ' ESC [ H clears the screen. Writing restarts at slot 0, and the flag
+                                ' in slot 10000 makes the next tick replace the box contents instead
+                                ' of appending to them.
+                                Display_pos = 0
 
-                            Display(10000) = "1"
-                            terminal_pos = 0
-                        ElseIf _data = &H64 Then
-                            terminal_pos = 4
-                        Else
-                            _data = 0
-                            terminal_pos = 0
-                        End If
-                    ' Only CR LF becomes a line break. It is stored as one vbLf and logged as CR
-                    ' LF. A byte after a lone CR is dropped.
-                    Case 3
-                        If _data = &HA Then
-                            Display(Display_pos) = vbLf
-                            If Log = True Then
-                                Filestream.WriteByte(&HD)
-                                Filestream.WriteByte(&HA)
+                                Display(10000) = "1"
+                                terminal_pos = 0
+                            ElseIf _data = &H64 Then
+                                terminal_pos = 4
+                            Else
+                                _data = 0
+                                terminal_pos = 0
                             End If
-                            Display_pos += 1
-                        End If
-                        terminal_pos = 0
-                    ' This state only leaves on 0x4A. Every other byte is dropped until then, so
-                    ' ESC [ d J clears the same way as ESC [ H.
-                    Case 4
-                        If _data = &H4A Then
-                            Display_pos = 0
-                            Display(10000) = "1"
+                        ' Only CR LF becomes a line break. It is stored as one vbLf and logged as CR
+                        ' LF. A byte after a lone CR is dropped.
+                        Case 3
+                            If _data = &HA Then
+                                Display(Display_pos) = vbLf
+                                If Log = True Then
+                                    Filestream.WriteByte(&HD)
+                                    Filestream.WriteByte(&HA)
+                                End If
+                                Display_pos += 1
+                            End If
                             terminal_pos = 0
-                        End If
-                    ' Both branches do the same thing: the byte after 0xAA is always swallowed, so
-                    ' 0xAA 0x55 never reaches the display.
-                    Case 5
-                        If _data = &H55 Then
-                            _data = 0
-                            terminal_pos = 0
-                        Else
-                            _data = 0
-                            terminal_pos = 0
-                        End If
+                        ' This state only leaves on 0x4A. Every other byte is dropped until then, so
+                        ' ESC [ d J clears the same way as ESC [ H.
+                        Case 4
+                            If _data = &H4A Then
+                                Display_pos = 0
+                                Display(10000) = "1"
+                                terminal_pos = 0
+                            End If
+                        ' Both branches do the same thing: the byte after 0xAA is always swallowed, so
+                        ' 0xAA 0x55 never reaches the display.
+                        Case 5
+                            If _data = &H55 Then
+                                _data = 0
+                                terminal_pos = 0
+                            Else
+                                _data = 0
+                                terminal_pos = 0
+                            End If
 
-                    Case Else
-                        terminal_pos = 0
-                End Select
-            End While
+                        Case Else
+                            terminal_pos = 0
+                    End Select
+                End While
+            End SyncLock
         Catch ex As Exception
         End Try
     End Sub
@@ -402,25 +405,27 @@ Public Class FormTerminal
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick ' Programm für CLS Funktionen und Anzeigen
         If SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0 Then Serialread(SerialPort1, e) ' Mono raises no DataReceived
-        If Display(10000) <> Nothing Then
-            RichTextBox1.Clear()
-            RichTextBox1.AppendText(New String(Display))
-            For i As Integer = 0 To Display.Length - 1
-                Display(i) = Chr(0)
-            Next
-            Display_pos = 0
-        Else
-            ' Caps the box at one million characters by clearing it, so appended output cannot
-            ' grow without limit.
-            If RichTextBox1.TextLength > 1000000 Then
+        SyncLock Display
+            If Display(10000) <> Nothing Then
                 RichTextBox1.Clear()
+                RichTextBox1.AppendText(New String(Display))
+                For i As Integer = 0 To Display.Length - 1
+                    Display(i) = Chr(0)
+                Next
+                Display_pos = 0
+            Else
+                ' Caps the box at one million characters by clearing it, so appended output cannot
+                ' grow without limit.
+                If RichTextBox1.TextLength > 1000000 Then
+                    RichTextBox1.Clear()
+                End If
+                RichTextBox1.AppendText(New String(Display))
+                For i As Integer = 0 To Display.Length - 1
+                    Display(i) = Chr(0)
+                Next
+                Display_pos = 0
             End If
-            RichTextBox1.AppendText(New String(Display))
-            For i As Integer = 0 To Display.Length - 1
-                Display(i) = Chr(0)
-            Next
-            Display_pos = 0
-        End If
+        End SyncLock
         RichTextBox1.Refresh()
     End Sub
 

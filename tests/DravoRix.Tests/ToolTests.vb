@@ -58,6 +58,39 @@ Public Class ToolTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A log that cannot be opened stops Connect after its message; a log that opens holds the shown
+    ''' text once the window is closed.
+    ''' </summary>
+    <Fact>
+    Public Sub TerminalLogKeepsTheTextAndALogThatCannotOpenStopsConnect()
+        Dim log As String = Path.GetTempFileName()
+        Using device As New StandIn("gateway7050.txt"), form As New FormTerminal, closer As New Timer With {.Interval = 200}
+            AddHandler closer.Tick, Sub()
+                                        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToList()
+                                            box.Close()
+                                        Next
+                                    End Sub
+            FormMainTemplate.CurrentForm = 1
+            testPort(1) = device.PortName
+            form.Show()
+            form.CheckBox1.Checked = True
+            Field(form, "Filename").SetValue(form, Path.Combine(log, "missing", "log.txt"))
+            closer.Start()
+            form.Button1.PerformClick()
+            closer.Stop()
+            Assert.True(form.Button1.Enabled)
+            Assert.False(form.SerialPort1.IsOpen)
+
+            Field(form, "Filename").SetValue(form, log)
+            form.Button1.PerformClick()
+            Assert.True(WaitFor(Function() form.RichTextBox1.Text.Contains("F1: this menu"), 5), form.RichTextBox1.Text)
+            form.Close()
+        End Using
+        Assert.Contains("F1: this menu", File.ReadAllText(log))
+        File.Delete(log)
+    End Sub
+
     <Fact>
     Public Sub RadioTestFillsLabelsChartAndLogThatTheViewerReadsBack()
         Dim folder As String = Path.Combine(Path.GetTempPath(), "radiotest-" & Guid.NewGuid().ToString("N"))
