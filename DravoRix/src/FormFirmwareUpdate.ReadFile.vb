@@ -2071,9 +2071,9 @@ Partial Public Class FormFirmwareUpdate
 
         End Try
 
-        ' Every path that reaches here returns True, including the one where the file could not be
-        ' opened. Each early Exit Function returns the default False instead.
-        e = True
+        ' A parsed file returns True here, a file that could not be opened False. Each early Exit
+        ' Function returns the default False as well.
+        e = OpenFileSuccess
         Return e
 
     End Function

@@ -94,13 +94,16 @@ Public Class FirmwareUpdateTests
     End Sub
 
     <Fact>
-    Public Sub FileOfAnotherFamilyIsRefused()
+    Public Sub FileOfAnotherFamilyOrAMissingFileIsRefused()
         Using device As New StandIn("gateway7050.txt"), form As New FormFirmwareUpdate
             device.Device.Part = "M16C"
             Dim progress As String = Nothing
             Assert.Equal(1, ClosingMessageBoxes(form, Sub() progress = RunUpdate(form, device, "M16C", SampleFile("m32c-sample.mot"))))
             Assert.EndsWith("Firmware update failed", progress)
             Assert.Equal("", form.TextboxUPDFilename.Text)
+            Assert.Equal(1, ClosingMessageBoxes(form, Sub() progress = RunUpdate(form, device, "M16C", SampleFile("missing.mot"))))
+            Assert.DoesNotContain("Erasing", progress)
+            Assert.EndsWith("Firmware update failed", progress)
             Assert.Empty(device.Device.Flash)
         End Using
     End Sub
