@@ -46,8 +46,18 @@ Public Class ControlRadioBLEScan
 
 
             End If
-            ComboBoxScanDeviceFilterMode.SelectedIndex = de_konfig_buf9(34, FormMainTemplate.CurrentForm)
-            ComboBoxConnectionMode.SelectedIndex = de_konfig_buf9(78, FormMainTemplate.CurrentForm)
+            ' A stored index the list does not hold (FF on an unset device) falls back to the first
+            ' entry, as the device type below does.
+            Try
+                ComboBoxScanDeviceFilterMode.SelectedIndex = de_konfig_buf9(34, FormMainTemplate.CurrentForm)
+            Catch ex As Exception
+                ComboBoxScanDeviceFilterMode.SelectedIndex = 0
+            End Try
+            Try
+                ComboBoxConnectionMode.SelectedIndex = de_konfig_buf9(78, FormMainTemplate.CurrentForm)
+            Catch ex As Exception
+                ComboBoxConnectionMode.SelectedIndex = 0
+            End Try
 
             Dim temp_uint As Integer
 
@@ -119,7 +129,11 @@ Public Class ControlRadioBLEScan
                 TextBoxDeviceNamePattern.Text = TextBoxDeviceNamePattern.Text + Chr(de_konfig_buf9(35 + i, FormMainTemplate.CurrentForm))
             Next
 
-            ComboBoxMACFilterType.SelectedIndex = de_konfig_buf9(65, FormMainTemplate.CurrentForm)
+            Try
+                ComboBoxMACFilterType.SelectedIndex = de_konfig_buf9(65, FormMainTemplate.CurrentForm)
+            Catch ex As Exception
+                ComboBoxMACFilterType.SelectedIndex = 0
+            End Try
 
             TextBoxAddressPattern.Text = String.Empty
 
@@ -161,15 +175,14 @@ Public Class ControlRadioBLEScan
                 subBLEDeviceStatus = (subBLEDeviceStatus << 8) + de_konfig_radio(i, 46, FormMainTemplate.CurrentForm)
                 subBLEDeviceStatus = (subBLEDeviceStatus << 8) + de_konfig_radio(i, 47, FormMainTemplate.CurrentForm)
 
-                ' Byte 48 indexes Dev_Types_New. An index past its end throws, and loading stops
-                ' there.
+                ' Byte 48 indexes Dev_Types_New. An index past its end leaves the type cell empty.
                 Dim DeviceType As Integer = de_konfig_radio(i, 48, FormMainTemplate.CurrentForm)
                 Dim Status As String = String.Empty
                 For j = 61 To 132
                     Status = Status + Chr(de_konfig_radio(i, j, FormMainTemplate.CurrentForm))
                 Next
 
-                DataGridViewBLEDeviceFilterTable.Rows.Add(activated, BLEAddr, Dev_Types_New(DeviceType), Nothing, Status)
+                DataGridViewBLEDeviceFilterTable.Rows.Add(activated, BLEAddr, If(DeviceType < Dev_Types_New.Length, Dev_Types_New(DeviceType), Nothing), Nothing, Status)
                 ' Rows.Add does not raise CellValueChanged, so the column-0 handler is called
                 ' directly. It applies the read-only and grey styling for the row's active state.
                 ' The handler ignores sender.

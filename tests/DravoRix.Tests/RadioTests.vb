@@ -567,6 +567,21 @@ Public Class RadioTests
         End Using
     End Sub
 
+    ''' <summary>The scan page loads every setting and all 20 slots when stored bytes fall outside its lists (FF on an unset device).</summary>
+    <Fact>
+    Public Sub BLEScanPageLoadsPastStoredIndexesItsListsDoNotHold()
+        ClearSlot()
+        de_konfig_buf9(34, 1) = 255 : de_konfig_buf9(65, 1) = 255 : de_konfig_buf9(78, 1) = 255
+        de_konfig_radio(1, 48, 1) = 255
+        de_funk_status(2, 1) = 0
+        Dim page As New ControlRadioBLEScan
+        Using window = Host(page)
+            Assert.Equal(0, page.ComboBoxConnectionMode.SelectedIndex)
+            Assert.Equal(20, page.DataGridViewBLEDeviceFilterTable.Rows.Count)
+            Assert.Equal("0 devices found", page.LabelScanStatus.Text)
+        End Using
+    End Sub
+
     ' ---- ControlAmberWireless ----
 
     ''' <summary>An 869 MHz page whose stored channel is the invalid channel 0 warns and stores channel 1.</summary>
