@@ -83,9 +83,10 @@ Public Class FormCANWhitelistAdd
 
                         ' Stored entries can carry flag bits (0x8000 and bit 31), so each entry is
                         ' masked with CANIDMax before comparing. For example, a stored 0x8123 with
-                        ' CANIDMax 0x7FF compares as 0x123. Empty slots hold 0 and id is never 0
-                        ' here, so they never match.
-                        If WhiteListCANIDs.Any(Function(x) (x And CANIDMax) = id) Then
+                        ' CANIDMax 0x7FF compares as 0x123. The 29-bit mask keeps bit 15, so there
+                        ' the id is also compared with that flag set. Empty slots hold 0 and id is
+                        ' never 0 here, so they never match.
+                        If WhiteListCANIDs.Any(Function(x) (x And CANIDMax) = id Or (x And CANIDMax) = (id Or &H8000UI)) Then
                             MessageBox.Show("The entered ID already exists in the whitelist")
                             Exit Sub
                         End If
