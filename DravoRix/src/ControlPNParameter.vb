@@ -47,9 +47,10 @@ Public Class ControlPNParameter
             End If
 
             ' The outer loop runs over addresses 0 to 125, so slaves are listed in ascending
-            ' address order. Slots holding 127 are never listed.
+            ' address order. Slots holding 127 are never listed. Slots 0 to 6 of buf2 hold the
+            ' diagnostic slave's switch, IP address and port, so slaves start at slot 7.
             For i As Integer = 0 To 125
-                For a As Integer = 0 To 31
+                For a As Integer = 7 To 31
                     If (de_konfig_buf2(a, FormMainTemplate.CurrentForm) = i) Then
                         slave_cnt += 1
                         master_bool = False
@@ -224,9 +225,9 @@ Public Class ControlPNParameter
                                 If ((CDbl(Master_add) < 126)) Then
                                     'check Adress already exists
                                     slave_bool = False
-                                    ' The duplicate check covers all 32 slave slots and the
+                                    ' The duplicate check covers slave slots 7 to 31 and the
                                     ' diagnostic slave.
-                                    For i As Integer = 0 To 31
+                                    For i As Integer = 7 To 31
                                         If (de_konfig_buf2(i, FormMainTemplate.CurrentForm) = CDbl(Slave_Add)) Then
                                             ShowMessageBox("DP-Adress already exists!", MsgBoxStyle.OkOnly, "")
                                             slave_bool = True
@@ -240,7 +241,7 @@ Public Class ControlPNParameter
                                     If (slave_bool = False) Then
                                         ' The first slot holding 127 is used. If none is free,
                                         ' nothing is stored.
-                                        For i As Integer = 0 To 31
+                                        For i As Integer = 7 To 31
                                             If (de_konfig_buf2(i, FormMainTemplate.CurrentForm) = 127) Then
                                                 de_konfig_buf2(i, FormMainTemplate.CurrentForm) = CByte(Slave_Add)
                                                 de_konfig_buf3(i, FormMainTemplate.CurrentForm) = CByte(Master_add)
@@ -285,7 +286,7 @@ Public Class ControlPNParameter
 
                 slave_id = CByte(slave_id)
                 ' Frees every slot holding this address by writing the 127 sentinel.
-                For i As Integer = 0 To 31
+                For i As Integer = 7 To 31
                     If (de_konfig_buf2(i, FormMainTemplate.CurrentForm) = slave_id) Then
                         de_konfig_buf2(i, FormMainTemplate.CurrentForm) = 127
                     End If
@@ -336,7 +337,7 @@ Public Class ControlPNParameter
                                 If ((CDbl(Master_add) < 126)) Then
                                     'check Adress already exists
                                     slave_bool = False
-                                    For i As Integer = 0 To 31
+                                    For i As Integer = 7 To 31
                                         If (de_konfig_buf2(i, FormMainTemplate.CurrentForm) = CDbl(Slave_Add)) Then
                                             ShowMessageBox("DP-Adress already exists!", MsgBoxStyle.OkOnly, "")
                                             slave_bool = True

@@ -252,11 +252,14 @@ Public Class PageTests
     Public Sub EthernetShowsTheDiagnosticSlaveAndStoresItsPort()
         Blank()
         Bytes(de_konfig_buf2, 5, 1, &HF6)
+        Bytes(de_konfig_buf2, 7, Enumerable.Repeat(CByte(127), 25).ToArray())
         Bytes(de_konfig_buf6, 0, AscW("1"c), AscW("9"c))
+        de_konfig_buf1(12, 1) = 127
         de_konfig_buf1(17, 1) = 20
         Using host As New Form
             Dim page = Open(Of ControlPNParameter)(host)
             Assert.True(page.CB_Diagslave.Checked)
+            Assert.Equal("No DP-Slave configured", page.TreeView1.Nodes(0).Text) ' switch, IP and port are no slaves
             Assert.Equal("502", page.TB_Port.Text)
             page.TB_Port.Text = "503"
             Leave(page.TB_Port)
