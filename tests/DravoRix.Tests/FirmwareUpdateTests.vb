@@ -51,22 +51,6 @@ Public Class FirmwareUpdateTests
         Return "S" & If(address.Length = 6, "2", "3") & count.ToString("X2") & BitConverter.ToString(bytes).Replace("-", "") & ((Not (count + bytes.Sum(Function(b) CInt(b)))) And &HFF).ToString("X2")
     End Function
 
-    ''' <summary>Runs action while closing each message box it opens; returns how many it opened.</summary>
-    Private Shared Function ClosingMessageBoxes(form As Form, action As Action) As Integer
-        Dim boxes As Integer = 0
-        Using timer As New Timer With {.Interval = 200}
-            AddHandler timer.Tick, Sub()
-                                       For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToList()
-                                           box.Close()
-                                           boxes += 1
-                                       Next
-                                   End Sub
-            timer.Start()
-            action()
-        End Using
-        Return boxes
-    End Function
-
     <Theory>
     <InlineData("M32C", "m32c-sample.mot")>
     <InlineData("RX65N", "rx65n-sample.mot")>

@@ -354,18 +354,11 @@ Public Class PageTests
     ''' <summary>With 29-bit IDs an ID stored with its send-on-change flag (bit 15) is still found as a duplicate.</summary>
     <Fact>
     Public Sub CANWhitelistRefusesAnExtendedIDStoredWithItsSendOnChangeFlag()
-        Using dialog As New FormCANWhitelistAdd With {.CANIDOption = 1, .CANIDListMax = 63}, closer As New Timer With {.Interval = 200}
-            AddHandler closer.Tick, Sub()
-                                        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot dialog).ToList()
-                                            box.Close()
-                                        Next
-                                    End Sub
+        Using dialog As New FormCANWhitelistAdd With {.CANIDOption = 1, .CANIDListMax = 63}
             dialog.WhiteListCANIDs(0) = &H8123UI
             dialog.Show()
             dialog.TextBoxCANID.Text = "0x123"
-            closer.Start()
-            dialog.ButtonAdd.PerformClick()
-            closer.Stop()
+            ClosingMessageBoxes(dialog, Sub() dialog.ButtonAdd.PerformClick())
             Assert.Equal(0UI, dialog.WhiteListCANIDs(1))
         End Using
     End Sub

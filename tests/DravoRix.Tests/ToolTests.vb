@@ -65,20 +65,13 @@ Public Class ToolTests
     <Fact>
     Public Sub TerminalLogKeepsTheTextAndALogThatCannotOpenStopsConnect()
         Dim log As String = Path.GetTempFileName()
-        Using device As New StandIn("gateway7050.txt"), form As New FormTerminal, closer As New Timer With {.Interval = 200}
-            AddHandler closer.Tick, Sub()
-                                        For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f IsNot form).ToList()
-                                            box.Close()
-                                        Next
-                                    End Sub
+        Using device As New StandIn("gateway7050.txt"), form As New FormTerminal
             FormMainTemplate.CurrentForm = 1
             testPort(1) = device.PortName
             form.Show()
             form.CheckBox1.Checked = True
             Field(form, "Filename").SetValue(form, Path.Combine(log, "missing", "log.txt"))
-            closer.Start()
-            form.Button1.PerformClick()
-            closer.Stop()
+            ClosingMessageBoxes(form, Sub() form.Button1.PerformClick())
             Assert.True(form.Button1.Enabled)
             Assert.False(form.SerialPort1.IsOpen)
 
